@@ -1,0 +1,55 @@
+Partial Class Pagos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents tbCodigo As System.Windows.Forms.TextBox
+    Friend WithEvents tbNombre As System.Windows.Forms.TextBox
+    Friend WithEvents tbApePat As System.Windows.Forms.TextBox
+    Friend WithEvents tbPADes1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbInicial As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents tbPHS1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbHSR1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbTHS1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbPHM1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbTotHora As System.Windows.Forms.TextBox
+    Friend WithEvents tbTHM1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbPHD1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbTHD1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbHMR1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbHDR1 As System.Windows.Forms.TextBox
+    Friend WithEvents ug1 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents tbPHM2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbPHD2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbPHS2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbTHM2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbHSR2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbHDR2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbTHD2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbTHS2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbHMR2 As System.Windows.Forms.TextBox
+    Friend WithEvents tb01 As System.Windows.Forms.TextBox
+    Friend WithEvents tb02 As System.Windows.Forms.TextBox
+    Friend WithEvents tbTSp As System.Windows.Forms.TextBox
+    Friend WithEvents tb03 As System.Windows.Forms.TextBox
+    Friend WithEvents tb04 As System.Windows.Forms.TextBox
+    Friend WithEvents tb06 As System.Windows.Forms.TextBox
+    Friend WithEvents tb05 As System.Windows.Forms.TextBox
+    Friend WithEvents tb07 As System.Windows.Forms.TextBox
+    Friend WithEvents tb08 As System.Windows.Forms.TextBox
+    Friend WithEvents tb09 As System.Windows.Forms.TextBox
+    Friend WithEvents ReSize1 As LarcomAndYoung.Windows.Forms.ReSize
+    Friend WithEvents tbPA4 As System.Windows.Forms.TextBox
+    Friend WithEvents tbPA2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbPA3 As System.Windows.Forms.TextBox
+    Friend WithEvents tbPA1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbApeMat As System.Windows.Forms.TextBox
+    Friend WithEvents tbPADes4 As System.Windows.Forms.TextBox
+    Friend WithEvents tbPADes3 As System.Windows.Forms.TextBox
+    Friend WithEvents tbPADes2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbTotPA As System.Windows.Forms.TextBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents tbDFDes4 As System.Windows.Forms.TextBox
+    Friend WithEvents tbDFDes3 As System.Windows.Forms.TextBox
+End Class

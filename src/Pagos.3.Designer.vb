@@ -1,0 +1,53 @@
+Partial Class Pagos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbDFDes2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbDFDes1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbDF4 As System.Windows.Forms.TextBox
+    Friend WithEvents tbDF2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbDF3 As System.Windows.Forms.TextBox
+    Friend WithEvents tbDF1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbTotDedFija As System.Windows.Forms.TextBox
+    Friend WithEvents ub4 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ub5 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ub7 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ub9 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents tbCkNum As System.Windows.Forms.TextBox
+    Friend WithEvents ub3 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ub2 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ub6 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ub1 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents tbCom As System.Windows.Forms.TextBox
+    Friend WithEvents up1 As Infragistics.Win.Misc.UltraPanel
+    Friend WithEvents UM1 As Infragistics.Win.UltraWinSchedule.UltraMonthViewMulti
+    Friend WithEvents UM3 As Infragistics.Win.UltraWinSchedule.UltraMonthViewMulti
+    Friend WithEvents UM2 As Infragistics.Win.UltraWinSchedule.UltraMonthViewMulti
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents ub10 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraCalendarInfo1 As Infragistics.Win.UltraWinSchedule.UltraCalendarInfo
+    Friend WithEvents lbCodigos As System.Windows.Forms.ListBox
+    Friend WithEvents cb1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cb3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cb2 As System.Windows.Forms.ComboBox
+    Friend WithEvents UltraCalendarLook1 As Infragistics.Win.UltraWinSchedule.UltraCalendarLook
+    Friend WithEvents tbR01 As System.Windows.Forms.TextBox
+    Friend WithEvents tbR08 As System.Windows.Forms.TextBox
+    Friend WithEvents tbR04 As System.Windows.Forms.TextBox
+    Friend WithEvents tbR06 As System.Windows.Forms.TextBox
+    Friend WithEvents tbR02 As System.Windows.Forms.TextBox
+    Friend WithEvents tbR07 As System.Windows.Forms.TextBox
+    Friend WithEvents tbR03 As System.Windows.Forms.TextBox
+    Friend WithEvents tbR05 As System.Windows.Forms.TextBox
+    Friend WithEvents tbR09 As System.Windows.Forms.TextBox
+    Friend WithEvents tbTotPagNeto As System.Windows.Forms.TextBox
+    Friend WithEvents tbTotPagoFinal As System.Windows.Forms.TextBox
+    Friend WithEvents tbPNMasAdic As System.Windows.Forms.TextBox
+    Friend WithEvents ub8 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ub19 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ug3 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents tbCtaQBW1 As System.Windows.Forms.TextBox
+    Friend WithEvents ub11 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ub12 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,63 @@
+Partial Class Pagos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbCtaPA4 As System.Windows.Forms.TextBox
+    Friend WithEvents tbCtaPA3 As System.Windows.Forms.TextBox
+    Friend WithEvents tbCtaPA2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbCtaPA1 As System.Windows.Forms.TextBox
+    Friend WithEvents mbFecImp As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents tbCtaQBW3 As System.Windows.Forms.TextBox
+    Friend WithEvents tbCtaQBW4 As System.Windows.Forms.TextBox
+    Friend WithEvents tbCtaQBW2 As System.Windows.Forms.TextBox
+    Friend WithEvents ub22 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ub21 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ub20 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ug4 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents ub15 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ub16 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents up3 As Infragistics.Win.Misc.UltraPanel
+    Friend WithEvents UltraLabel1 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents ub17 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ub18 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents lbFechaR As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents tbSujRet As System.Windows.Forms.TextBox
+    Friend WithEvents UltraPanel2 As Infragistics.Win.Misc.UltraPanel
+    Friend WithEvents UltraLabel3 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents ListBox3 As System.Windows.Forms.ListBox
+    Friend WithEvents UltraButton3 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraButton4 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents UltraPanel1 As Infragistics.Win.Misc.UltraPanel
+    Friend WithEvents UltraLabel2 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents ListBox2 As System.Windows.Forms.ListBox
+    Friend WithEvents UltraButton1 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraButton2 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents cbo08 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo07 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo06 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo05 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo04 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo02 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo03 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo01 As System.Windows.Forms.ComboBox
+    Friend WithEvents ub13 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents tbFechaP As System.Windows.Forms.TextBox
+    Friend WithEvents tbGR2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbGR1 As System.Windows.Forms.TextBox
+
+End Class
