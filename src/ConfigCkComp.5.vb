@@ -746,6 +746,22 @@ Partial Public Class ConfigCkComp
         Label25.Visible = True
         ub9.Visible = True
     End Sub
+    Private Sub ub9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ub9.Click
+        If FlagStart = True Then Exit Sub
+        ' "Sí" a "¿Desea copiar el Talonario 1 a este Talonario?": las etiquetas del Talonario 1
+        ' pasan al Talonario 2 en las mismas posiciones; las borradas (Tag 1299) siguen borradas.
+        For k As Integer = 0 To 138
+            lbTal2(k).Font = lbTal1(k).Font
+            lbTal2(k).Top = lbTal1(k).Top
+            lbTal2(k).Left = lbTal1(k).Left
+            lbTal2(k).Text = lbTal1(k).Text
+            lbTal2(k).Tag = If(lbTal1(k).Tag = 1299, 1299, k)
+            lbTal2(k).Visible = lbTal1(k).Visible
+        Next k
+        Lz = Lm
+        Label25.Visible = False
+        ub9.Visible = False
+    End Sub
 
     ''' <summary>
     ''' All 139 slots of the four label arrays get empty text and zero position, width and Tag.

@@ -582,17 +582,17 @@ Partial Public Class Contratados
             ' Only 6- or 8-character entries go on to the checks. Any other length restores
             ' CurValue at once.
             If Len(Variables.f) = 6 Or Len(Variables.f) = 8 Then
-                ' The result is read from Variables.tr after the call. A value of -1 means the
+                ' The result is read from Variables.tr after the call. A value of 255 means the
                 ' date was rejected.
                 VerificarFechaEsp(Variables.f) 'VERIFICAR FECHA
-                If Variables.tr = -1 Then
+                If Variables.tr = 255 Then
                     mFecIng.Text = Variables.CurValue
                     mFecIng.Focus()
                     Exit Sub
                 End If
-                ' A second check, with the same -1 convention, for dates in the future.
+                ' A second check, with the same 255 convention, for dates in the future.
                 Variables.tr = VerificarFechaFuturoES(Variables.f)
-                If Variables.tr = -1 Then
+                If Variables.tr = 255 Then
                     mFecIng.Text = Variables.CurValue
                     mFecIng.Focus()
                     Exit Sub

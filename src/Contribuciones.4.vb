@@ -5,8 +5,6 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class Contribuciones
     Inherits System.Windows.Forms.Form
 
-    Private Property ug1 As UltraGrid
-
     ''' <summary>
     ''' Fills ComboBox1 with selectable years and builds FontDef from the company font settings;
     ''' GetAnoMasReciente must run first because it sets the two date strings read below.

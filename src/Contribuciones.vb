@@ -127,9 +127,4 @@ Partial Public Class Contribuciones
     Dim Ni As String
     Dim Np As String
     Dim Nm As String
-    ''' <summary>
-    ''' The array is Nothing until assigned, so reading an element before that throws
-    ''' NullReferenceException.
-    ''' </summary>
-    Private Mss As String()
 End Class

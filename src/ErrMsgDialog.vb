@@ -247,6 +247,10 @@ Public Class ErrMsgDialog
                 EmpCodigoDuplicado()
             Case "RegistroModificadoPorOtroUsuario"
                 RegistroModificadoPorOtroUsuario()
+            Case "ContratadoNoEncontrado"
+                ContratadoNoEncontrado()
+            Case "FaltaInfEnviarEscenario"
+                FaltaInfEnviarEscenario()
             Case "NoTieneNom"
                 NoTieneNom()
 
@@ -1469,6 +1473,14 @@ Public Class ErrMsgDialog
     ''' </summary>
     Private Sub RegistroModificadoPorOtroUsuario()
         msg = "¡Ese código está siendo o ya fue modificado por otro usuario, trate luego!"
+    End Sub
+
+    Private Sub ContratadoNoEncontrado()
+        msg = "¡No se encontró un contratado con ese código!"
+    End Sub
+
+    Private Sub FaltaInfEnviarEscenario()
+        msg = "¡Falta información! Entre su nombre, su email y la descripción del problema."
     End Sub
 
     ''' <summary>

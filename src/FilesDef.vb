@@ -248,10 +248,8 @@ Module FilesDef
         Variables.UCom = ""
         Variables.CompanyInUse = ""
 
-        ' Reads and rewrites Compdata.sppr directly under Variables.AppDir, while
-        ' CompdataXmlSaveNormal writes to the per-user path from GetCompDataPath. Path.Combine
-        ' adds the separator if AppDir lacks one.
-        Dim path As String = IO.Path.Combine(Variables.AppDir, "Compdata.sppr")
+        ' Reads and rewrites the per-user file from GetCompDataPath, the one CompdataXmlSaveNormal writes.
+        Dim path As String = GetCompDataPath()
 
         ' Set when the file is missing or unreadable, or when a default below is filled in. When
         ' set, the file is rewritten at the end.

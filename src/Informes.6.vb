@@ -9,8 +9,6 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class Informes
     Inherits Form
 
-    Dim c2 As Byte
-    Dim c3 As Byte
 
 
     ''' <summary>

@@ -62,10 +62,10 @@ Public Class MainScreen
         MdiMain.ToolStripComents.Text = ""
         ' The caption depends only on SessionRole. Any non-admin role shows the login name instead
         ' of the fixed administrator text.
-        If SessionRole = Database.UserRole.admin Then
+        If Database.SessionRole = Database.UserRole.admin Then
             lbQuienUsa.Text = "ADMINISTRADOR  -   (botón en Mantenimiento)"
         Else
-            lbQuienUsa.Text = "USUARIO: " & SessionUser
+            lbQuienUsa.Text = "USUARIO: " & Database.SessionUser
         End If
 
         ' El label "COMPANIA DE PRUEBA" solo se muestra si el usuario está conectado a una
@@ -79,7 +79,7 @@ Public Class MainScreen
         ' lower-left counts stay at their designer defaults ("Ninguna" and ".").
         If answer = 156 Then
         Else
-            Dim FullName As String = Database.GetFullName(SessionUser)
+            Dim FullName As String = Database.GetFullName(Database.SessionUser)
             lbAutorizado.Text = FullName
             Call SetCompanyData()
             Call GetInfoForLowerLeftDialog()

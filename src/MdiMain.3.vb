@@ -151,6 +151,7 @@ Partial Public Class MdiMain
         ' PreFilterMessage implementation sees messages before they are dispatched.
         Application.AddMessageFilter(Me)
         Timer9.Start()
+        Timer4.Start()
 
         ' Stays True from here until the end of the Shown handler, marking the startup window
         ' between Load and Shown.

@@ -217,6 +217,7 @@ Partial Public Class MdiMain
                Not Database.ReadDatosSys() Then
                 Throw New Exception("No se pudieron inicializar las tablas de la compañía.")
             End If
+            Timer1.Enabled = True
 
             Database.ReadContratado()
             ' HayNom gates the report, tax-form, export and maintenance launchers further down

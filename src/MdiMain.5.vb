@@ -418,6 +418,8 @@ Partial Public Class MdiMain
                 Call ReconstruirBaseDatos()
             Case "toolsInformativas480x"
                 Call Formas480x()
+            Case "tools480x7A"
+                Call ToolStrip480x_Click(sender, e)
             Case "toolHacerBackup"
                 AdministratorRole()
                 If answer = 99 Then

@@ -396,7 +396,7 @@ Partial Class MdiMain
         RibbonGroup27.Tools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {ButtonTool121})
         RibbonGroup28.Caption = "Ajustes Trimestrales / Anuales"
         ButtonTool122.InstanceProps.PreferredSizeOnRibbon = Infragistics.Win.UltraWinToolbars.RibbonToolSize.Large
-        RibbonGroup28.Tools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {ButtonTool122})
+        RibbonGroup28.Tools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {ButtonTool122, New Infragistics.Win.UltraWinToolbars.ButtonTool("tools480x7A")})
         RibbonTab4.Groups.AddRange(New Infragistics.Win.UltraWinToolbars.RibbonGroup() {RibbonGroup27, RibbonGroup28})
         RibbonTab5.Caption = "Informes"
         RibbonGroup10.Caption = "Nóminas"

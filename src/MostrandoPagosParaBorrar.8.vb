@@ -100,10 +100,10 @@ Partial Public Class MostrandoPagosParaBorrar
         If Not Len(f) = 6 And Not Len(f) = 8 Then GoTo DateError
 
         VerificarFecha(f)
-        If tr = -1 Then GoTo DateError
+        If tr = 255 Then GoTo DateError
 
         tr = CByte(VerifyFechaFutura(f))
-        If tr = -1 Then GoTo DateError
+        If tr = 255 Then GoTo DateError
         ' Writes f back into the box once both checks pass.
         mFecIng.Text = f
         Exit Sub

@@ -36,11 +36,11 @@ Partial Public Class Otras480x
     ''' Turns ReSize1 on once the window handle exists. The Activated handler switches it off again
     ''' after its setup is finished.
     ''' </summary>
-    Private Sub Otras480x_HandleCreated(sender As Object, e As EventArgs)
+    Private Sub Otras480x_HandleCreated(sender As Object, e As EventArgs) Handles Me.HandleCreated
         ReSize1.Enabled = True
     End Sub
 
-    Private Sub Otras480x_Activated(sender As Object, e As EventArgs)
+    Private Sub Otras480x_Activated(sender As Object, e As EventArgs) Handles Me.Activated
 
         ' Records this screen as the one in use and saves that through CompdataXmlSaveNormal
         ' before the year list is built.
@@ -71,7 +71,7 @@ Partial Public Class Otras480x
 
     End Sub
 
-    Private Sub Otras480x_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Otras480x_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         ' FlagStart stays True while the layout is set, so double-clicks on the code list are
         ' ignored during that time.
@@ -187,7 +187,7 @@ Partial Public Class Otras480x
     ''' buttons. In modes 2 and 3 it returns to the main buttons when no code is loaded; otherwise
     ''' it clears the form and shows the code list again.
     ''' </summary>
-    Private Sub Otras480x_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub Otras480x_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyUp
 
         If e.KeyCode = Keys.Escape Then
             If ModoEntry = 1 Then

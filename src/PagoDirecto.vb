@@ -870,7 +870,7 @@ EsciClientPN:
     ''' <summary>
     ''' Validates mFechaReg. An empty value is accepted. Only 6 or 8 digits pass, e.g. 031524 or
     ''' 03152024, since the mask strips the slashes; otherwise the text from CurValue is restored
-    ''' and focus kept. A -1 in Variables.tr from VerificarFecha is a rejection, and whatever
+    ''' and focus kept. A 255 in Variables.tr from VerificarFecha is a rejection, and whatever
     ''' VerificarFecha leaves in Variables.f is written back.
     ''' </summary>
     Private Sub CheckFechaReg(sender As Object, e As CancelEventArgs) Handles mFechaReg.Validating
@@ -891,7 +891,7 @@ EsciClientPN:
             Exit Sub
         End If
         Call DratavioFunctions.VerificarFecha(Variables.f)
-        If Variables.tr = -1 Then
+        If Variables.tr = 255 Then
             mFechaReg.Text = Variables.CurValue
             mFechaReg.Focus()
             Exit Sub
@@ -920,7 +920,7 @@ EsciClientPN:
                 Exit Sub
             End If
             Call DratavioFunctions.VerificarFecha(Variables.f)
-            If Variables.tr = -1 Then
+            If Variables.tr = 255 Then
                 mFechaPre.Text = Variables.CurValue
                 mFechaPre.Focus()
                 Exit Sub

@@ -64,7 +64,7 @@ Module Sub_Main
                 MarcarSesionActiva(mgmtUser)
                 tokenValid = True
                 ' Lanzar la app principal directamente — sin pasar por el LoginScreen visual
-                Application.Run(New MdiMain())
+                Application.Run(MdiMain)
                 Return
             End If
         End If
@@ -127,7 +127,7 @@ Module Sub_Main
         SetThisUserFolders()
 
         ' 4. Lanzar la App FINAL
-        Dim MainDlg As MdiMain = New MdiMain
+        Dim MainDlg As MdiMain = MdiMain
         AddHandler MainDlg.InicioCompleto, Sub()
                                                warningMessages.Close()
                                                warningMessages.Dispose()
