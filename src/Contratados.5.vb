@@ -280,7 +280,7 @@ Partial Public Class Contratados
         If Variables.valor = "Tipo por Hora 3" Then Variables.valor = "cTipo3"
         If Variables.valor = "Cantidad Fija" Then Variables.valor = "cSueldo"
         If Variables.valor = "Tipo de Servicio" Then Variables.valor = "cPuesto"
-        If Variables.valor = "Años y Meses de Servicio" Then Variables.valor = "cTiempSer"
+        If Variables.valor = "Años y Meses de Servicio" Then Variables.valor = "cTiempoSer"
         If Variables.valor = "Licencia" Then Variables.valor = "cLicencia"
         If Variables.valor = "Teléfono Residencia" Then Variables.valor = "cTelVoz"
         If Variables.valor = "Teléfono Fax" Then Variables.valor = "cTelFax"

@@ -14,7 +14,7 @@ Public Class DBConvert
     '  Convierte una base .sdf (compact) en una base MariaDB independiente por compañía
     ' =============================================================================================
 
-    Public Property MariaServer As String   = "203.0.113.10"
+    Public Property MariaServer As String   = My.Settings.ServidorDB
     ''' <summary>
     ''' Within this class, MariaServer and MariaUser are read only when writing the .sppr note.
     ''' Connections are built from Database.GetMariaConStringForNew() instead.

@@ -87,7 +87,7 @@ Module Database
         ' connection's session state is not reset. AllowUserVariables=true lets SQL text use
         ' @variables that are not command parameters.
         Return String.Join(";",
-        "Server=203.0.113.10",
+        "Server=" & My.Settings.ServidorDB,
         "Port=3308",
         "Database=sp_admin",
         "User ID=YOUR_DB_USER",
@@ -109,7 +109,7 @@ Module Database
     ''' and an InvalidOperationException.
     ''' </summary>
     Public Function GetMariaConString() As String
-        Dim hostServer As String = "203.0.113.10"
+        Dim hostServer As String = My.Settings.ServidorDB
         Dim BDName As String = System.IO.Path.GetFileNameWithoutExtension(CompanyInUse)
 
         If CompaniaEnRemigracion() Then
@@ -151,7 +151,7 @@ Module Database
     ''' lock.
     ''' </summary>
     Public Function GetMariaConStringForNew() As String
-        Dim hostServer As String = "203.0.113.10"
+        Dim hostServer As String = My.Settings.ServidorDB
         Dim userID As String = "YOUR_DB_USER"
         Dim passwd As String = "YOUR_DB_PASSWORD"
 
@@ -829,7 +829,7 @@ Module Database
                 ' Port 587 with EnableSsl True makes SmtpClient upgrade the plain connection with
                 ' STARTTLS. UseDefaultCredentials is set before Credentials because setting it
                 ' replaces the credential object; the reverse order would discard the fixed login.
-                Using smtp As New Net.Mail.SmtpClient("email-smtp.us-east-1.amazonaws.com", 587)
+                Using smtp As New Net.Mail.SmtpClient(My.Settings.ServidorSmtp, 587)
                     smtp.UseDefaultCredentials = False
                     smtp.EnableSsl = True                     ' STARTTLS
                     smtp.Credentials = credencial

@@ -145,10 +145,10 @@ Partial Module PrintForms
             Case "Horas Sencillas----: 120.00" : c = "Horas Sencillas----: " & DBText(Pagos, "pHrsSencA")
             Case "120.0hs1" : c = DBText(Pagos, "pHrsSencB")
             Case "Horas Sencillas1---: 120.00" : c = "Horas Sencillas1---: " & DBText(Pagos, "pHrsSencB")
-            Case "240.00hd" : c = DBText(Pagos, "pHrsDolbA")
-            Case "Horas Dobles------: 130.00" : c = "Horas Dobles------: " & DBText(Pagos, "pHrsDolbA")
-            Case "240.0hd1" : c = DBText(Pagos, "pHrsDolbB")
-            Case "Horas Dobles1-----: 130.00" : c = "Horas Dobles1-----: " & DBText(Pagos, "pHrsDolbB")
+            Case "240.00hd" : c = DBText(Pagos, "pHrsDoblA")
+            Case "Horas Dobles------: 130.00" : c = "Horas Dobles------: " & DBText(Pagos, "pHrsDoblA")
+            Case "240.0hd1" : c = DBText(Pagos, "pHrsDoblB")
+            Case "Horas Dobles1-----: 130.00" : c = "Horas Dobles1-----: " & DBText(Pagos, "pHrsDoblB")
             Case "140.00t½" : c = DBText(Pagos, "pHrsTMeA")
             Case "Horas Tiempo ½--: 140.00" : c = "Horas Tiempo ½--: " & DBText(Pagos, "pHrsTMeA")
             Case "140.0t½1" : c = DBText(Pagos, "pHrsTMeB")
@@ -165,8 +165,8 @@ Partial Module PrintForms
             Case "Total Tiempo ½--$150,000.00" : c = "Total Tiempo ½--$" & DBText(Pagos, "pTotTMeA")
             Case "100,00.t½1" : c = DBText(Pagos, "pTotTMeB")
             Case "Total Tiempo ½-1$150,000.00" : c = "Total Tiempo ½-1$" & DBText(Pagos, "pTotTMeB")
-            Case "100,000.tph" : c = DBText(Pagos, "pTotalPHora")
-            Case "Total Por Hora--$150,000.00" : c = "Total Por Hora--$" & DBText(Pagos, "pTotalPHora")
+            Case "100,000.tph" : c = DBText(Pagos, "pTotPHora")
+            Case "Total Por Hora--$150,000.00" : c = "Total Por Hora--$" & DBText(Pagos, "pTotPHora")
 
             ' For each income category, the short numeric label prints only the amount with two
             ' decimals, and the long label prints a caption plus the amount. Because a long label

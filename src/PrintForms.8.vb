@@ -149,7 +149,7 @@ Partial Module PrintForms
                 Case "Total Tiempo ½" : c = f & ": " & DBText(Datai, "pTotTMeA")
                 Case "Total Tiempo ½1" : c = f & ": " & DBText(Datai, "pTotTMeB")
 
-                Case "Total Por Hora" : c = "Total P/Hra: " & DBText(Datai, "pTotalPHora")
+                Case "Total Por Hora" : c = "Total P/Hra: " & DBText(Datai, "pTotPHora")
 
                 Case "Serv Prestados" : c = f & ": " & FormatNumber(DBNum(Datai, "pTServPres"), 2)
                 Case "Serv Prestados Corp" : c = f & ": " & FormatNumber(DBNum(Datai, "pSPresCorp"), 2)

@@ -254,7 +254,7 @@ Module Sub_Main
     ''' Si hay una versión más nueva, descarga el instalador del parche y lo ejecuta.
     ''' </summary>
     Private Function CheckForUpdates() As Boolean
-        Dim baseUrl As String = "http://203.0.113.10/SP27/"
+        Dim baseUrl As String = My.Settings.ServidorActualizaciones
         Try
             ' Descargar y parsear version.txt (formato: versionDotted|versionCodeInt|fecha)
             Dim remoteRaw As String

@@ -89,6 +89,51 @@ Namespace My
                 Me("LastCompany") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")>  _
+        Public ReadOnly Property ServidorDB() As String
+            Get
+                Return CType(Me("ServidorDB"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8027/SP27/")>  _
+        Public ReadOnly Property ServidorActualizaciones() As String
+            Get
+                Return CType(Me("ServidorActualizaciones"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8028/api/servicios/upgrade/")>  _
+        Public ReadOnly Property ServidorLicencias() As String
+            Get
+                Return CType(Me("ServidorLicencias"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8029/api/ServiciosCheckout/")>  _
+        Public ReadOnly Property ServidorCheckout() As String
+            Get
+                Return CType(Me("ServidorCheckout"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")>  _
+        Public ReadOnly Property ServidorSmtp() As String
+            Get
+                Return CType(Me("ServidorSmtp"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
