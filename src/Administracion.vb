@@ -551,9 +551,9 @@ Public Class Administracion
 
                     If Not isEdit Then
 
-                        ' Only the hash from SpPasswordSecurity is stored; the plain password from
+                        ' Only the hash from FilesDef.HashPassword is stored; the plain password from
                         ' the form is not written.
-                        Dim hash As String = SpPasswordSecurity.GenerarPasswordHash(pwd)
+                        Dim hash As String = FilesDef.HashPassword(pwd)
 
                         Dim sql As String =
                         "INSERT INTO sp_admin.sp_users " &
@@ -590,7 +590,7 @@ Public Class Administracion
 
                         Using cmd As New MySqlConnector.MySqlCommand(sql, cn, tx)
                             cmd.Parameters.AddWithValue("@f", nombre)
-                            If pwd <> "" Then cmd.Parameters.AddWithValue("@p", SpPasswordSecurity.GenerarPasswordHash(pwd))
+                            If pwd <> "" Then cmd.Parameters.AddWithValue("@p", FilesDef.HashPassword(pwd))
                             cmd.Parameters.AddWithValue("@a", If(ck01.Checked, 1, 0))
                             cmd.Parameters.AddWithValue("@c", companyId)
                             cmd.Parameters.AddWithValue("@pc", If(ck03.Checked, 1, 0))

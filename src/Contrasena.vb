@@ -153,7 +153,7 @@ Public Class Contrasena
             End Using
         End Using
 
-        If CS <> "" Then CS = QuadaBex.ConvAlfToPalabra(CS)
+        If CS <> "" Then CS = DratavioFunctions.ConvAlfToPalabra(CS)
 
         If CP <> CS Then
             tbCsna2.Text = ""
@@ -197,7 +197,7 @@ Public Class Contrasena
             End Using
         End Using
 
-        If CS <> "" Then CS = QuadaBex.ConvAlfToPalabra(CS)
+        If CS <> "" Then CS = DratavioFunctions.ConvAlfToPalabra(CS)
 
         If CP <> CS Then
             tbCsna1.Text = ""
@@ -209,7 +209,7 @@ Public Class Contrasena
     End Sub
 
     Private Sub SaveNewCsna()
-        CP = QuadaBex.ConvPalabraToAlf(CP)
+        CP = DratavioFunctions.ConvPalabraToAlf(CP)
 
         Using cn As New MySqlConnector.MySqlConnection(Database.GetMariaConString)
             cn.Open()

@@ -20,6 +20,11 @@ Imports System.Data.SqlServerCe
 Partial Public Class Formas480
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>Serial of the current return, the one it replaces, and the serial read for the code.</summary>
+    Dim NumSerieActual As String = ""
+    Dim NumSerieAnterior As String = ""
+    Dim NumControlLeido As String = ""
+
     ''' <summary>
     ''' Call once per record, after the per-record T* amounts are set. Each call adds them again, so
     ''' a second call for the same record counts it twice. When valor13 is non-empty, only the

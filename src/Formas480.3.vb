@@ -221,7 +221,7 @@ Partial Public Class Formas480
         Try
             ' Excel is late-bound and kept hidden with alerts off so no prompts appear. Worksheet
             ' 3 receives the payee rows and worksheet 2 gets the filer details afterwards.
-            oExcel = Activator.CreateInstance(Type.GetTypeFromProgID("Excel.Application"))
+            oExcel = CreateObject("Excel.Application")
             oExcel.Visible = False
             oExcel.DisplayAlerts = False
             oBook = oExcel.Workbooks.Open(v)

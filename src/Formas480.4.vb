@@ -103,7 +103,7 @@ Partial Public Class Formas480
         Try
             ' Excel is started late-bound through its ProgID, which relies on Option Strict Off.
             ' Alerts are turned off so Open and Save never stop on a dialog.
-            oExcel = Activator.CreateInstance(Type.GetTypeFromProgID("Excel.Application"))
+            oExcel = CreateObject("Excel.Application")
             oExcel.Visible = False
             oExcel.DisplayAlerts = False
 

@@ -80,7 +80,7 @@ Partial Public Class Formas480
         Try
             ' A hidden instance with alerts off means no Excel prompt can block the run. The
             ' per-company exports run with oSheet on the third worksheet.
-            oExcel = Activator.CreateInstance(Type.GetTypeFromProgID("Excel.Application"))
+            oExcel = CreateObject("Excel.Application")
             oExcel.Visible = False
             oExcel.DisplayAlerts = False
             oBook = oExcel.Workbooks.Open(v)

@@ -85,7 +85,7 @@ Partial Public Class Formas480
         File.Copy(Z, v, True)
 
         Try
-            oExcel = Activator.CreateInstance(Type.GetTypeFromProgID("Excel.Application"))
+            oExcel = CreateObject("Excel.Application")
             oExcel.Visible = False
             oExcel.DisplayAlerts = False
             oBook = oExcel.Workbooks.Open(v)

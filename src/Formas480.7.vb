@@ -49,9 +49,9 @@ Partial Public Class Formas480
             ' valor3 and the formatted valor6 share one row. cuy is not advanced before the cu2
             ' print, so only the column changes.
             Variables.cuy = Variables.cuy + cy1 : Variables.cux = Variables.cu1 : Variables.b = Variables.valor3 : .PrintText()
-            ' The text printed is whatever QuadaBex.SSFormatE returns for valor6. Nothing here
+            ' The text printed is whatever DratavioFunctions.SSFormatE returns for valor6. Nothing here
             ' checks or trims it.
-            Variables.cux = Variables.cu2 : Variables.b = QuadaBex.SSFormatE(Variables.valor6) : .PrintText()
+            Variables.cux = Variables.cu2 : Variables.b = DratavioFunctions.SSFormatE(Variables.valor6) : .PrintText()
             ' valor4 and valor5 are joined with one space on a single line.
             Variables.cuy = Variables.cuy + cy1 : Variables.cux = Variables.cu1 : Variables.b = Variables.valor4 + " " + Variables.valor5 : .PrintText()
 
@@ -178,7 +178,7 @@ Partial Public Class Formas480
             Variables.cuy = Variables.cuy + cy1 : Variables.cux = Variables.cu1 : Variables.b = Variables.valor2 : If Len(Variables.b) > 26 Then Variables.b = Mid$(Variables.b, 1, 26)
             .PrintText()
             Variables.cuy = Variables.cuy + cy1 : Variables.cux = Variables.cu1 : Variables.b = Variables.valor3 : .PrintText()
-            Variables.cux = Variables.cu2 : Variables.b = QuadaBex.SSFormatE(Variables.valor6) : .PrintText()
+            Variables.cux = Variables.cu2 : Variables.b = DratavioFunctions.SSFormatE(Variables.valor6) : .PrintText()
             Variables.cuy = Variables.cuy + cy1 : Variables.cux = Variables.cu1 : Variables.b = Variables.valor4 + " " + Variables.valor5 : .PrintText()
 
             ' As in the A routine, SaveNumConf runs between building the confirmation text and

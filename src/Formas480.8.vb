@@ -1,4 +1,4 @@
-Imports GarnoLix.QuadaBex
+Imports GarnoLix.DratavioFunctions
 Imports Infragistics.Win
 
 Partial Public Class Formas480

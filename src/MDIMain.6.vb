@@ -118,7 +118,7 @@ Partial Public Class MdiMain
         Try
             Call GuardarEmailReporte()
         Catch ex As Exception
-            RenvoDor.Show("El mensaje se envió, pero no se pudo guardar el email: " & ex.Message, MsgBoxStyle.Exclamation, "Atención")
+            DratavioErrorMsg.Show("El mensaje se envió, pero no se pudo guardar el email: " & ex.Message, MsgBoxStyle.Exclamation, "Atención")
         End Try
 
         Panel2.Visible = False

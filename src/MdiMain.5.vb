@@ -204,8 +204,8 @@ Partial Public Class MdiMain
                     "WHERE u.tenant_key=@t AND u.username=@u AND u.active=1 LIMIT 1"
 
                 Using cmd As New MySqlCommand(s, cn)
-                    cmd.Parameters.AddWithValue("@t", TenantActual)
-                    cmd.Parameters.AddWithValue("@u", UsuarioActual)
+                    cmd.Parameters.AddWithValue("@t", LoginScreen.TenantActual)
+                    cmd.Parameters.AddWithValue("@u", LoginScreen.UsuarioActual)
 
                     Using dr As MySqlDataReader = cmd.ExecuteReader()
                         ' No active user matches this tenant and user name.
@@ -241,8 +241,8 @@ Partial Public Class MdiMain
                         ' the meantime is never overwritten.
                         Using cmd2 As New MySqlCommand(su, cn)
                             cmd2.Parameters.AddWithValue("@e", licEmail)
-                            cmd2.Parameters.AddWithValue("@t", TenantActual)
-                            cmd2.Parameters.AddWithValue("@u", UsuarioActual)
+                            cmd2.Parameters.AddWithValue("@t", LoginScreen.TenantActual)
+                            cmd2.Parameters.AddWithValue("@u", LoginScreen.UsuarioActual)
                             cmd2.ExecuteNonQuery()
                         End Using
 
@@ -253,7 +253,7 @@ Partial Public Class MdiMain
         Catch ex As Exception
             ' The error is shown to the user, and the empty result means the panel opens with an
             ' empty box.
-            RenvoDor.Show(ex.Message, MsgBoxStyle.Critical, "Atención")
+            DratavioErrorMsg.Show(ex.Message, MsgBoxStyle.Critical, "Atención")
             Return ""
         End Try
 
@@ -274,8 +274,8 @@ Partial Public Class MdiMain
 
             Using cmd As New MySqlCommand(s, cn)
                 cmd.Parameters.AddWithValue("@email", tb02.Text.Trim())
-                cmd.Parameters.AddWithValue("@t", TenantActual)
-                cmd.Parameters.AddWithValue("@u", UsuarioActual)
+                cmd.Parameters.AddWithValue("@t", LoginScreen.TenantActual)
+                cmd.Parameters.AddWithValue("@u", LoginScreen.UsuarioActual)
                 cmd.ExecuteNonQuery()
             End Using
         End Using

@@ -86,7 +86,7 @@ Public Class MigrarCompanias
         ' Every request in this form carries this token, so without it nothing can be verified,
         ' listed or migrated.
         If String.IsNullOrWhiteSpace(LoginScreen.TokenLoginCompra) Then
-            RenvoDor.Show("La sesión de SP27 no está disponible. Inicie sesión nuevamente.", MsgBoxStyle.Exclamation, "Atención")
+            DratavioErrorMsg.Show("La sesión de SP27 no está disponible. Inicie sesión nuevamente.", MsgBoxStyle.Exclamation, "Atención")
             Exit Sub
         End If
 
@@ -99,7 +99,7 @@ Public Class MigrarCompanias
                 Client.Timeout = TimeSpan.FromSeconds(30)
 
                 Using content As New StringContent(json, Encoding.UTF8, "application/json")
-                    Dim url As String = "https://licencias.example/api/servicios/upgrade/vincular"
+                    Dim url As String = My.Settings.ServidorLicencias & "vincular"
                     Using response As HttpResponseMessage = Await Client.PostAsync(url, content)
                         Dim responseBody As String = Await response.Content.ReadAsStringAsync()
 
@@ -108,7 +108,7 @@ Public Class MigrarCompanias
                             ' A non-success response shows the server's body text as the message,
                             ' or a fixed note when the body is blank.
                             Dim detalleError As String = If(String.IsNullOrWhiteSpace(responseBody), "Sin detalles del servidor.", responseBody)
-                            RenvoDor.Show(detalleError, MsgBoxStyle.Exclamation, "Atención")
+                            DratavioErrorMsg.Show(detalleError, MsgBoxStyle.Exclamation, "Atención")
                             Exit Sub
                         End If
 
@@ -118,13 +118,13 @@ Public Class MigrarCompanias
                         If Resultado.Value(Of Boolean)("vinculado") Then
                             Await CargarCompaniasVersionPrevia()
                         Else
-                            RenvoDor.Show("No se pudo verificar el administrador.", MsgBoxStyle.Exclamation, "Atención")
+                            DratavioErrorMsg.Show("No se pudo verificar el administrador.", MsgBoxStyle.Exclamation, "Atención")
                         End If
                     End Using
                 End Using
             End Using
         Catch ex As Exception
-            RenvoDor.Show("Error verificando acceso: " & ex.Message, MsgBoxStyle.Critical, "Atención")
+            DratavioErrorMsg.Show("Error verificando acceso: " & ex.Message, MsgBoxStyle.Critical, "Atención")
         Finally
             VerificandoAcceso = False
         End Try
@@ -148,7 +148,7 @@ Public Class MigrarCompanias
                 http.Timeout = TimeSpan.FromSeconds(60)
 
                 Using content As New StringContent(json, Encoding.UTF8, "application/json")
-                    Dim url As String = "https://licencias.example/api/servicios/upgrade/listar"
+                    Dim url As String = My.Settings.ServidorLicencias & "listar"
 
                     Using response As HttpResponseMessage = Await http.PostAsync(url, content)
                         Dim responseBody As String = Await response.Content.ReadAsStringAsync()
@@ -156,7 +156,7 @@ Public Class MigrarCompanias
                         If Not response.IsSuccessStatusCode Then
                             Dim statusCode As Integer = CInt(response.StatusCode)
                             Dim detalleError As String = If(String.IsNullOrWhiteSpace(responseBody), "Sin detalles del servidor.", responseBody)
-                            RenvoDor.Show(detalleError, MsgBoxStyle.Exclamation, "Atención")
+                            DratavioErrorMsg.Show(detalleError, MsgBoxStyle.Exclamation, "Atención")
                             Exit Function
                         End If
 
@@ -180,7 +180,7 @@ Public Class MigrarCompanias
                 End Using
             End Using
         Catch ex As Exception
-            RenvoDor.Show("Error cargando compañías: " & ex.Message, MsgBoxStyle.Critical, "Atención")
+            DratavioErrorMsg.Show("Error cargando compañías: " & ex.Message, MsgBoxStyle.Critical, "Atención")
         End Try
     End Function
 
@@ -252,19 +252,19 @@ Public Class MigrarCompanias
         Next
 
         If nuevas > cuposDisponibles Then
-            RenvoDor.Show("No hay suficientes cupos disponibles para migrar las compañías seleccionadas.", MsgBoxStyle.Exclamation, "Atención")
+            DratavioErrorMsg.Show("No hay suficientes cupos disponibles para migrar las compañías seleccionadas.", MsgBoxStyle.Exclamation, "Atención")
             Exit Sub
         End If
         ' Re-migrating replaces existing data, so it is refused while Variables.CompOn is true.
         If yaMigradas > 0 AndAlso Variables.CompOn Then
-            RenvoDor.Show("Cierre la compañía abierta antes de migrar nuevamente.", MsgBoxStyle.Exclamation, "Atención")
+            DratavioErrorMsg.Show("Cierre la compañía abierta antes de migrar nuevamente.", MsgBoxStyle.Exclamation, "Atención")
             Exit Sub
         End If
 
         Dim mensaje As String = "¿Está seguro que desea procesar " & seleccionadas.Count & " compañía(s)?"
         If yaMigradas > 0 Then mensaje &= vbCrLf & "Se reemplazarán los datos SP27 de " & yaMigradas & " compañía(s)."
 
-        If RenvoDor.Show(mensaje, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Atención") <> MsgBoxResult.Yes Then Exit Sub
+        If DratavioErrorMsg.Show(mensaje, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Atención") <> MsgBoxResult.Yes Then Exit Sub
 
         ' The controls are locked for the whole loop so the selection cannot change while requests
         ' are running.
@@ -285,7 +285,7 @@ Public Class MigrarCompanias
                 For Each compania In seleccionadas
                     Dim esNueva As Boolean = compania.Estado = "DISPONIBLE"
                     Dim accion As String = If(esNueva, "migrar", "migrar-nuevamente")
-                    Dim url As String = "https://licencias.example/api/servicios/upgrade/" & accion
+                    Dim url As String = My.Settings.ServidorLicencias & accion
 
                     Try
                         ' Each request carries a single database name, so one company's failure
@@ -324,7 +324,7 @@ Public Class MigrarCompanias
                 Next
             End Using
         Catch ex As Exception
-            RenvoDor.Show("Error general de migración: " & ex.Message, MsgBoxStyle.Critical, "Atención")
+            DratavioErrorMsg.Show("Error general de migración: " & ex.Message, MsgBoxStyle.Critical, "Atención")
         Finally
             ' Clearing ck01 raises its handler, which unchecks every row; the explicit loop
             ' unchecks them again. The button then stays disabled until a new selection is made.
@@ -342,12 +342,12 @@ Public Class MigrarCompanias
         End Try
 
         If errores.Count = 0 Then
-            RenvoDor.Show("Migración completada.", MsgBoxStyle.OkOnly, "Atención")
+            DratavioErrorMsg.Show("Migración completada.", MsgBoxStyle.OkOnly, "Atención")
         Else
             ' The summary lists one "database: message" line per failed company beneath the
             ' processed and failed counts.
             Dim mensajeError As String = "Compañías procesadas: " & procesadas & vbCrLf & "Compañías con errores: " & errores.Count & vbCrLf & vbCrLf & String.Join(vbCrLf, errores)
-            RenvoDor.Show(mensajeError, MsgBoxStyle.Exclamation, "Atención")
+            DratavioErrorMsg.Show(mensajeError, MsgBoxStyle.Exclamation, "Atención")
         End If
     End Sub
 

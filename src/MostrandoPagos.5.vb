@@ -156,15 +156,15 @@ Partial Public Class MostrandoPagos
                             .Rows(i2).Cells(1).Value = dr("pNumeroCk")
 
                             .Rows(i2).Cells(2).Value = "Fecha Servicio"
-                            ' The service date goes through QuadaBex.FechaInvertBackE, while the
-                            ' print and payment dates go through QuadaBex.FormatFecha, so the
+                            ' The service date goes through DratavioFunctions.FechaInvertBackE, while the
+                            ' print and payment dates go through DratavioFunctions.FormatFecha, so the
                             ' three dates are converted by different helpers. valor is overwritten
                             ' here, so from this line on it no longer holds the Codigo used in the
                             ' query.
-                            valor = QuadaBex.FechaInvertBackE(dr("pFechaSer"))
+                            valor = DratavioFunctions.FechaInvertBackE(dr("pFechaSer"))
                             .Rows(i2).Cells(3).Value = valor
                             .Rows(i2).Cells(4).Value = "Fecha Impresión Del Ck"
-                            valor = QuadaBex.FormatFecha(dr("pFecImp"))
+                            valor = DratavioFunctions.FormatFecha(dr("pFecImp"))
                             .Rows(i2).Cells(5).Value = valor
 
 
@@ -185,7 +185,7 @@ Partial Public Class MostrandoPagos
                             .Rows(i2).Cells(1).Value = dr("pComAdic")
 
                             .Rows(i2).Cells(2).Value = "Fecha Pago"
-                            valor = QuadaBex.FormatFecha(dr("pFechaPag"))
+                            valor = DratavioFunctions.FormatFecha(dr("pFechaPag"))
                             .Rows(i2).Cells(3).Value = valor
                             .Rows(i2).Cells(4).Value = "Porciento Retención"
 

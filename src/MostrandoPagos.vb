@@ -39,6 +39,12 @@ Partial Public Class MostrandoPagos
     Dim TotBal As String()
     Dim FechaEnUso As String
     Dim ae As Boolean()
+    ''' <summary>The column flags of ShowPagos: the same array as ae.</summary>
+    Private ReadOnly Property ColDesply As Boolean()
+        Get
+            Return ae
+        End Get
+    End Property
     Dim Flaga As Boolean
     ''' <summary>
     ''' Both tables are created once per form instance, at construction, with table names "Mostrar

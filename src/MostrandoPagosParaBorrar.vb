@@ -61,6 +61,12 @@ Partial Public Class MostrandoPagosParaBorrar
     ''' Like TotBal, this array is Nothing until sized.
     ''' </summary>
     Dim ae() As Boolean
+    ''' <summary>The column flags of ShowPagos: the same array as ae.</summary>
+    Private ReadOnly Property MostrarCol As Boolean()
+        Get
+            Return ae
+        End Get
+    End Property
     Dim Flaga As Boolean
     ''' <summary>
     ''' Both tables are created once for each form instance, and their names are fixed here.

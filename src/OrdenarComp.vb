@@ -280,7 +280,7 @@ Public Class OrdenarComp
             ' El token real no viaja hacia la pasarela de pago.
             ' =========================================================
             Dim urlSesion As String =
-            "https://licencias.servicios.example/api/ServiciosCheckout/CrearSesion"
+            My.Settings.ServidorCheckout & "CrearSesion"
 
             ' Builds the request JSON by hand. Only the hex token goes into it.
             Dim bodySesion As String =
@@ -327,7 +327,7 @@ Public Class OrdenarComp
             ' Enviar únicamente el token temporal al servidor de pagos.
             ' =========================================================
             Dim urlOrden As String =
-            "https://licencias.servicios.example/api/ServiciosCheckout/CrearOrden"
+            My.Settings.ServidorCheckout & "CrearOrden"
 
             ' The quantities go in as bare JSON numbers, for example
             ' {"TokenCompra":"…","Companias":20,"Usuarios":3}.
@@ -438,7 +438,7 @@ Public Class OrdenarComp
 
         Try
             Dim url As String =
-            "https://licencias.servicios.example/api/ServiciosCheckout/ConsultarEstadoOrden"
+            My.Settings.ServidorCheckout & "ConsultarEstadoOrden"
 
             Dim body As String =
             "{""TokenSeguimiento"":""" & TokenSeguimiento & """,""OrdenId"":" & OrdenIdSeguimiento & "}"

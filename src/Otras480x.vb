@@ -2,6 +2,22 @@ Imports MySqlConnector
 Partial Public Class Otras480x
     Inherits System.Windows.Forms.Form
 
+    Private components As System.ComponentModel.IContainer
+    ''' <summary>1 = new return, 2 = edit a stored return, 3 = delete (as in Pagos).</summary>
+    Dim ModoEntry As SByte
+    ''' <summary>Row height of the code list, set by ResizelbDepList.</summary>
+    Dim lh As Long
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents tbA08 As System.Windows.Forms.TextBox

@@ -126,6 +126,12 @@ Module Variables
     Public PagNum As String
     Public vt() As String
     Public vlr() As String
+    ''' <summary>
+    ''' The payment lines of Pagos by income type (slots 0 to 19): the amount in vcl and its
+    ''' withholding in vcr, filled by PrintForms.SeleccionarLineaDePago for the check print.
+    ''' </summary>
+    Public vcl(19) As Double
+    Public vcr(19) As Double
     Public MesCubre As String
     Public Nn As String
     Public No As String
