@@ -59,6 +59,7 @@ Namespace Gnostice.PDFOne
         ''' <summary>Starts a document with every page of the template file, or one blank Letter page.</summary>
         Public Sub New(ByVal plantilla As String)
             FuentesDelSistema.Registrar()
+            doc.Options.CompressContentStreams = False
             If Not String.IsNullOrEmpty(plantilla) AndAlso File.Exists(plantilla) Then
                 carpetaPlantilla = Path.GetDirectoryName(Path.GetFullPath(plantilla))
                 Dim origen As PdfDocument = Importado(plantilla)
