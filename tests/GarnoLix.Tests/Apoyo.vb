@@ -2,6 +2,9 @@
 Imports System.Reflection
 Imports MySqlConnector
 
+' El programa guarda su estado en módulos compartidos (Variables, Database): las pruebas corren una a una.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Module Apoyo
     Public Const Tenant As String = "Sydania"
     Public ReadOnly Cx As String = "Server=127.0.0.1;Port=3308;User ID=YOUR_DB_USER;Password=YOUR_DB_PASSWORD;Character Set=utf8mb4;AllowUserVariables=true"
