@@ -2440,6 +2440,7 @@ Public Class ErrMsgDialog
         answer = 0
         ' Disposing ends the dialog, so answer must be written before this line. DialogResult is
         ' never set, so the caller learns the choice only from answer.
+        Me.Close()
         Me.Dispose()
     End Sub
 
@@ -2448,18 +2449,21 @@ Public Class ErrMsgDialog
         ' buttons is pressed.
         If ck1.Checked = True Then Flgv(2) = "1"
         answer = 1
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub bt2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt2.Click
         ' No ck1 check here: bt2 and ck1 are never visible in the same message.
         answer = 2
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub bt3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt3.Click
         ' Returns 3; like bt2 it ignores ck1 and disposes the form straight after setting answer.
         answer = 3
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -204,7 +204,7 @@ Module Variables
     Public PDFCreatorScaleToPrinter As Boolean
     Public SiWpd As Boolean
     Public UseSecurityDb As Boolean
-    Public s1 As Boolean
+    Public s1 As String
     Public s2 As Boolean
     Public s3 As Boolean
     Public s4 As Boolean

@@ -449,6 +449,17 @@ Namespace Infragistics.Win.UltraWinGrid
                 If Grid IsNot Nothing Then Grid.View.ColumnHeadersVisible = value
             End Set
         End Property
+        ''' <summary>What binding a differently shaped source (or none) does: the band's layout is thrown away.</summary>
+        Friend Sub ResetLayout()
+            Columns.List.Clear()
+            Summaries.List.Clear()
+            Header.Caption = Nothing
+            Header.Appearance = New Appearance()
+            Override = New UltraGridOverride()
+            _headerVisible = False
+            SummaryFooterCaption = Nothing
+            If Grid IsNot Nothing Then Grid.View.ColumnHeadersVisible = True
+        End Sub
         ''' <summary>Adds a row to the bound table and makes it the active row.</summary>
         Public Function AddNew() As UltraGridRow
             If Grid Is Nothing Then Return Nothing
@@ -554,7 +565,6 @@ Namespace Infragistics.Win.UltraWinGrid
     Public Class UltraGridLayoutsCollection
         Friend Grid As UltraGrid
         Public Sub Clear()
-            Grid?.ResetLayouts()
         End Sub
         Public ReadOnly Property Count As Integer
             Get

@@ -115,10 +115,8 @@ Namespace Infragistics.Win.UltraWinGrid
             Bind()
         End Sub
 
+        ''' <summary>Empties the saved Layouts collection (the display layout stays as it is).</summary>
         Public Sub ResetLayouts()
-            Band0.Columns.List.Clear()
-            Band0.Summaries.List.Clear()
-            ApplyColumns()
         End Sub
 
         Public Property ActiveRow As UltraGridRow
@@ -207,8 +205,17 @@ Namespace Infragistics.Win.UltraWinGrid
             End If
             ' Band 0's columns follow the bound table; settings of a column kept by key survive a rebind.
             Dim band As UltraGridBand = Band0
+            If band.Columns.Count > 0 Then
+                Dim same As Boolean = dv IsNot Nothing AndAlso dv.Table.Columns.Count = band.Columns.Count
+                If same Then
+                    For Each dc As DataColumn In dv.Table.Columns
+                        If Not band.Columns.Exists(dc.ColumnName) Then same = False
+                    Next
+                End If
+                If Not same Then band.ResetLayout()
+            End If
             If dv IsNot Nothing Then
-                If String.IsNullOrEmpty(band.Key) Then band.Key = dv.Table.TableName
+                If String.IsNullOrEmpty(band.Key) OrElse band.Columns.Count = 0 Then band.Key = dv.Table.TableName
                 Dim keep As New List(Of UltraGridColumn)
                 For Each dc As DataColumn In dv.Table.Columns
                     Dim i As Integer = band.Columns.IndexOf(dc.ColumnName)
@@ -237,6 +244,11 @@ Namespace Infragistics.Win.UltraWinGrid
         End Sub
 
         Private Sub View_ListChanged(sender As Object, e As ListChangedEventArgs)
+            If e.ListChangedType = ListChangedType.Reset OrElse e.ListChangedType = ListChangedType.ItemDeleted Then
+                For Each dr As DataRow In _rowCache.Keys.ToList()
+                    If dr.RowState = DataRowState.Detached OrElse dr.RowState = DataRowState.Deleted Then _rowCache.Remove(dr)
+                Next
+            End If
             RefreshFooter()
         End Sub
 

@@ -28,7 +28,7 @@ Public Module Apoyo
         For Each t In Valores("SELECT TABLE_NAME FROM information_schema.TABLES WHERE TABLE_SCHEMA='dratavio_default_tables_sppr'")
             Ejecutar($"CREATE TABLE `{db}`.`{t}` LIKE dratavio_default_tables_sppr.`{t}`")
         Next
-        Ejecutar($"INSERT INTO `{db}`.sysdat (sNomCom, sDirP1, sMunP, sPaisP, sZipP, sNumPat, sTipoEnt) VALUES (@n,'CALLE 1','SAN JUAN','PR','00901','660123456','1')", "@n", "PRUEBA " & db.ToUpper())
+        Ejecutar($"INSERT INTO `{db}`.sysdat (sNomPat, sDir1p, sCiudp, sPaisp, sZipp, sNPat, sTipoEnt, sEmail) VALUES (@n,'CALLE 1','SAN JUAN','PR','00901','660123456',1,'cia@example.com')", "@n", "PRUEBA " & db.ToUpper())
         Ejecutar("INSERT INTO sp_admin.sp_companies (tenant_key, db_name, display_name, active) VALUES (@t,@d,@n,1)", "@t", Tenant, "@d", db, "@n", "PRUEBA " & db.ToUpper())
         Variables.CompanyInUse = db
         Return db
