@@ -5,6 +5,7 @@ set -euo pipefail
 cd "$(dirname "$0")"
 
 bash db/setup.sh
+bash stubs/Impresora/instalar.sh || echo "(sin impresora PDF: hace falta root y cups-pdf)"
 
 if [ -z "${DISPLAY:-}" ]; then
     kill -0 "$(cat /tmp/.X99-lock 2>/dev/null)" 2>/dev/null || { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & }
