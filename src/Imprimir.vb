@@ -205,10 +205,12 @@ Public Class Imprimir
         Terminar()
     End Sub
 
-    ' Writes the finished document to AppDir\Impresos\<report routine>_<time>.pdf and closes it.
+    ' Writes the finished document to AppDir\Impresos\<report routine>_<time>.pdf (the layout test
+    ' pages as <FormToPrint>_<time>.pdf) and closes it.
     <Runtime.CompilerServices.MethodImpl(Runtime.CompilerServices.MethodImplOptions.NoInlining)>
     Private Sub Terminar()
         Dim rutina As String = New StackFrame(2).GetMethod().Name
+        If rutina = NameOf(PruebaDeDiseno) Then rutina = FormToPrint
         Dim carpeta As String = Path.Combine(AppDir, "Impresos")
         Directory.CreateDirectory(carpeta)
         Dim archivo As String = Path.Combine(carpeta, rutina & "_" & Now.ToString("yyyyMMdd_HHmmss_fff") & ".pdf")

@@ -137,7 +137,7 @@ Partial Module PrintForms
             Case "Tipo p/Hora 3--: 003.00000a" : c = "Tipo p/Hora 3--:" & DBText(Pagos, "pTipoHra6")
             ' The stored cheque number is kept in b as well as in c. The print step below tests b
             ' to choose between printing the stored number and assigning a new one.
-            Case "Num Ck" : b = DBText(Pagos, "Número Ck") : c = b
+            Case "Num Ck" : b = DBText(Pagos, "pNumeroCk") : c = b
             ' The hour counts and the per-hour totals are copied as text without reformatting, so
             ' they print exactly as stored. A stored "0" is still suppressed on the numeric
             ' labels.
