@@ -11,7 +11,11 @@ if [ -z "${DISPLAY:-}" ]; then
     kill -0 "$(cat /tmp/.X99-lock 2>/dev/null)" 2>/dev/null || { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & }
     for _ in $(seq 1 20); do [ -e /tmp/.X11-unix/X99 ] && break; sleep 0.5; done
     export DISPLAY=:99
+    # A window manager (Debian's openbox) so that forms opened maximised are maximised.
+    command -v openbox >/dev/null && { pgrep -x openbox >/dev/null || { openbox >/dev/null 2>&1 & }; }
 fi
+# Windows fonts the forms name -> metric-compatible Liberation fonts (stubs/Fuentes).
+export FONTCONFIG_FILE="$PWD/stubs/Fuentes/fonts.conf"
 
 # Outside-server stand-ins (update server on 127.0.0.1:8027, ...) are started here.
 bash stubs/Servers/iniciar.sh

@@ -62,11 +62,11 @@ Partial Public Class Contratados
     ''' pixels. When TotEmpActive is zero, no list is filled and ub01_Click runs instead.
     ''' </summary>
     Private Sub FillActiveList()
+        ListBox1.Items.Clear()
         If Variables.TotEmpActive = 0 Then
             Variables.TotEmpActive = 0
             ub01_Click(Nothing, EventArgs.Empty)
         Else
-            ListBox1.Items.Clear()
             ' Variables.i is a shared counter, so anything else using it during this loop would
             ' change it.
             For Variables.i = 0 To Variables.TotEmpActive - 1

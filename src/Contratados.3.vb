@@ -295,8 +295,8 @@ aa:     If ni <> tbInicial.Text Then GoTo ab
         valor2 = UC(7)
         ' An empty project or category is stored as the marker "&SNP" or "&SNC" rather than an
         ' empty string.
-        If tbProy.Text = "" Then np = "&SNP" Else np = tbProy.Text
-        If tbCat.Text = "" Then nc = "&SNC" Else nc = tbCat.Text
+        If tbProy.Text = "" Then nProy = "&SNP" Else nProy = tbProy.Text
+        If tbCat.Text = "" Then nCat = "&SNC" Else nCat = tbCat.Text
         c = mNR1.Text
         Pd1 = aRight(c, 1)
         ' The later check wins, so with ckP1 and ckP2 both ticked the value is 2. With neither

@@ -74,8 +74,8 @@ Partial Public Class Contratados
                 ' never bound as Nothing.
                 command.Parameters.AddWithValue("@cSegSoc", Variables.valor1 & "")
                 command.Parameters.AddWithValue("@cDepartamento", tbDep.Text)
-                command.Parameters.AddWithValue("@cProyecto", np & "")
-                command.Parameters.AddWithValue("@cCategoria", nc & "")
+                command.Parameters.AddWithValue("@cProyecto", nProy & "")
+                command.Parameters.AddWithValue("@cCategoria", nCat & "")
                 command.Parameters.AddWithValue("@cFechaIng", mFecIng.Text)
                 ' Val reads only the leading number, and CStr turns it back to text. So "12abc" is
                 ' stored as "12", and an empty box is stored as "0".
@@ -210,8 +210,8 @@ Partial Public Class Contratados
                 command.Parameters.AddWithValue("@cZip", mZipP.Text)
                 command.Parameters.AddWithValue("@cSegSoc", Variables.valor1 & "")
                 command.Parameters.AddWithValue("@cDepartamento", tbDep.Text)
-                command.Parameters.AddWithValue("@cProyecto", np & "")
-                command.Parameters.AddWithValue("@cCategoria", nc & "")
+                command.Parameters.AddWithValue("@cProyecto", nProy & "")
+                command.Parameters.AddWithValue("@cCategoria", nCat & "")
                 command.Parameters.AddWithValue("@cFechaIng", mFecIng.Text)
                 command.Parameters.AddWithValue("@cTipo1", CStr(Val(tbTip1.Text)))
                 command.Parameters.AddWithValue("@cTipo2", CStr(Val(tbTip2.Text)))

@@ -356,9 +356,8 @@ Partial Public Class Contratados
     End Sub
 
     Sub VerifyBankRoute() 'Verificar que existe el Numero de Ruta
-        ' The path is built from the first three characters of AppDir, which is the drive root
-        ' when AppDir is a full local path such as C:\...
-        FileTemp = AppDir.Substring(0, 3) + "Zenvorio\DicRouting.Pub"
+        ' The path is built from the drive root of AppDir (C:\ for C:\..., / here).
+        FileTemp = Path.GetPathRoot(AppDir) + "Zenvorio\DicRouting.Pub"
         Using MySr As New StreamReader(FileTemp)
             Dim line As String
             line = MySr.ReadLine

@@ -49,6 +49,8 @@ Partial Public Class Contratados
     Private ni As String
     Private np As String
     Private nm As String
+    Private nProy As String
+    Private nCat As String
 
     Private ePDCKOAhorro As String
     Private ePDOKPreNote As String

@@ -32,7 +32,6 @@ Partial Public Class Contribuciones
                 .Header.Appearance.BackColor = System.Drawing.Color.CornflowerBlue
                 .Header.Appearance.ForeColor = Color.White
                 .Override.AllowUpdate = DefaultableBoolean.False
-                .Columns(0).Width = 170
             End With
 
             .Override.RowSelectors = DefaultableBoolean.False
@@ -432,6 +431,7 @@ Partial Public Class Contribuciones
         ' Binding happens only after every row is added, so the grid is populated in one step.
         ug1.DataSource = dataTable
         ug1.DataBind()
+        ug1.DisplayLayout.Bands(0).Columns(0).Width = 170
         ug1.Focus()
 
         If rbD1.Checked = False And ListBox2.SelectedItem <> "TODOS" Then

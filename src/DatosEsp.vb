@@ -4,7 +4,9 @@
 ''' </summary>
 Public Class DatosEsp
 
-    Private Sub DatosEsp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    ' Se lee cada vez que se muestra (la instancia por defecto puede volver a mostrarse)
+    Private Sub DatosEsp_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
+        If Not Me.Visible Then Exit Sub
         FilesDef.DatosPrepXmlLoad()
         Dim d As FilesDef.DatosPreparador = FilesDef.DatosPrep
         tbEspNom.Text = d.EspNom

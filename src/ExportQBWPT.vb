@@ -1164,7 +1164,7 @@ pasoV:
     ''' <summary>
     ''' Looks for an account named exactly valor among the results of the last account search, and
     ''' leaves it loaded in Account1 when found. A missing "Retención 7%", "Retención 10%" or
-    ''' "Deduccion Fija n" is added as an other-current-liability account; any other name is added
+    ''' "Ded Fija n" (the names SalvarLosCheques uses) is added as an other-current-liability account; any other name is added
     ''' as an expense account and the search is run again. answer 6 reports a failure to add.
     ''' </summary>
     Private Sub SearchCuenta()
@@ -1175,6 +1175,8 @@ pasoV:
         Account1.Reset()
         b = ""
 
+        ' The account list is read again, so a liability account added for an earlier payee is found.
+        Objsearch1.Search()
         For cont = 0 To Objsearch1.Results.Count - 1
             Account1.QBResponseAggregate = Objsearch1.Results(cont).Aggregate  'Load the Account's object aggregate.
             ' Exact, case-sensitive match.
@@ -1194,22 +1196,22 @@ pasoV:
                 Account1.AccountType = AccountTypeTypes.atOtherCurrentLiability
                 Account1.Add()
                 Exit Sub
-            ElseIf valor = "Deduccion Fija 1" Then
+            ElseIf valor = "Ded Fija 1" Then
                 Account1.AccountName = valor
                 Account1.AccountType = AccountTypeTypes.atOtherCurrentLiability
                 Account1.Add()
                 Exit Sub
-            ElseIf valor = "Deduccion Fija 2" Then
+            ElseIf valor = "Ded Fija 2" Then
                 Account1.AccountName = valor
                 Account1.AccountType = AccountTypeTypes.atOtherCurrentLiability
                 Account1.Add()
                 Exit Sub
-            ElseIf valor = "Deduccion Fija 3" Then
+            ElseIf valor = "Ded Fija 3" Then
                 Account1.AccountName = valor
                 Account1.AccountType = AccountTypeTypes.atOtherCurrentLiability
                 Account1.Add()
                 Exit Sub
-            ElseIf valor = "Deduccion Fija 4" Then
+            ElseIf valor = "Ded Fija 4" Then
                 Account1.AccountName = valor
                 Account1.AccountType = AccountTypeTypes.atOtherCurrentLiability
                 Account1.Add()

@@ -17,12 +17,14 @@ Public Class MensajesEsp
 
     Private Sub bt0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt0.Click
         Answer = 0
+        Me.Close()
         MyBase.Dispose()
     End Sub
 
 
     Private Sub LinkLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkLabel1.Click
         System.Diagnostics.Process.Start(Valor4)
+        Me.Close()
         MyBase.Dispose()
     End Sub
 

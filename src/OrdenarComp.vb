@@ -70,8 +70,8 @@ Public Class OrdenarComp
     ''' </summary>
     Private Sub Opciones_CheckedChanged(sender As Object, e As EventArgs) _
     Handles rb01.CheckedChanged, rb02.CheckedChanged, rb03.CheckedChanged, rb04.CheckedChanged,
-            rbU01.CheckedChanged, rbU02.CheckedChanged, rbU03.CheckedChanged, rbU04.CheckedChanged,
-            ComboBox1.SelectedIndexChanged
+            rbU01.CheckedChanged, rbU02.CheckedChanged, rbU03.CheckedChanged, rbU04.CheckedChanged, rbU05.CheckedChanged,
+            ComboBox1.SelectedIndexChanged, rbB02.CheckedChanged, rbB03.CheckedChanged
 
         If sender Is ComboBox1 Then
             ' Si seleccionó un valor del combobox, apagar las opciones.
@@ -163,7 +163,7 @@ Public Class OrdenarComp
         If rbU02.Checked Then Return 2
         If rbU03.Checked Then Return 3
         If rbU04.Checked Then Return 4
-        If ComboBox1.SelectedIndex >= 0 Then Return Convert.ToInt32(ComboBox1.SelectedItem)
+        If rbU05.Checked AndAlso ComboBox1.SelectedIndex >= 0 Then Return Convert.ToInt32(ComboBox1.SelectedItem)
         Return 0
     End Function
 

@@ -1,4 +1,5 @@
 Imports MySqlConnector
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class Otras480x
     Inherits System.Windows.Forms.Form
 
@@ -185,6 +186,7 @@ Partial Public Class Otras480x
                 ComboBox1.Items.Add(n)
             Next
             ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1
+            Variables.AnoInUse = ComboBox1.SelectedItem
 
         End Try
 

@@ -144,15 +144,17 @@ Partial Public Class Pagos
     End Sub
 
     ''' <summary>
-    ''' Fills TotSujRet, the payments subject to withholding: a line's amount (tbTSp for the services
-    ''' line, tb02 to tb09 for the others) counts when its withholding box tbR01 to tbR09 holds an amount.
+    ''' Fills TotSujRet, the payments subject to withholding that CalMax sums for the year: the
+    ''' services line tbTSp and each of tb02 to tb09 whose type carries withholding
+    ''' (VerifySiLlevaRetencion), as CalculatePercent adds them to Max, also while under the threshold.
     ''' </summary>
     Private Sub GetTotSujetoRet()
         Dim montos() As TextBox = {tbTSp, tb02, tb03, tb04, tb05, tb06, tb07, tb08, tb09}
-        Dim retenciones() As TextBox = {tbR01, tbR02, tbR03, tbR04, tbR05, tbR06, tbR07, tbR08, tbR09}
-        TotSujRet = 0
-        For k As Integer = 0 To 8
-            If Val(Replace(retenciones(k).Text, ",", "")) > 0 Then TotSujRet += CDec(Val(Replace(montos(k).Text, ",", "")))
+        TotSujRet = CDec(Val(Replace(tbTSp.Text, ",", "")))
+        For k As Integer = 1 To 8
+            ib = k + 1
+            VerifySiLlevaRetencion()
+            If valz <> -1 Then TotSujRet += CDec(Val(Replace(montos(k).Text, ",", "")))
         Next
     End Sub
 

@@ -210,18 +210,17 @@ Partial Public Class Pagos
 
         End If
 
-        ' Runs for every mode, not just 4 and 5. Mid takes characters 7 to 10 (1-based) of
-        ' Variables.valor, and Val reads their leading digits. Text that is too short or not
-        ' numeric gives 0 and lands in the first branch. A value whose characters 7 to 10 are
-        ' "2019" selects "10.00" and "1500".
-        If Val(Mid(Variables.valor, 7, 4)) <= 2018 Then
+        ' Runs for every mode, not just 4 and 5. The year is the last four characters of
+        ' Variables.valor, both as picked (MM/dd/yyyy) and as corrected in mode 5 (MMddyyyy).
+        ' 2018 and earlier select "7.00" and "1500", later years "10.00" and "500", as in ub18.
+        If Val(Microsoft.VisualBasic.Right(Variables.valor, 4)) <= 2018 Then
             ' Both values are stored as text in the shared FilesDef.UC array rather than in this
             ' form, so they are visible wherever that array is read.
             FilesDef.UC(7) = "7.00"
-            FilesDef.UC(8) = "500"
+            FilesDef.UC(8) = "1500"
         Else
             FilesDef.UC(7) = "10.00"
-            FilesDef.UC(8) = "1500"
+            FilesDef.UC(8) = "500"
         End If
 
         ' Hides panel up3 after any accepted pick, whatever the mode.

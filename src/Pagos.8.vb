@@ -217,7 +217,7 @@ Partial Public Class Pagos
 
             ' tbTotPA, filled from pPagNSujRet, is the amount later added to the net payment in
             ' the totals chain.
-            tbSujRet.Text = FormatNumber(Val(drLocal("pPagSujRet")), 2)
+            tbSujRet.Text = FormatNumber(Val(drLocal("pPagSujRet")), 2, , , TriState.False) ' sin comas: CalMax lo lee con Val
             tbTotPA.Text = FormatNumber(Val(drLocal("pPagNSujRet")), 2)
 
             tbPA1.Text = FormatNumber(Val(drLocal("pPagAdic1")), 2)

@@ -157,7 +157,7 @@ Partial Module PrintForms
                     Case "Proyecto"
                         dataToPrint = "Proyecto: " & tPago.Item("pProyecto")
                     Case "Categoría"
-                        dataToPrint = "Categoría: " & tPago.Item("pCategoría")
+                        dataToPrint = "Categoría: " & tPago.Item("pCategoria")
                     ' Adds the 22 withholding amount columns, the same set used for pSum1 under
                     ' Pago Neto, and prints their sum after the percentage in pPorcRet.
                     Case "Porciento Retener"

@@ -228,10 +228,11 @@ Partial Module PrintForms
             If Pas = False Then GoTo LlegoA
 
             ' Only modes other than 1 record the last cheque number. The stored value only ever
-            ' rises, compared numerically with Val.
+            ' rises, compared numerically with Val. valor7 already holds
+            ' the next number, so the last one printed is valor7 - 1.
             If .CkModo <> 1 Then
                 If Val(Variables.valor7) > Val(Compdata.CkUltImp) Then
-                    Compdata.CkUltImp = Val(Variables.valor7)
+                    Compdata.CkUltImp = Val(Variables.valor7) - 1
                     CompdataXmlSaveNormal()
                 End If
             End If

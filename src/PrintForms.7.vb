@@ -98,7 +98,7 @@ Partial Module PrintForms
             Case "DireccionToda" : c = f
             Case "Departamento--------" : c = DBText(Pagos, "PDepartamento")
             Case "Proyecto------------" : c = DBText(Pagos, "pProyecto")
-            Case "Categoría-----------" : c = DBText(Pagos, "pCategoría")
+            Case "Categoría-----------" : c = DBText(Pagos, "pCategoria")
             ' The total amount is spelled out in words by CantToPalabra. An "#Error#" result is
             ' blanked, so the empty check skips the field and no error text reaches the cheque.
             Case "Cantidad Alfabética" : b = DBText(Pagos, "pPagTotal") : c = CantToPalabra(b) : If c = "#Error#" Then c = ""
@@ -315,8 +315,8 @@ Partial Module PrintForms
             Case "Totales Fecha (YTD)" : v = DBText(Pagos, "codigo") : GetAndPrintTotales()
         End Select
         ' Nothing is printed for an unmatched label, an empty value or a blanked word conversion,
-        ' and Pas is left unchanged.
-        If SafeText(c) = "" Then Exit Sub
+        ' and Pas is left unchanged; a check number field with no stored number goes on to get one.
+        If SafeText(c) = "" AndAlso f <> "Num Ck" Then Exit Sub
         ' Suppresses zero amounts only on labels that start with a digit. For example,
         ' "100,000.sp" with 0 gives "0.00", whose Val is 0, so it is skipped. "1,234.00" passes
         ' because Val stops at the comma and reads 1, and "0.50" passes with a Val of 0.5.
@@ -348,7 +348,7 @@ Partial Module PrintForms
                         ' payment's pID before saveNumCkAlContratado runs, so the number is stored
                         ' against the right record. valor7 is then incremented, so for example
                         ' 1045 is printed and the next cheque gets 1046.
-                        b = SafeText(valor7) : .PrintText() : valx = DBNum(Pagos, "pID") : saveNumCkAlContratado() : valor7 = Val(SafeText(valor7)) + 1
+                        b = SafeText(valor7) : .PrintText() : valx = DBNum(Pagos, "pID") : saveNumCkAlContratado() : Pagos("pNumeroCk") = b : valor7 = Val(SafeText(valor7)) + 1
                     End If
                 End If
                 ' Every non-address field ends here: c is moved into b, which is the text handed

@@ -43,7 +43,7 @@ Public Class QueHayDeNuevo
         Else
             tbTexto.Text = "No hay notas para esta revisión."
         End If
-        tbTexto.SelectionLength = 0
+        Me.ActiveControl = btnCerrar
     End Sub
 
     Private Sub btnCerrar_Click(sender As Object, e As EventArgs) Handles btnCerrar.Click

@@ -31,8 +31,9 @@ Public Class frmRestoreABS
         Me.ShowDialog()
     End Sub
 
-    Private Sub frmRestoreABS_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        CargarLista()
+    ' La instancia por defecto se vuelve a mostrar en cada Abrir: la lista se recarga cada vez
+    Private Sub frmRestoreABS_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
+        If Me.Visible Then CargarLista()
     End Sub
 
     Private ReadOnly Property EsBackup As Boolean

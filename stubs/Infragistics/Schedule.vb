@@ -110,6 +110,7 @@ Namespace Infragistics.Win.UltraWinSchedule
         Public Event AfterSelectedDateRangeChange As EventHandler
         Public Event AfterActiveDayChange As EventHandler
         Friend Event InfoChanged As EventHandler
+        Friend Event ActiveDaySet As EventHandler
 
         Public Sub New()
             SelectedDateRanges = New SelectedDateRanges With {.Info = Me}
@@ -131,6 +132,7 @@ Namespace Infragistics.Win.UltraWinSchedule
             Set(value As Day)
                 _active = If(value, New Day(Date.Today))
                 RaiseEvent AfterActiveDayChange(Me, EventArgs.Empty)
+                RaiseEvent ActiveDaySet(Me, EventArgs.Empty)
                 Changed()
             End Set
         End Property
@@ -195,9 +197,9 @@ Namespace Infragistics.Win.UltraWinSchedule
                 Return _info
             End Get
             Set(value As UltraCalendarInfo)
-                If _info IsNot Nothing Then RemoveHandler _info.InfoChanged, AddressOf InfoChanged
+                If _info IsNot Nothing Then RemoveHandler _info.InfoChanged, AddressOf InfoChanged : RemoveHandler _info.ActiveDaySet, AddressOf ActiveDaySet
                 _info = value
-                If _info IsNot Nothing Then AddHandler _info.InfoChanged, AddressOf InfoChanged
+                If _info IsNot Nothing Then AddHandler _info.InfoChanged, AddressOf InfoChanged : AddHandler _info.ActiveDaySet, AddressOf ActiveDaySet
                 Invalidate()
             End Set
         End Property
@@ -246,6 +248,10 @@ Namespace Infragistics.Win.UltraWinSchedule
 
         Private Sub InfoChanged(sender As Object, e As EventArgs)
             Invalidate()
+        End Sub
+        ''' <summary>A view scrolls to an active day set from code when it shows another month.</summary>
+        Private Sub ActiveDaySet(sender As Object, e As EventArgs)
+            EnsureVisible(_info.ActiveDay)
         End Sub
 
         Private Function CalcLayout(ByRef head As Rectangle, ByRef cw As Single, ByRef ch As Single) As Single

@@ -1,0 +1,196 @@
+' Contribuciones Mensuales (jobs.md §6): totales del período normal y por grupo, retención y
+' deducciones por mes, retención trimestral, Imprimir; sobre pagos/totales hechos como Pagos.SaveTotales.
+Imports System.IO
+
+Public Class ContribucionesTests
+
+    ''' <summary>
+    ''' Compañía con dos contratados y tres pagos de 2025 (enero: C001 y C002; febrero: C001), y sus
+    ''' filas de totales por mes para "&TOTAL", el departamento, el proyecto y la categoría.
+    ''' </summary>
+    Friend Shared Function Datos(prefijo As String) As String
+        Sesion()
+        Dim db = Compania(prefijo)
+        For Each c As String() In New String()() {New String() {"C001", "JUAN", "DEL", "PUEBLO", "VENTAS", "P1", "A"}, New String() {"C002", "MARIA", "LOPEZ", "RIVERA", "ADMIN", "P2", "B"}}
+            Ejecutar($"INSERT INTO `{db}`.contratados (codigo,cActivo,cNombre,cApePat,cApeMat,cDepartamento,cProyecto,cCategoria,cSegSoc,cFechaIng,cSueldo) VALUES (@c,0,@n,@p,@m,@d,@y,@k,'581-11-1111','01/02/2024','1000')",
+                     "@c", c(0), "@n", c(1), "@p", c(2), "@m", c(3), "@d", c(4), "@y", c(5), "@k", c(6))
+        Next
+        Pago(db, "C001", "20250115", "VENTAS", "P1", "A", 1000D, 100D, 50D, 20D, 10D, "101")
+        Pago(db, "C002", "20250120", "ADMIN", "P2", "B", 2000D, 200D, 0D, 30D, 20D, "102")
+        Pago(db, "C001", "20250210", "VENTAS", "P1", "A", 500D, 50D, 0D, 20D, 5D, "103")
+        Return db
+    End Function
+
+    ''' <summary>Un pago y lo que SaveTotales le suma a totales (fila nueva o sumada) por mes y tipo.</summary>
+    Friend Shared Sub Pago(db As String, cod As String, fecha As String, dep As String, proy As String, cat As String,
+                           serv As Decimal, ret As Decimal, adic As Decimal, ded As Decimal, horas As Decimal, ck As String)
+        Dim n = Valores($"SELECT CONCAT(cNombre,'|',cApePat,'|',cApeMat) FROM `{db}`.contratados WHERE codigo=@c", "@c", cod)(0).Split("|"c)
+        Ejecutar($"INSERT INTO `{db}`.pagos (codigo,pNombre,pApePat,pApeMat,pDepartamento,pProyecto,pCategoria,pFechaSer,pFechaPag,pNumeroCk,pServPres,pTServPres,pServPresR,pPagAdic1,pDedFij1,pHrsSencA,pTotSenA,pPagTotal,pPagSujRet) " &
+                 "VALUES (@c,@n,@p,@m,@d,@y,@k,@f,@fp,@ck,@s,@s,@r,@a,@e,@h,@s,@t,@s)",
+                 "@c", cod, "@n", n(0), "@p", n(1), "@m", n(2), "@d", dep, "@y", proy, "@k", cat, "@f", fecha,
+                 "@fp", fecha.Substring(4, 4) & fecha.Substring(0, 4), "@ck", ck, "@s", serv, "@r", ret, "@a", adic, "@e", ded, "@h", horas,
+                 "@t", serv - ret + adic - ded)
+        For Each tipo As String In {"&TOTAL", dep, proy, cat}
+            Dim m = fecha.Substring(0, 6)
+            If Valor($"SELECT 1 FROM `{db}`.totales WHERE tTipo=@t AND tAnoMes=@m", "@t", tipo, "@m", m) Is Nothing Then
+                Ejecutar($"INSERT INTO `{db}`.totales (tAnoMes,tTipo) VALUES (@m,@t)", "@m", m, "@t", tipo)
+            End If
+            Ejecutar($"UPDATE `{db}`.totales SET tServPres=tServPres+@s, tServPresR=tServPresR+@r, tTotPagAd1=tTotPagAd1+@a, tTotDFija1=tTotDFija1+@e, tPagSujRet=tPagSujRet+@s WHERE tTipo=@t AND tAnoMes=@m",
+                     "@s", serv, "@r", ret, "@a", adic, "@e", ded, "@t", tipo, "@m", m)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' La forma por defecto (My.Forms), la misma que MdiMain muestra desde la cinta y el mosaico, tras
+    ''' leer los contratados como al abrir la compañía.
+    ''' </summary>
+    Friend Shared Function Abrir(nombre As String) As Form
+        Dim db = Variables.CompanyInUse
+        FilesDef.ReadCompanyDefaults()
+        Variables.CompanyInUse = db
+        Database.ReadContratado()
+        Variables.AnoInUseDef = ""
+        Dim mp = GetType(Database).Assembly.GetType("GarnoLix.My.MyProject")
+        Dim formas = mp.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim f As Form = formas.GetType().GetProperty(nombre).GetValue(formas)
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>Texto de la columna col de ug en cada fila, "descripción=valor".</summary>
+    Friend Shared Function Filas(ug As Object, col As Object) As List(Of String)
+        Dim l As New List(Of String)
+        For Each r As Object In ug.Rows
+            l.Add(r.Cells(0).Value & "=" & r.Cells(col).Value)
+        Next
+        Return l
+    End Function
+
+    ''' <summary>Pulsa el botón y contesta "Imprimir" en la forma Imprimir; devuelve el nombre y el texto del PDF nuevo.</summary>
+    Friend Shared Function ImprimirPdf(boton As Object, Optional contestar As String = "Imprimir") As String
+        Dim carpeta = IO.Path.Combine(Variables.AppDir, "Impresos")
+        Dim antes = If(IO.Directory.Exists(carpeta), IO.Directory.GetFiles(carpeta, "*.pdf").ToList(), New List(Of String))
+        Using c As New Contestador(contestar)
+            Clic(boton)
+            Assert.True(c.Todo.StartsWith("Imprimir"), c.Todo)
+        End Using
+        Dim nuevo = IO.Directory.GetFiles(carpeta, "*.pdf").Except(antes).Single()
+        Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & nuevo & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+        Dim texto = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return IO.Path.GetFileName(nuevo) & vbLf & texto
+    End Function
+
+    <Fact>
+    Public Sub TotalesMensualesDelPeriodoEImprimir()
+        Datos("contr")
+        Dim f = Abrir("Contribuciones")
+        Try
+            Clic(Campo(f, "rbC1")) : Clic(Campo(f, "rbT2"))
+            Using c As New Contestador()
+                Clic(Campo(f, "ub4"))
+                Assert.Equal("", c.Todo)
+            End Using
+            Dim l = Filas(Campo(f, "ug1"), "TOTAL")
+            Assert.Contains("Total Subcontratados=2.00", l)
+            Assert.Contains("Servicios Prestados=3,500.00", l)
+            Assert.Contains("Total Pago Adicional=50.00", l)
+            Assert.Contains("Total Deducción Fija=70.00", l)
+            Assert.Contains("Total Menos: Ded Fija/Desc=3,480.00", l)
+            Assert.Contains("Servicios Prestados=350.00", Filas(Campo(f, "ug1"), "RETENCION"))
+            Dim pdf = ImprimirPdf(Campo(f, "ub6"))
+            IO.File.WriteAllText("/tmp/inf/totpdf.txt", pdf)
+            Assert.StartsWith("PrintTotalesMensualesUnaLinea_", pdf)
+            Assert.Contains("3,500.00", pdf)
+            Assert.Contains("350.00", pdf)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TotalesPorDepartamentoEImprimir()
+        Datos("contr")
+        Dim f = Abrir("Contribuciones")
+        Try
+            Clic(Campo(f, "rbC1")) : Clic(Campo(f, "rbT2"))
+            Clic(Campo(f, "rbD2"))
+            Dim lista As ListBox = Campo(f, "ListBox2")
+            Assert.Equal({"TODOS", "ADMIN", "VENTAS"}, lista.Items.Cast(Of String)())
+            Using c As New Contestador()
+                Clic(Campo(f, "ub4"))
+                Assert.Equal("", c.Todo)
+            End Using
+            Dim ug = Campo(f, "ug1")
+            Dim cols As New List(Of String)
+            For Each x As Object In ug.DisplayLayout.Bands(0).Columns : cols.Add(CStr(x.Key)) : Next
+            Dim l As New List(Of String)
+            For Each r As Object In ug.Rows
+                Dim cs As New List(Of String)
+                For Each k In cols : cs.Add(CStr(r.Cells(k).Value)) : Next
+                l.Add(String.Join("|", cs))
+            Next
+            IO.File.WriteAllText("/tmp/inf/dep.txt", String.Join("|", cols) & vbLf & String.Join(vbLf, l))
+            Dim pdf = ImprimirPdf(Campo(f, "ub6"))
+            IO.File.WriteAllText("/tmp/inf/deppdf.txt", pdf)
+            Assert.StartsWith("PrintTotalesMensualesPorDep_", pdf)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RetencionMensualEImprimir()
+        Datos("contr")
+        Dim f = Abrir("Contribuciones")
+        Try
+            Using c As New Contestador()
+                Clic(Campo(f, "ub40"))
+                Assert.Equal("", c.Todo)
+            End Using
+            Dim l = Filas(Campo(f, "ug1"), 1)
+            IO.File.WriteAllText("/tmp/inf/ret.txt", String.Join(vbLf, l))
+            Dim pdf = ImprimirPdf(Campo(f, "ub6"))
+            IO.File.WriteAllText("/tmp/inf/retpdf.txt", pdf)
+            Assert.StartsWith("PrintRetencionMensual_", pdf)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeduccionesPorMesEImprimir()
+        Datos("contr")
+        Dim f = Abrir("Contribuciones")
+        Try
+            Clic(Campo(f, "rbC1")) : Clic(Campo(f, "rbT2"))
+            Using c As New Contestador()
+                Clic(Campo(f, "ub41"))
+                Assert.Equal("", c.Todo)
+            End Using
+            Dim ug = Campo(f, "ug2")
+            Dim l As New List(Of String)
+            For Each r As Object In ug.Rows
+                Dim cs As New List(Of String)
+                For Each cc As Object In r.Cells : cs.Add(CStr(cc.Value)) : Next
+                l.Add(String.Join("|", cs))
+            Next
+            IO.File.WriteAllText("/tmp/inf/ded.txt", String.Join(vbLf, l))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RetencionTrimestral()
+        Datos("contr")
+        Dim f = Abrir("Contribuciones")
+        Try
+            Clic(Campo(f, "rbIT1"))
+            Assert.Equal({"300.00", "50.00", "0.00", "350.00"}, {"RetInd01", "RetInd02", "RetInd03", "RetIndT1"}.Select(Function(n) CStr(Campo(f, n).Text)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+End Class
