@@ -522,7 +522,8 @@ pasoW:
                     ' The date is recorded only after the checks were written, so a later run
                     ' warns before exporting it again.
                     Using cmd = New MySqlCommand("INSERT INTO otrainfo (oFechaTrasla) VALUES (@fch);", M, X)
-                        cmd.Parameters.AddWithValue("@fch", FchTr)
+                        ' The payroll date the check at the start compares, not the print date SalvarLosCheques may put in FchTr.
+                        cmd.Parameters.AddWithValue("@fch", CStr(ListBox1.SelectedItem))
                         cmd.ExecuteNonQuery()
                     End Using
                     X.Commit()

@@ -244,6 +244,8 @@ Namespace Infragistics.Win.UltraWinGrid
         End Sub
 
         Private Sub View_ListChanged(sender As Object, e As ListChangedEventArgs)
+            ' Columns added to or removed from the bound table show in band 0 at once, as in the grid.
+            If e.ListChangedType = ListChangedType.PropertyDescriptorAdded OrElse e.ListChangedType = ListChangedType.PropertyDescriptorDeleted Then Bind() : Exit Sub
             If e.ListChangedType = ListChangedType.Reset OrElse e.ListChangedType = ListChangedType.ItemDeleted Then
                 For Each dr As DataRow In _rowCache.Keys.ToList()
                     If dr.RowState = DataRowState.Detached OrElse dr.RowState = DataRowState.Deleted Then _rowCache.Remove(dr)

@@ -62,7 +62,9 @@ Namespace LarcomAndYoung.Windows.Forms
         Private Sub Host_Resize(sender As Object, e As EventArgs)
             If Not (Activo OrElse Pendiente) OrElse InitialHostContainerWidth <= 0 OrElse InitialHostContainerHeight <= 0 Then Return
             Dim w = Host.ClientSize.Width, h = Host.ClientSize.Height
-            If w < 1 OrElse h < 1 Then Return
+            ' Mono restores a maximised MDI child it deactivates to a collapsed size (e.g. 102x1), where Windows
+            ' gives it its drawn size back: a host under a tenth of its drawn size keeps its layout as it is.
+            If w < InitialHostContainerWidth / 10 OrElse h < InitialHostContainerHeight / 10 Then Return
             Pendiente = False
             If AnchoPrevio = 0 Then AnchoPrevio = InitialHostContainerWidth : AltoPrevio = InitialHostContainerHeight
             If w = AnchoPrevio AndAlso h = AltoPrevio Then Return

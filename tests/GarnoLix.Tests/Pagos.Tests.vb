@@ -21,6 +21,13 @@ Public Class PagosTests
 
     ''' <summary>La forma Pagos por el lanzador de MdiMain, ya activada (Pagos_Activated llena los combos y la fecha).</summary>
     Friend Shared Function Abrir() As Form
+        Dim f = Abrir("TrabajarConNominas", "Pagos")
+        Llamar(f, "Pagos_Activated", f, EventArgs.Empty)
+        Return f
+    End Function
+
+    ''' <summary>La forma (instancia de My.Forms) que abre el lanzador de MdiMain, en la compañía de la prueba.</summary>
+    Friend Shared Function Abrir(lanzador As String, nombre As String) As Form
         Database.ReadContratado()
         ' Con un usuario sin última compañía el Shown de MdiMain no abre la del admin (compartida).
         Dim db = Variables.CompanyInUse
@@ -31,12 +38,10 @@ Public Class PagosTests
         Sesion()
         Variables.AppDir = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         Variables.CompanyInUse = db
-        Llamar(mdi, "TrabajarConNominas")
+        Llamar(mdi, lanzador)
         Application.DoEvents()
         Dim forms = GetType(MdiMain).Assembly.GetType("GarnoLix.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
-        Dim f As Form = Campo(forms, "Pagos")
-        Llamar(f, "Pagos_Activated", f, EventArgs.Empty)
-        Return f
+        Return Campo(forms, nombre)
     End Function
 
     ''' <summary>"Cambiar Fecha Nuevos Pagos" y un clic en el día del calendario.</summary>
@@ -177,7 +182,7 @@ Public Class PagosTests
         Dim dir = IO.Path.Combine(Variables.AppDir, "Impresos")
         If Not IO.Directory.Exists(dir) Then Return ""
         Dim s As New Text.StringBuilder
-        For Each p In IO.Directory.GetFiles(dir, "*.pdf").Where(Function(x) IO.File.GetLastWriteTime(x) >= desde)
+        For Each p In IO.Directory.GetFiles(dir, "*.pdf").Where(Function(x) IO.File.GetLastWriteTime(x) > desde)
             Using pr = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & p & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
                 s.Append(pr.StandardOutput.ReadToEnd())
                 pr.WaitForExit()
@@ -192,7 +197,7 @@ Public Class PagosTests
         For Each r In {New Object() {1, 0, "pos@"}, New Object() {50, 100, "Nombre Subcontratado- - - - - -"}, New Object() {50, 600, "100,000.cn"}, New Object() {20, 600, "Num Ck"}}
             Ejecutar($"INSERT INTO `{db}`.ckconf (ckTPos, ckLPos, ckNomCampo, ckDondeVa) VALUES (@t,@l,@n,1)", "@t", r(0), "@l", r(1), "@n", r(2))
         Next
-        Dim desde = Now.AddSeconds(-1)
+        Dim desde = Now
         Using c As New Contestador("Imprimir")
             Dim f = Abrir()
             Fecha(f, New Date(2025, 3, 14))
@@ -200,14 +205,10 @@ Public Class PagosTests
             Escoger(f, "C001")
             Campo(f, "tb01").Text = "1000"
             Campo(f, "tbCkNum").Text = "4711"
-            Dim mb As MaskedTextBox = Campo(f, "mbFecImp")
-            Dim n = 0
-            AddHandler mb.TextChanged, Sub() n += 1
-            mb.Text = "03142025"
-            Console.WriteLine("DBG n=" & n & " en=" & Campo(f, "ub8").Enabled)
-            Clic(Campo(f, "ub8"))
+            Campo(f, "mbFecImp").Text = "03142025"
+            ' Mono da el texto con las barras dentro de TextChanged, así que ub8 no se habilita aquí: el manejador directo.
+            Llamar(f, "ub8_Click", Campo(f, "ub8"), EventArgs.Empty)
             Dim t = PdfNuevos(desde)
-            Console.WriteLine("DBG " & c.Todo & " msg=" & Variables.MsgId & " ub8=" & Campo(f, "ub8").Enabled & " fec=[" & Campo(f, "mbFecImp").Text & "] ck=[" & Campo(f, "tbCkNum").Text & "]")
             Assert.Contains("JUAN RIVERA CRUZ", t)
             Assert.Contains("950.00", t)
             Assert.Contains("4711", t)

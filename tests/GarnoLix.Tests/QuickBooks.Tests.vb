@@ -55,12 +55,15 @@ Public Class QuickBooksTests
         Assert.Equal("03/15/2024", ChequesTests.Lista(f, "ListBox1"))
         Escoger(f)
         Assert.Equal("Banco Popular", Valor($"SELECT sCtaBanco FROM `{db}`.sysdat"))
+        ' Fecha de impresión de los cheques distinta de la de la nómina.
+        Campo(f, "mbFecImp").Text = "03202024"
         Using c As New Contestador()
             ChequesTests.Pulsar(f, "ub1")
             Assert.Equal("", c.Todo)
         End Using
         Assert.Equal("ANA RUIZ SOTO:1001:1125.45:Servicios Prestados=1250.50,Retención 10%=-125.05|" &
                      "BENITO PEREZ::695.00:Servicios Prestados=800.00,Retención 10%=-80.00,Ded Fija 1=-25.00", Cheques(qb))
+        Assert.All(XDocument.Load(qb).Root.Elements("CheckRet"), Sub(c) Assert.Equal("03/20/2024", c.Element("TxnDate").Value))
         Dim cuentas = XDocument.Load(qb).Root.Elements("AccountRet").ToDictionary(Function(a) a.Element("Name").Value, Function(a) a.Element("AccountType").Value)
         Assert.Equal("OtherCurrentLiability", cuentas("Retención 10%"))
         Assert.Equal("OtherCurrentLiability", cuentas("Ded Fija 1"))

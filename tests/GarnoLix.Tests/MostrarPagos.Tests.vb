@@ -1,0 +1,118 @@
+' Las vistas de pagos (jobs.md §5.8-5.12): Mostrar Pagos Trabajados, por Contratado, Totales por
+' Fecha, y Borrar Múltiples Pagos y/o Alterar Fechas; sobre pagos hechos con la forma Pagos.
+Imports PT = GarnoLix.Tests.PagosTests
+
+Public Class MostrarPagosTests
+
+    ''' <summary>C001 1000 + 200 de comisiones y C002 300 el 03/14/2025; C001 500 el 04/11/2025.</summary>
+    Private Shared Function Datos() As String
+        Dim db = PT.Datos("mpag")
+        Dim f = PT.Abrir()
+        PT.Fecha(f, New Date(2025, 3, 14))
+        PT.Anadir(f, "C001", "1000", "200")
+        PT.Anadir(f, "C002", "300")
+        Clic(Campo(f, "ub9"))
+        PT.Fecha(f, New Date(2025, 4, 11))
+        PT.Anadir(f, "C001", "500")
+        Clic(Campo(f, "ub9"))
+        Return db
+    End Function
+
+    Private Shared Function Tabla(grid As Object) As String
+        Dim t As DataTable = grid.DataSource
+        Return String.Join(";", t.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray.Select(Function(x) x.ToString()))))
+    End Function
+
+    Private Shared Function Columnas(grid As Object) As String
+        Dim t As DataTable = grid.DataSource
+        Return String.Join("|", t.Columns.Cast(Of DataColumn)().Select(Function(x) x.ColumnName))
+    End Function
+
+    <Fact>
+    Public Sub PagosTrabajados()
+        Datos()
+        Dim desde = Now
+        Using c As New Contestador("Imprimir")
+            Dim f = PT.Abrir("MostrarPagosTrabajados", "MostrandoPagos")
+            Dim lb As ListBox = Campo(f, "ListBox1")
+            Assert.Equal("04/11/2025;03/14/2025", String.Join(";", lb.Items.Cast(Of String)()))
+            lb.SelectedItem = "03/14/2025"
+            Llamar(f, "ListBox1_Click", lb, EventArgs.Empty)
+            Dim g = Campo(f, "UltraGrid1")
+            Assert.Equal(2, CType(g.DataSource, DataTable).Rows.Count)
+            Clic(Campo(f, "ub02"))
+            Dim t = PT.PdfNuevos(desde)
+            Assert.Contains("C001", t)
+            Assert.Contains("1,300.00", t)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PagosPorContratado()
+        Datos()
+        Dim desde = Now
+        Using c As New Contestador("Imprimir")
+            Dim f = PT.Abrir("MostrarPagosPorContratado", "MostrarPagosCont")
+            Dim lb As ListBox = Campo(f, "ListBox1")
+            lb.SelectedIndex = 0
+            Llamar(f, "ListBox1_Click", lb, EventArgs.Empty)
+            Dim g = Campo(f, "UltraGrid1")
+            Clic(Campo(f, "ub2"))
+            Dim t = PT.PdfNuevos(desde)
+            Assert.Contains("INFORME DE PAGOS POR CONTRATADO", t)
+            Assert.Contains("1,500.00", t)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TotalesPorFecha()
+        Datos()
+        Dim desde = Now
+        Using c As New Contestador("Imprimir")
+            Dim f = PT.Abrir("MostrarTotPagosFecha", "MostarTotPagosFec")
+            Llamar(f, "Timer1_Tick", Campo(f, "Timer1"), EventArgs.Empty)
+            Dim g = Campo(f, "ug1")
+            Clic(Campo(f, "ub1"))
+            Dim t = PT.PdfNuevos(desde)
+            Assert.Contains("TOTALES POR FECHAS", t)
+            Assert.Contains("1800.00", t)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BorrarMultiplesPagos()
+        Dim db = Datos()
+        Using c As New Contestador("Sí")
+            Dim f = PT.Abrir("MostrandoPagosParaBorrarlos", "MostrandoPagosParaBorrar")
+            Dim lb As ListBox = Campo(f, "ListBox1")
+            lb.ClearSelected()
+            lb.SelectedItem = "03/14/2025"
+            Clic(Campo(f, "ub03"))
+            Assert.Equal("20250411", String.Join(";", Valores($"SELECT DISTINCT pFechaSer FROM `{db}`.pagos")))
+            Assert.Equal("0.00/0.00/0.00/0.00", PT.Totales(db, "202503"))
+            Assert.Equal("500.00/0.00/0.00/500.00", PT.Totales(db, "202504"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AlterarFecha()
+        Dim db = Datos()
+        Using c As New Contestador()
+            Dim f = PT.Abrir("MostrandoPagosParaBorrarlos", "MostrandoPagosParaBorrar")
+            Dim lb As ListBox = Campo(f, "ListBox1")
+            Dim r = lb.GetItemRectangle(lb.Items.IndexOf("04/11/2025"))
+            Llamar(f, "ListBox1_MouseDown", lb, New MouseEventArgs(MouseButtons.Right, 1, r.X + 2, r.Y + 2, 0))
+            Dim m As MaskedTextBox = Campo(f, "mFecIng")
+            For Each malo In {"13452025", Today.AddDays(1).ToString("MMddyyyy")}
+                m.Text = malo
+                Llamar(f, "CheckFecha")
+                Assert.Equal("", m.Text)
+            Next
+            m.Text = "04182025"
+            Llamar(f, "CheckFecha")
+            Console.WriteLine("DBG m=" & m.Text & " sel=" & CStr(lb.SelectedItem) & " p3=" & Campo(f, "Panel3").Visible)
+            Clic(Campo(f, "ub06"))
+            Assert.Equal("03142025/20250314;04182025/20250418", String.Join(";", Valores($"SELECT DISTINCT CONCAT(pFechaPag,'/',pFechaSer) FROM `{db}`.pagos ORDER BY 1")))
+        End Using
+    End Sub
+End Class
