@@ -515,13 +515,17 @@ Partial Public Class Contribuciones
                         If vlr(0) = "" Then
                             Exit For
                         End If
-                        ' Cells 1 to 5 are Fecha, Ded Fija 1, Comentario DF1, Ded Fija 2 and
-                        ' Comentario DF2, in the column order set by SetDetailGridForDed.
+                        ' Cells 1 to 9 are Fecha, then Ded Fija 1 to 4 each with its Comentario, in
+                        ' the column order set by SetDetailGridForDed.
                         vlr(1) = .Rows(i2).Cells(1).Value
                         vlr(2) = .Rows(i2).Cells(2).Value
                         vlr(3) = .Rows(i2).Cells(3).Value
                         vlr(4) = .Rows(i2).Cells(4).Value
                         vlr(5) = .Rows(i2).Cells(5).Value
+                        vlr(6) = .Rows(i2).Cells(6).Value
+                        vlr(7) = .Rows(i2).Cells(7).Value
+                        vlr(8) = .Rows(i2).Cells(8).Value
+                        vlr(9) = .Rows(i2).Cells(9).Value
                         PrintForms.PrintDeduccionMensualLine()
                     Next
                 End If

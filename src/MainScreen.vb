@@ -392,11 +392,11 @@ Public Class MainScreen
         b = cellText
 
         ' ErrMsgDialog picks its text from MsgId and leaves the user's choice in the shared
-        ' answer. Only answer = 0 goes on to the delete.
+        ' answer. Only answer = 1 ("De la Lista") goes on to the delete.
         If e.Button = Windows.Forms.MouseButtons.Right Then
             MsgId = "BorrarDeMRU"
             ErrMsgDialog.ShowDialog()
-            If answer = 0 Then
+            If answer = 1 Then
                 Try
                     MRU_Manager.EliminarCompaniaReciente(cellText)
                     Call Me.SetCompaniasPrevias()   ' Refrescar el grid

@@ -32,6 +32,11 @@ Public Class Mantenimiento
         "tNoSujaRetb=pNoSujaRetb tDivLey1417R=pDivLey1417R tDiviSuj15pR=pDiviSuj15pR tContrIndepR=pContrIndepR " &
         "tDivPrefe6BR=pDivPrefe6BR tDivPrefe6CR=pDivPrefe6CR tOtrosInter=pOtrosInter tHerramient=pHerramient"
 
+    ' La instancia por defecto se vuelve a mostrar: no se enseña el resultado de la vez anterior
+    Private Sub Mantenimiento_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
+        If Me.Visible Then lbResultado.Items.Clear()
+    End Sub
+
     Private Sub btnCerrar_Click(sender As Object, e As EventArgs) Handles btnCerrar.Click
         Me.Close()
     End Sub

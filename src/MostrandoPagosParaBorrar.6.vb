@@ -36,6 +36,7 @@ Partial Public Class MostrandoPagosParaBorrar
         ' ---- Paso 2: restar el acumulado total a cada tipo (con guarda) -------
         For Each kv As KeyValuePair(Of String, Decimal()) In acum
             Dim acu As Decimal() = kv.Value
+            rv = kv.Key ' la fila de totales (tTipo) que RestarPagoATotales resta
             ' TotTmp is resized to this key's array length and holds the sums as strings.
             ReDim Variables.TotTmp(acu.Length - 1)
             For ia As Integer = 0 To acu.Length - 1

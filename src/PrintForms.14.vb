@@ -38,25 +38,23 @@ Partial Module PrintForms
             b = vlr(3)
             .PrintText3()
 
-            ' The vlr(2) and vlr(3) pair is printed again at three more column offsets, so it
-            ' appears four times in all.
             cux = 284
-            b = vlr(2)
+            b = vlr(4)
             .PrintAlignRightWithCeroFont8()
             cux = 370
-            b = vlr(3)
+            b = vlr(5)
             .PrintText3()
             cux = 424
-            b = vlr(2)
+            b = vlr(6)
             .PrintAlignRightWithCeroFont8()
             cux = 510
-            b = vlr(3)
+            b = vlr(7)
             .PrintText3()
             cux = 564
-            b = vlr(2)
+            b = vlr(8)
             .PrintAlignRightWithCeroFont8()
             cux = 650
-            b = vlr(3)
+            b = vlr(9)
             .PrintText3()
 
             cuy = cuy + 10

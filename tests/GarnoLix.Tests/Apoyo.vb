@@ -17,7 +17,8 @@ Public Module Apoyo
         Database.SessionRole = Database.UserRole.admin
         LoginScreen.TenantActual = Tenant
         LoginScreen.UsuarioActual = usuario
-        Variables.AppDir = AppDomain.CurrentDomain.BaseDirectory
+        ' Como en el programa (un .exe), AppDir termina en el separador; el anfitrión de las pruebas lo da sin él.
+        Variables.AppDir = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         Variables.Demo = ""
     End Sub
 

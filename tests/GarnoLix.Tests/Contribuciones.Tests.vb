@@ -12,7 +12,7 @@ Public Class ContribucionesTests
         Sesion()
         Dim db = Compania(prefijo)
         For Each c As String() In New String()() {New String() {"C001", "JUAN", "DEL", "PUEBLO", "VENTAS", "P1", "A"}, New String() {"C002", "MARIA", "LOPEZ", "RIVERA", "ADMIN", "P2", "B"}}
-            Ejecutar($"INSERT INTO `{db}`.contratados (codigo,cActivo,cNombre,cApePat,cApeMat,cDepartamento,cProyecto,cCategoria,cSegSoc,cFechaIng,cSueldo) VALUES (@c,0,@n,@p,@m,@d,@y,@k,'581-11-1111','01/02/2024','1000')",
+            Ejecutar($"INSERT INTO `{db}`.contratados (codigo,cActivo,cNombre,cApePat,cApeMat,cDepartamento,cProyecto,cCategoria,cSegSoc,cFechaIng,cSueldo,cTipo1,cTipo2,cTipo3) VALUES (@c,0,@n,@p,@m,@d,@y,@k,'581111111','01022024','1000','12.5','0','0')",
                      "@c", c(0), "@n", c(1), "@p", c(2), "@m", c(3), "@d", c(4), "@y", c(5), "@k", c(6))
         Next
         Pago(db, "C001", "20250115", "VENTAS", "P1", "A", 1000D, 100D, 50D, 20D, 10D, "101")
@@ -95,6 +95,8 @@ Public Class ContribucionesTests
         Datos("contr")
         Dim f = Abrir("Contribuciones")
         Try
+            ' "Normal (Sin Sorteo)": la agrupación escogida antes queda guardada en Compdata.CMTot.
+            Clic(Campo(f, "rbD1"))
             Clic(Campo(f, "rbC1")) : Clic(Campo(f, "rbT2"))
             Using c As New Contestador()
                 Clic(Campo(f, "ub4"))
@@ -108,7 +110,6 @@ Public Class ContribucionesTests
             Assert.Contains("Total Menos: Ded Fija/Desc=3,480.00", l)
             Assert.Contains("Servicios Prestados=350.00", Filas(Campo(f, "ug1"), "RETENCION"))
             Dim pdf = ImprimirPdf(Campo(f, "ub6"))
-            IO.File.WriteAllText("/tmp/inf/totpdf.txt", pdf)
             Assert.StartsWith("PrintTotalesMensualesUnaLinea_", pdf)
             Assert.Contains("3,500.00", pdf)
             Assert.Contains("350.00", pdf)
@@ -130,19 +131,16 @@ Public Class ContribucionesTests
                 Clic(Campo(f, "ub4"))
                 Assert.Equal("", c.Todo)
             End Using
-            Dim ug = Campo(f, "ug1")
-            Dim cols As New List(Of String)
-            For Each x As Object In ug.DisplayLayout.Bands(0).Columns : cols.Add(CStr(x.Key)) : Next
-            Dim l As New List(Of String)
-            For Each r As Object In ug.Rows
-                Dim cs As New List(Of String)
-                For Each k In cols : cs.Add(CStr(r.Cells(k).Value)) : Next
-                l.Add(String.Join("|", cs))
-            Next
-            IO.File.WriteAllText("/tmp/inf/dep.txt", String.Join("|", cols) & vbLf & String.Join(vbLf, l))
+            ' Una columna por departamento con pagos (A = ADMIN, B = VENTAS) y C con el total.
+            Assert.Contains("Servicios Prestados=2,000.00", Filas(Campo(f, "ug1"), "A"))
+            Assert.Contains("Servicios Prestados=1,500.00", Filas(Campo(f, "ug1"), "B"))
+            Assert.Contains("Servicios Prestados=3,500.00", Filas(Campo(f, "ug1"), "C"))
+            Assert.Contains("Total Menos Ded Fija=1,510.00", Filas(Campo(f, "ug1"), "B"))
+            Assert.Contains("Servicios Prestados=150.00", Filas(Campo(f, "ug1"), "10% de B"))
             Dim pdf = ImprimirPdf(Campo(f, "ub6"))
-            IO.File.WriteAllText("/tmp/inf/deppdf.txt", pdf)
             Assert.StartsWith("PrintTotalesMensualesPorDep_", pdf)
+            Assert.Matches("ADMIN +VENTAS +TOTAL FINAL", pdf)
+            Assert.Matches("Servicios Prestados +2,000.00 +200.00 +1,500.00 +150.00 +3,500.00 +350.00", pdf)
         Finally
             f.Close()
         End Try
@@ -158,10 +156,11 @@ Public Class ContribucionesTests
                 Assert.Equal("", c.Todo)
             End Using
             Dim l = Filas(Campo(f, "ug1"), 1)
-            IO.File.WriteAllText("/tmp/inf/ret.txt", String.Join(vbLf, l))
+            Assert.Equal({"ENERO=300.00", "FEBRERO=50.00", "MARZO=0.00", "TOTAL DEL AÑO=350.00"}, l.Where(Function(x) x.StartsWith("ENERO") OrElse x.StartsWith("FEBRERO") OrElse x.StartsWith("MARZO") OrElse x.StartsWith("TOTAL")))
             Dim pdf = ImprimirPdf(Campo(f, "ub6"))
-            IO.File.WriteAllText("/tmp/inf/retpdf.txt", pdf)
             Assert.StartsWith("PrintRetencionMensual_", pdf)
+            Assert.Matches("ENERO\.*\s+300\.00", pdf)
+            Assert.Matches("TOTAL DEL AÑO\.*\s+350\.00", pdf)
         Finally
             f.Close()
         End Try
@@ -184,7 +183,12 @@ Public Class ContribucionesTests
                 For Each cc As Object In r.Cells : cs.Add(CStr(cc.Value)) : Next
                 l.Add(String.Join("|", cs))
             Next
-            IO.File.WriteAllText("/tmp/inf/ded.txt", String.Join(vbLf, l))
+            Assert.Equal({"JUAN DEL PUEBLO|01/15/2025|20.00||0.00||0.00||0.00|", "MARIA LOPEZ RIVERA|01/20/2025|30.00||0.00||0.00||0.00|",
+                          "JUAN DEL PUEBLO|02/10/2025|20.00||0.00||0.00||0.00|", "TOTALES||70.00||0.00||0.00||0.00|"}, l)
+            Dim pdf = ImprimirPdf(Campo(f, "ub6"))
+            Assert.StartsWith("PrintDeduccionMensuales_", pdf)
+            ' Cada deducción en su columna: DF1 70.00, DF2 a DF4 en cero.
+            Assert.Matches("TOTALES +70.00 +0.00 +0.00 +0.00", pdf)
         Finally
             f.Close()
         End Try
@@ -197,6 +201,36 @@ Public Class ContribucionesTests
         Try
             Clic(Campo(f, "rbIT1"))
             Assert.Equal({"300.00", "50.00", "0.00", "350.00"}, {"RetInd01", "RetInd02", "RetInd03", "RetIndT1"}.Select(Function(n) CStr(Campo(f, n).Text)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' Lo que el formulario rehúsa: sin meses (totales y deducciones), por departamento sin escoger
+    ' uno, y un período sin pagos.
+    <Fact>
+    Public Sub RehusaSinMesesSinGrupoOSinData()
+        Datos("contr")
+        Dim f = Abrir("Contribuciones")
+        Try
+            For Each b As String In {"ub4", "ub41"}
+                Using c As New Contestador()
+                    Clic(Campo(f, b))
+                    Assert.Contains("Escoja el mes de comienzo y de terminación", c.Todo)
+                End Using
+            Next
+            Clic(Campo(f, "rbC1")) : Clic(Campo(f, "rbD2"))
+            CType(Campo(f, "ListBox2"), ListBox).SelectedIndex = -1
+            Using c As New Contestador()
+                Clic(Campo(f, "ub4"))
+                Assert.Equal("EscojaDep", Variables.MsgId)
+            End Using
+            Clic(Campo(f, "rbD1")) : Clic(Campo(f, "rbC3")) : Clic(Campo(f, "rbT3"))
+            Using c As New Contestador()
+                Clic(Campo(f, "ub4"))
+                Assert.Contains("No existe Data para el período escogido", c.Todo)
+            End Using
+            Assert.False(CType(Campo(f, "ug1"), Control).Visible)
         Finally
             f.Close()
         End Try

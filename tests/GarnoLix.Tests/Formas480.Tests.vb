@@ -274,11 +274,20 @@ Public Class Otras480xTests
         Llamar(F, "lbCodigos7A_MouseDoubleClick", F.lbCodigos7A, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
     End Sub
 
+    ' Tecleado al final de la caja, como lo filtra SetNumbers (que enciende "Registrar").
+    Private Sub Teclear(t As TextBox, texto As String)
+        t.Text = ""
+        For Each ch As Char In texto
+            t.SelectionStart = t.TextLength
+            t.SelectedText = ch
+        Next
+    End Sub
+
     Private Sub Nueva(codigo As String, intereses As String, balance As String)
         Clic(F.ub3)
         Escoger(codigo)
-        F.tbA01.Text = intereses
-        F.tbA06.Text = balance
+        Teclear(F.tbA01, intereses)
+        Teclear(F.tbA06, balance)
     End Sub
 
     <Fact>
@@ -290,20 +299,20 @@ Public Class Otras480xTests
         Nueva("C002", "300", "")
         F.rbT2.Checked = True
         Clic(F.ub1)
-        Assert.Equal({$"1|C001|{Ano}|1250.75|95000.00|584-12-3456|PEDRO SOTO|1||||", $"2|C002|{Ano}|300.00|0.00|||2||||"}, Filas())
+        Assert.Equal({$"1|C001|{Ano}|1250.75|95000.00|584123456|PEDRO SOTO|1|||", $"2|C002|{Ano}|300.00|0.00|||2|||"}, Filas())
         ' Editar la segunda.
         Clic(F.ub4)
         Escoger("C002")
         Assert.Equal("300.00", F.tbA01.Text)
-        F.tbA01.Text = "310.5"
+        Teclear(F.tbA01, "310.5")
         Clic(F.ub1)
-        Assert.Equal($"2|C002|{Ano}|310.50|0.00|||2||||", Filas()(1))
+        Assert.Equal($"2|C002|{Ano}|310.50|0.00|||2|||", Filas()(1))
         ' Borrar la primera.
         Clic(F.ub5)
         Escoger("C001")
         Assert.True(F.Panel4.Visible)
         Clic(F.ub8)
-        Assert.Equal({$"2|C002|{Ano}|310.50|0.00|||2||||"}, Filas())
+        Assert.Equal({$"2|C002|{Ano}|310.50|0.00|||2|||"}, Filas())
     End Sub
 
     <Fact>

@@ -90,7 +90,7 @@ Public Class MostrarPagosTests
             Clic(Campo(f, "ub03"))
             Assert.Equal("20250411", String.Join(";", Valores($"SELECT DISTINCT pFechaSer FROM `{db}`.pagos")))
             Assert.Equal("0.00/0.00/0.00/0.00", PT.Totales(db, "202503"))
-            Assert.Equal("500.00/0.00/0.00/500.00", PT.Totales(db, "202504"))
+            Assert.Equal("500.00/50.00/0.00/500.00", PT.Totales(db, "202504"))
         End Using
     End Sub
 
@@ -110,7 +110,6 @@ Public Class MostrarPagosTests
             Next
             m.Text = "04182025"
             Llamar(f, "CheckFecha")
-            Console.WriteLine("DBG m=" & m.Text & " sel=" & CStr(lb.SelectedItem) & " p3=" & Campo(f, "Panel3").Visible)
             Clic(Campo(f, "ub06"))
             Assert.Equal("03142025/20250314;04182025/20250418", String.Join(";", Valores($"SELECT DISTINCT CONCAT(pFechaPag,'/',pFechaSer) FROM `{db}`.pagos ORDER BY 1")))
         End Using
