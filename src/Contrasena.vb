@@ -50,7 +50,7 @@ Public Class Contrasena
 
             If e.KeyCode = Keys.Enter And CP <> "" Then
                 ReadToCompare()
-                If Variables.FicE = 144 Then Dispose() Else tm += 1
+                If Variables.FicE = 144 Then Close() : Dispose() Else tm += 1
             End If
         End If
     End Sub

@@ -119,8 +119,9 @@ Public Class Contestador
     End Property
 
     Private Sub T_Tick(sender As Object, e As EventArgs) Handles T.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Modal OrElse Not f.Visible Then Continue For
+        ' El más nuevo primero: un diálogo abierto desde otro diálogo deja a éste sin habilitar.
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+            If Not f.Modal OrElse Not f.Visible OrElse Not f.Enabled Then Continue For
             Dim todos = Controles(f)
             Textos.Add(f.Name & ": " & String.Join(" ", todos.Where(Function(c) TypeOf c IsNot TextBoxBase AndAlso c.Text <> "" AndAlso c.Visible).Select(Function(c) c.Text)))
             Dim quiere = If(Botones.Count > 0, Botones.Dequeue(), Nothing)

@@ -21,6 +21,13 @@ Public Class DialogosTests
         LoginScreen.TenantActual = Cli
         Carpeta = FilesDef.GetUserConfigFolder()
         Variables.CompanyInUse = ""
+        ' Un MdiMain desechado (Disposed → Application.ExitThread) deja un fin de ciclo pendiente que
+        ' cerraría el próximo diálogo modal en cuanto abre: un diálogo que se cierra solo lo consume.
+        Using d As New Form With {.ShowInTaskbar = False}, t As New Timer With {.Interval = 150}
+            AddHandler t.Tick, Sub() d.Close()
+            t.Start()
+            d.ShowDialog()
+        End Using
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -152,8 +159,6 @@ Public Class DialogosTests
         Ejecutar($"INSERT INTO `{db}`.totales (tAnoMes,tTipo,tServPres) VALUES ('202601','&TOTAL',9999),('202512','VIEJO',1)")
         Database.ReadContratado()
         ' Desde la cinta (MdiMain.ReconstruirBaseDatos): la forma se abre con su botón.
-        Dim af = Form.ActiveForm
-        IO.File.AppendAllText("/tmp/dbg.txt", "activa: " & If(af Is Nothing, "-", af.Name & " disp=" & af.IsDisposed & " vis=" & af.Visible) & vbLf)
         Using c As New Contestador("Cerrar")
             Nuevo().ReconstruirBaseDatos()
             Assert.Contains("Verificar y Reconstruir Base de Datos", c.Todo)

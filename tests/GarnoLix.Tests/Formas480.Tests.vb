@@ -12,8 +12,6 @@ Public Class Formas480Tests
 
     Public Sub New()
         Sesion()
-        ' Como en el programa, AppDir termina en el separador (el host de pruebas lo da sin él).
-        If Not Variables.AppDir.EndsWith(Path.DirectorySeparatorChar) Then Variables.AppDir &= Path.DirectorySeparatorChar
         Db = Compania("f480")
         Dim contratados = New String()() {
             New String() {"C001", "JUAN", "PEREZ", "RIVERA", "CALLE LUNA #12", "SAN JUAN", "PR", "009012345", "584123456", "1", "15012020"},
