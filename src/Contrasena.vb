@@ -38,7 +38,7 @@ Public Class Contrasena
 
     Private Sub tbCsna1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbCsna1.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
-        If tm = 5 Then Dispose()
+        If tm = 5 Then Close() : Dispose()
 
         If Variables.FicE = 101 Then
             CP = Trim(tbCsna1.Text)
@@ -251,7 +251,7 @@ Public Class Contrasena
             End Try
         End Using
         FilesDef.UC(22) = ""
-        Me.Dispose()
+        Me.Close() : Me.Dispose()
     End Sub
 
     Private Sub ub1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ub2.Click, ub1.Click

@@ -50,8 +50,6 @@ Public Class ContribucionesTests
         Variables.CompanyInUse = db
         Database.ReadContratado()
         Variables.AnoInUseDef = ""
-        ' El programa (un .exe) tiene AppDir con "/" al final; el anfitrión de las pruebas no.
-        If Not Variables.AppDir.EndsWith("/") Then Variables.AppDir &= "/"
         Dim mp = GetType(Database).Assembly.GetType("GarnoLix.My.MyProject")
         Dim formas = mp.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
         Dim f As Form = formas.GetType().GetProperty(nombre).GetValue(formas)
@@ -71,12 +69,6 @@ Public Class ContribucionesTests
 
     ''' <summary>Pulsa el botón y contesta "Imprimir" en la forma Imprimir; devuelve el nombre y el texto del PDF nuevo.</summary>
     Friend Shared Function ImprimirPdf(boton As Object, Optional contestar As String = "Imprimir") As String
-        ' Mono 6.8 no hace lo que MONO_IOMAP=all hacía: el camino AppDir & "DratavioFiles\X" es aquí un
-        ' archivo con "\" en su nombre. Se pone esa copia de cada plantilla (falta del entorno, no del programa).
-        For Each x As String In IO.Directory.GetFiles(Variables.AppDir & "DratavioFiles", "*.s*").Concat({Variables.AppDir & "DratavioFiles/ImpEsp.dll"})
-            Dim copia = Variables.AppDir & "DratavioFiles\" & IO.Path.GetFileName(x)
-            If Not IO.File.Exists(copia) Then IO.File.Copy(x, copia)
-        Next
         Dim carpeta = IO.Path.Combine(Variables.AppDir, "Impresos")
         Dim antes = If(IO.Directory.Exists(carpeta), IO.Directory.GetFiles(carpeta, "*.pdf").ToList(), New List(Of String))
         Using c As New Contestador(contestar)

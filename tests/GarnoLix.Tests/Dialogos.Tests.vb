@@ -43,7 +43,9 @@ Public Class DialogosTests
         For Each t In {"sp_tenants", "sp_users", "sp_companies", "sp_user_companies", "sp_last_company", "sp_login_tokens"}
             Ejecutar($"DELETE FROM sp_admin.{t} WHERE tenant_key=@t", "@t", Cli)
         Next
-        If Directory.Exists(Carpeta) Then Directory.Delete(Carpeta, True)
+        For Each d In {Path.GetDirectoryName(Carpeta), Path.Combine(Path.GetDirectoryName(Path.GetDirectoryName(Carpeta)), "sp_license_170")}
+            If Directory.Exists(d) Then Directory.Delete(d, True)
+        Next
         Variables.CompanyInUse = ""
         Variables.CompOn = False
         FilesDef.DatosPrep = New FilesDef.DatosPreparador()
@@ -72,8 +74,8 @@ Public Class DialogosTests
     End Function
 
     ''' <summary>
-    ''' La instancia por defecto que abre MdiMain, nueva (Mono no deja volver a mostrar sin modo modal la
-    ''' que ya se mostró modal) y mostrada sin modo modal para contestar sus mensajes.
+    ''' La instancia por defecto que abre MdiMain, nueva (como la deja ToolDatosEsp_Click) y mostrada sin
+    ''' modo modal para contestar sus mensajes.
     ''' </summary>
     Private Function Mostrar(nombre As String) As Form
         DirectCast(Campo(MisFormas(), nombre), Form).Dispose()
@@ -170,7 +172,7 @@ Public Class DialogosTests
                      "202602/&SNC/200.00/20.00/0.00/0.00;202602/&TOTAL/200.00/20.00/0.00/0.00;202602/OBRA/200.00/20.00/0.00/0.00;202602/VENTAS/200.00/20.00/0.00/0.00",
                      Q($"SELECT CONCAT_WS('/',tAnoMes,tTipo,tServPres,tServPresR,tComision,tOtrosInter) FROM `{db}`.totales ORDER BY tAnoMes,tTipo"))
         ' Los totales del mes son las sumas de los pagos.
-        Assert.Equal(Q($"SELECT CONCAT_WS('/',LEFT(pFechaSer,6),SUM(pTServPres),SUM(pServPresR)) FROM `{db}`.pagos GROUP BY 1 ORDER BY 1"),
+        Assert.Equal(Q($"SELECT CONCAT_WS('/',LEFT(pFechaSer,6),SUM(pTServPres),SUM(pServPresR)) FROM `{db}`.pagos GROUP BY LEFT(pFechaSer,6) ORDER BY 1"),
                      Q($"SELECT CONCAT_WS('/',tAnoMes,tServPres,tServPresR) FROM `{db}`.totales WHERE tTipo='&TOTAL' ORDER BY 1"))
         Dim lb As ListBox = Campo(f, "lbResultado")
         Assert.Contains("pagos: OK", lb.Items.Cast(Of String)())
