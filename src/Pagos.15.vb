@@ -44,7 +44,7 @@ Partial Public Class Pagos
                      CStr(Val(TotTmp(125))) & "','" & CStr(Val(TotTmp(126))) & "','" & CStr(Val(TotTmp(127))) & "','" & CStr(Val(TotTmp(128))) & "','" & CStr(Val(TotTmp(129))) & "','" & CStr(Val(TotTmp(130))) & "','" & CStr(Val(TotTmp(131))) & "','" &
                      CStr(Val(TotTmp(132))) & "','" & CStr(Val(TotTmp(133))) & "','" & CStr(Val(TotTmp(134))) & "','" & CStr(Val(TotTmp(135))) & "','" & CStr(Val(TotTmp(136))) & "','" & CStr(Val(TotTmp(137))) & "','" &
                      CStr(Val(TotTmp(138))) & "','" & CStr(Val(TotTmp(139))) & "','" & CStr(Val(TotTmp(140))) & "','" & CStr(Val(TotTmp(141))) & "','" & CStr(Val(TotTmp(142))) & "','" & CStr(Val(TotTmp(143))) & "','" &
-                     CStr(Val(TotTmp(144))) & "','" & CStr(Val(TotTmp(145))) & "','" & CStr(Val(TotTmp(146))) & "')"
+                     CStr(Val(TotTmp(144))) & "','" & CStr(Val(TotTmp(148))) & "','" & CStr(Val(TotTmp(149))) & "')"
             Using cmd = New MySqlCommand(sql, conn, tran)
                 ' The category goes in as a parameter, unlike the month and amounts.
                 cmd.Parameters.AddWithValue("@tipo", rv)
