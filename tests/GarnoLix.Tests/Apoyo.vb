@@ -7,6 +7,7 @@ Imports MySqlConnector
 
 Public Module Apoyo
     Public Const Tenant As String = "Sydania"
+    Private Latido As Threading.Timer
     Public ReadOnly Cx As String = "Server=127.0.0.1;Port=3308;User ID=YOUR_DB_USER;Password=YOUR_DB_PASSWORD;Character Set=utf8mb4;AllowUserVariables=true"
 
     ''' <summary>La sesión que Sub_Main y LoginScreen dejan tras entrar el admin sembrado.</summary>
@@ -20,6 +21,31 @@ Public Module Apoyo
         ' Como en el programa (un .exe), AppDir termina en el separador; el anfitrión de las pruebas lo da sin él.
         Variables.AppDir = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         Variables.Demo = ""
+        ' Las ventanas principales que otras pruebas dejaron abiertas no cuentan la inactividad de ésta: mientras
+        ' corren las pruebas hay "actividad" cada 30 segundos, como la de un usuario.
+        Variables.LastAppActivity = DateTime.Now
+        If Latido Is Nothing Then Latido = New Threading.Timer(Sub(o) Variables.LastAppActivity = DateTime.Now, Nothing, 30000, 30000)
+        For Each m In Application.OpenForms.OfType(Of MdiMain)().ToList()
+            DirectCast(Campo(m, "Timer4"), Windows.Forms.Timer).Stop()
+        Next
+        Drenar()
+    End Sub
+
+    ''' <summary>
+    ''' Un MdiMain desechado por una prueba anterior (Disposed → Application.ExitThread) deja en el hilo un fin
+    ''' de ciclo pendiente que cerraría el próximo diálogo modal en cuanto abre: diálogos que se cierran solos
+    ''' lo consumen, hasta que uno dura lo que su temporizador.
+    ''' </summary>
+    Public Sub Drenar()
+        For i = 1 To 10
+            Dim reloj = Stopwatch.StartNew()
+            Using d As New Form With {.Name = "Drenar", .ShowInTaskbar = False}, t As New Windows.Forms.Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub() d.Close()
+                t.Start()
+                d.ShowDialog()
+            End Using
+            If reloj.ElapsedMilliseconds >= 90 Then Exit For
+        Next
     End Sub
 
     ''' <summary>Una compañía nueva hecha de la plantilla, registrada para el tenant, con su fila sysdat; queda en uso.</summary>
@@ -108,6 +134,7 @@ Public Class Contestador
     Private ReadOnly Botones As New Queue(Of String)
 
     Public Sub New(ParamArray botones() As String)
+        Drenar()
         For Each b In botones : Me.Botones.Enqueue(b) : Next
         T.Start()
     End Sub
@@ -121,7 +148,7 @@ Public Class Contestador
     Private Sub T_Tick(sender As Object, e As EventArgs) Handles T.Tick
         ' El más nuevo primero: un diálogo abierto desde otro diálogo deja a éste sin habilitar.
         For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
-            If Not f.Modal OrElse Not f.Visible OrElse Not f.Enabled Then Continue For
+            If Not f.Modal OrElse Not f.Visible OrElse Not f.Enabled OrElse f.Name = "Drenar" Then Continue For
             Dim todos = Controles(f)
             Textos.Add(f.Name & ": " & String.Join(" ", todos.Where(Function(c) TypeOf c IsNot TextBoxBase AndAlso c.Text <> "" AndAlso c.Visible).Select(Function(c) c.Text)))
             Dim quiere = If(Botones.Count > 0, Botones.Dequeue(), Nothing)

@@ -21,13 +21,6 @@ Public Class DialogosTests
         LoginScreen.TenantActual = Cli
         Carpeta = FilesDef.GetUserConfigFolder()
         Variables.CompanyInUse = ""
-        ' Un MdiMain desechado (Disposed → Application.ExitThread) deja un fin de ciclo pendiente que
-        ' cerraría el próximo diálogo modal en cuanto abre: un diálogo que se cierra solo lo consume.
-        Using d As New Form With {.ShowInTaskbar = False}, t As New Timer With {.Interval = 150}
-            AddHandler t.Tick, Sub() d.Close()
-            t.Start()
-            d.ShowDialog()
-        End Using
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
