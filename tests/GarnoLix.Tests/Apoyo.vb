@@ -61,6 +61,11 @@ Public Module Apoyo
         Return db
     End Function
 
+    ''' <summary>Las instancias por defecto de las formas del programa (My.Forms), las que abren sus lanzadores.</summary>
+    Public Function MisFormas() As Object
+        Return GetType(MdiMain).Assembly.GetType("GarnoLix.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+    End Function
+
     Public Sub Ejecutar(sql As String, ParamArray p() As Object)
         Using cn As New MySqlConnection(Cx)
             cn.Open()

@@ -9,7 +9,6 @@ Public Class ChequesTests
     ''' <summary>Compañía con dos contratados y sus pagos del 03/15/2024 (pFechaPag MMddyyyy, pFechaSer yyyyMMdd).</summary>
     Friend Shared Function Datos(prefijo As String) As String
         Sesion()
-        Variables.AppDir = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         Dim db = Compania(prefijo)
         For Each c As String() In {New String() {"A001", "ANA", "RUIZ", "SOTO", "ana@example.com", "1250.50", "125.05", "1125.45", "VENTAS"},
                                    New String() {"B002", "BENITO", "PEREZ", "", "", "800.00", "80.00", "720.00", "ADMIN"}}
@@ -34,7 +33,7 @@ Public Class ChequesTests
     End Sub
 
     Friend Shared Function Forma(nombre As String) As Form
-        Dim forms = GetType(MdiMain).Assembly.GetType("GarnoLix.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+        Dim forms = MisFormas()
         Return Campo(forms, nombre)
     End Function
 

@@ -24,7 +24,7 @@ Public Class CompaniasTests
     Public Sub Dispose() Implements IDisposable.Dispose
         If F IsNot Nothing Then F.Dispose()
         If Mdi IsNot Nothing Then
-            DirectCast(Campo(GetType(MdiMain).Assembly.GetType("GarnoLix.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing), "MainScreen"), Form).Dispose()
+            DirectCast(Campo(MisFormas(), "MainScreen"), Form).Dispose()
             Mdi.Dispose()
             Drenar()
         End If
@@ -221,7 +221,7 @@ Public Class CompaniasTests
         Mdi = New MdiMain()
         mdi.SetUpOpeningForms()
         Assert.True(Variables.CompOn)
-        Dim formas = GetType(MdiMain).Assembly.GetType("GarnoLix.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+        Dim formas = MisFormas()
         Dim intentos = 0
         Using teclea As New Timer With {.Interval = 150}
             AddHandler teclea.Tick, Sub()

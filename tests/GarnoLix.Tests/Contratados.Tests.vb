@@ -31,7 +31,7 @@ Public Class ContratadosTests
     ''' </summary>
     Private Function Abrir() As Form
         Database.ReadContratado()
-        Dim forms = GetType(MdiMain).Assembly.GetType("GarnoLix.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+        Dim forms = MisFormas()
         F = Campo(forms, "Contratados")
         F.Show()
         Application.DoEvents()

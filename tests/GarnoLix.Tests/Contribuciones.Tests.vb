@@ -50,8 +50,7 @@ Public Class ContribucionesTests
         Variables.CompanyInUse = db
         Database.ReadContratado()
         Variables.AnoInUseDef = ""
-        Dim mp = GetType(Database).Assembly.GetType("GarnoLix.My.MyProject")
-        Dim formas = mp.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim formas = MisFormas()
         Dim f As Form = formas.GetType().GetProperty(nombre).GetValue(formas)
         f.Show()
         Application.DoEvents()

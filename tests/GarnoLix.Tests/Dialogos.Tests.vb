@@ -62,9 +62,6 @@ Public Class DialogosTests
         Return String.Join(";", Valores(sql))
     End Function
 
-    Private Shared Function MisFormas() As Object
-        Return GetType(MdiMain).Assembly.GetType("GarnoLix.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
-    End Function
 
     ''' <summary>
     ''' La instancia por defecto que abre MdiMain, nueva (como la deja ToolDatosEsp_Click) y mostrada sin

@@ -7,8 +7,6 @@ Public Class PagosTests
     ''' <summary>Compañía con dos contratados como los deja el formulario Contratados (montos "0", cPagoId 1-11, 10 %).</summary>
     Friend Shared Function Datos(prefijo As String) As String
         Sesion()
-        ' El programa cuenta con la barra final de AppDir (AppDir + "DratavioFiles\").
-        Variables.AppDir = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         Dim db = Compania(prefijo)
         For Each c As String() In New String()() {New String() {"C001", "JUAN", "RIVERA", "A0000001"}, New String() {"C002", "MARIA", "SANTOS", "A0000002"}}
             Ejecutar($"INSERT INTO `{db}`.contratados (codigo,cActivo,cNombre,cApePat,cApeMat,cDepartamento,cSegSoc,cFechaIng,cContSort,cTipo1,cTipo2,cTipo3,cDedFija1,cDedFija2,cDedFija3,cDedFija4,cSueldo,cPorcRet," &
@@ -36,11 +34,10 @@ Public Class PagosTests
         mdi.Show()
         Application.DoEvents()
         Sesion()
-        Variables.AppDir = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         Variables.CompanyInUse = db
         Llamar(mdi, lanzador)
         Application.DoEvents()
-        Dim forms = GetType(MdiMain).Assembly.GetType("GarnoLix.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+        Dim forms = MisFormas()
         Return Campo(forms, nombre)
     End Function
 

@@ -34,9 +34,6 @@ Public Class SesionTests
         Variables.CompOn = False
     End Sub
 
-    Private Shared Function MisFormas() As Object
-        Return GetType(MdiMain).Assembly.GetType("GarnoLix.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
-    End Function
 
     Private Function Cia(nombre As String, Optional activa As Integer = 1) As String
         Dim db = Compania("ses")
