@@ -176,13 +176,14 @@ Public Class ConvertUtility
     ''' </summary>
     Private Sub ub1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ub1.Click
 
+        FlagM = 0
         Close()
 
     End Sub
 
     ''' <summary>
-    ''' The order matters: a file must be chosen, the existence check must pass, and only then is
-    ''' the busy state shown and the worker started.
+    ''' The order matters: a file must be chosen, the existence check must pass (or "Sí"
+    ''' deletes the old company), and only then is the busy state shown and the worker started.
     ''' </summary>
     Private Sub ub2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ub2.Click
 
@@ -198,7 +199,10 @@ Public Class ConvertUtility
             If CompanyAlreadyExistsInMMDB() Then
                 Variables.MsgId = "ErrorArchivoExiste"
                 ErrMsgDialog.ShowDialog()
-                Return
+                ' "Sí" (answer 0) borra la compañía anterior y la conversión la sustituye.
+                If Variables.answer <> 0 Then Return
+                BorrarCompaniaAntesConversion()
+                If Variables.answer = 97 Then Return
             End If
         Catch exChk As Exception
             MessageBox.Show("No se pudo verificar la compañía:" & vbCrLf & exChk.Message, "SP27")
@@ -242,9 +246,9 @@ Public Class ConvertUtility
                     cmdDropDb.ExecuteNonQuery()
                 End Using
 
-                ' 3) Borrar registro en dratavio_companies
-                Using cmdDelReg As New MySqlCommand("DELETE FROM dratavio_companies.dratavio_companies WHERE userKeyName=@u AND software='SPPR2026' AND db_name=@db;", conn)
-                    cmdDelReg.Parameters.AddWithValue("@u", Database.SessionUser)
+                ' 3) Borrar registro en sp_companies (donde RegisterConvertedCompanyInDratavioCompanies lo inserta)
+                Using cmdDelReg As New MySqlCommand("DELETE FROM sp_admin.sp_companies WHERE tenant_key=@t AND db_name=@db;", conn)
+                    cmdDelReg.Parameters.AddWithValue("@t", LoginScreen.TenantActual)
                     cmdDelReg.Parameters.AddWithValue("@db", dbTechName)
                     cmdDelReg.ExecuteNonQuery()
                 End Using

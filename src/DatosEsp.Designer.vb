@@ -84,7 +84,6 @@ Partial Class DatosEsp
         'tbEspNom
         '
         Me.tbEspNom.Location = New System.Drawing.Point(157, 50)
-        Me.tbEspNom.MaxLength = 40
         Me.tbEspNom.Name = "tbEspNom"
         Me.tbEspNom.Size = New System.Drawing.Size(225, 20)
         Me.tbEspNom.TabIndex = 0
@@ -99,7 +98,6 @@ Partial Class DatosEsp
         'tbEspTitulo
         '
         Me.tbEspTitulo.Location = New System.Drawing.Point(547, 50)
-        Me.tbEspTitulo.MaxLength = 40
         Me.tbEspTitulo.Name = "tbEspTitulo"
         Me.tbEspTitulo.Size = New System.Drawing.Size(225, 20)
         Me.tbEspTitulo.TabIndex = 1
@@ -114,7 +112,6 @@ Partial Class DatosEsp
         'tbEspDir1
         '
         Me.tbEspDir1.Location = New System.Drawing.Point(157, 80)
-        Me.tbEspDir1.MaxLength = 40
         Me.tbEspDir1.Name = "tbEspDir1"
         Me.tbEspDir1.Size = New System.Drawing.Size(225, 20)
         Me.tbEspDir1.TabIndex = 2
@@ -129,7 +126,6 @@ Partial Class DatosEsp
         'tbEspDir2
         '
         Me.tbEspDir2.Location = New System.Drawing.Point(547, 80)
-        Me.tbEspDir2.MaxLength = 40
         Me.tbEspDir2.Name = "tbEspDir2"
         Me.tbEspDir2.Size = New System.Drawing.Size(225, 20)
         Me.tbEspDir2.TabIndex = 3
@@ -144,7 +140,6 @@ Partial Class DatosEsp
         'tbEspMun
         '
         Me.tbEspMun.Location = New System.Drawing.Point(157, 110)
-        Me.tbEspMun.MaxLength = 30
         Me.tbEspMun.Name = "tbEspMun"
         Me.tbEspMun.Size = New System.Drawing.Size(225, 20)
         Me.tbEspMun.TabIndex = 4
@@ -159,7 +154,6 @@ Partial Class DatosEsp
         'tbEspPais
         '
         Me.tbEspPais.Location = New System.Drawing.Point(547, 110)
-        Me.tbEspPais.MaxLength = 2
         Me.tbEspPais.Name = "tbEspPais"
         Me.tbEspPais.Size = New System.Drawing.Size(225, 20)
         Me.tbEspPais.TabIndex = 5
@@ -174,7 +168,6 @@ Partial Class DatosEsp
         'tbEspZip
         '
         Me.tbEspZip.Location = New System.Drawing.Point(157, 140)
-        Me.tbEspZip.MaxLength = 9
         Me.tbEspZip.Name = "tbEspZip"
         Me.tbEspZip.Size = New System.Drawing.Size(225, 20)
         Me.tbEspZip.TabIndex = 6
@@ -189,7 +182,6 @@ Partial Class DatosEsp
         'tbEspTel
         '
         Me.tbEspTel.Location = New System.Drawing.Point(547, 140)
-        Me.tbEspTel.MaxLength = 20
         Me.tbEspTel.Name = "tbEspTel"
         Me.tbEspTel.Size = New System.Drawing.Size(225, 20)
         Me.tbEspTel.TabIndex = 7
@@ -204,7 +196,6 @@ Partial Class DatosEsp
         'tbEspSS
         '
         Me.tbEspSS.Location = New System.Drawing.Point(157, 170)
-        Me.tbEspSS.MaxLength = 9
         Me.tbEspSS.Name = "tbEspSS"
         Me.tbEspSS.Size = New System.Drawing.Size(225, 20)
         Me.tbEspSS.TabIndex = 8
@@ -219,7 +210,6 @@ Partial Class DatosEsp
         'tbEspReg
         '
         Me.tbEspReg.Location = New System.Drawing.Point(547, 170)
-        Me.tbEspReg.MaxLength = 7
         Me.tbEspReg.Name = "tbEspReg"
         Me.tbEspReg.Size = New System.Drawing.Size(225, 20)
         Me.tbEspReg.TabIndex = 9
@@ -234,7 +224,6 @@ Partial Class DatosEsp
         'tbEspPTIN
         '
         Me.tbEspPTIN.Location = New System.Drawing.Point(157, 200)
-        Me.tbEspPTIN.MaxLength = 20
         Me.tbEspPTIN.Name = "tbEspPTIN"
         Me.tbEspPTIN.Size = New System.Drawing.Size(225, 20)
         Me.tbEspPTIN.TabIndex = 10
@@ -249,7 +238,6 @@ Partial Class DatosEsp
         'tbEspNomPatr
         '
         Me.tbEspNomPatr.Location = New System.Drawing.Point(547, 200)
-        Me.tbEspNomPatr.MaxLength = 40
         Me.tbEspNomPatr.Name = "tbEspNomPatr"
         Me.tbEspNomPatr.Size = New System.Drawing.Size(225, 20)
         Me.tbEspNomPatr.TabIndex = 11
@@ -264,7 +252,6 @@ Partial Class DatosEsp
         'tbEspSSPatr
         '
         Me.tbEspSSPatr.Location = New System.Drawing.Point(157, 230)
-        Me.tbEspSSPatr.MaxLength = 9
         Me.tbEspSSPatr.Name = "tbEspSSPatr"
         Me.tbEspSSPatr.Size = New System.Drawing.Size(225, 20)
         Me.tbEspSSPatr.TabIndex = 12
@@ -279,7 +266,6 @@ Partial Class DatosEsp
         'tbEspUsername
         '
         Me.tbEspUsername.Location = New System.Drawing.Point(547, 230)
-        Me.tbEspUsername.MaxLength = 40
         Me.tbEspUsername.Name = "tbEspUsername"
         Me.tbEspUsername.Size = New System.Drawing.Size(225, 20)
         Me.tbEspUsername.TabIndex = 13
@@ -294,7 +280,6 @@ Partial Class DatosEsp
         'tbEspPassword
         '
         Me.tbEspPassword.Location = New System.Drawing.Point(157, 260)
-        Me.tbEspPassword.MaxLength = 40
         Me.tbEspPassword.Name = "tbEspPassword"
         Me.tbEspPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.tbEspPassword.Size = New System.Drawing.Size(225, 20)
@@ -310,7 +295,6 @@ Partial Class DatosEsp
         'tbPersonaContacto
         '
         Me.tbPersonaContacto.Location = New System.Drawing.Point(547, 260)
-        Me.tbPersonaContacto.MaxLength = 40
         Me.tbPersonaContacto.Name = "tbPersonaContacto"
         Me.tbPersonaContacto.Size = New System.Drawing.Size(225, 20)
         Me.tbPersonaContacto.TabIndex = 15
@@ -325,7 +309,6 @@ Partial Class DatosEsp
         'tbTelContactoVox
         '
         Me.tbTelContactoVox.Location = New System.Drawing.Point(157, 290)
-        Me.tbTelContactoVox.MaxLength = 20
         Me.tbTelContactoVox.Name = "tbTelContactoVox"
         Me.tbTelContactoVox.Size = New System.Drawing.Size(225, 20)
         Me.tbTelContactoVox.TabIndex = 16
@@ -340,7 +323,6 @@ Partial Class DatosEsp
         'tbTelContactoExt
         '
         Me.tbTelContactoExt.Location = New System.Drawing.Point(547, 290)
-        Me.tbTelContactoExt.MaxLength = 10
         Me.tbTelContactoExt.Name = "tbTelContactoExt"
         Me.tbTelContactoExt.Size = New System.Drawing.Size(225, 20)
         Me.tbTelContactoExt.TabIndex = 17
@@ -355,7 +337,6 @@ Partial Class DatosEsp
         'tbTelContactoFax
         '
         Me.tbTelContactoFax.Location = New System.Drawing.Point(157, 320)
-        Me.tbTelContactoFax.MaxLength = 20
         Me.tbTelContactoFax.Name = "tbTelContactoFax"
         Me.tbTelContactoFax.Size = New System.Drawing.Size(225, 20)
         Me.tbTelContactoFax.TabIndex = 18
@@ -370,7 +351,6 @@ Partial Class DatosEsp
         'tbPersonaEmail
         '
         Me.tbPersonaEmail.Location = New System.Drawing.Point(547, 320)
-        Me.tbPersonaEmail.MaxLength = 60
         Me.tbPersonaEmail.Name = "tbPersonaEmail"
         Me.tbPersonaEmail.Size = New System.Drawing.Size(225, 20)
         Me.tbPersonaEmail.TabIndex = 19

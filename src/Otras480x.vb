@@ -606,12 +606,12 @@ Partial Public Class Otras480x
                     ' FlagStart stays True while the fields are filled and is cleared at the end
                     ' of a successful load.
                     Variables.FlagStart = True
-                    tbA01.Text = FormatNumber(reader("hIntPagDeu"))  'Monto del interes pagado o por pagar ene l plazo al 31 de diciem
-                    tbA02.Text = FormatNumber(reader("hHonOrigPre")) 'Monto del pago de honorarios del organismo financiero 
-                    tbA03.Text = FormatNumber(reader("hDescPres"))   'Importe de los descuentos de la fianza
-                    tbA04.Text = FormatNumber(reader("hRemInt"))     'Monto de intereses devengados pendientes de pago al 31 de dicembre del año del ejercicio
-                    tbA05.Text = FormatNumber(reader("hConProp"))    'Primas provisionales no devengdas que deberan regresar al servidor publico o patron en un plazo de 5 dias habiles, a partir de la cancelacion del prestamo
-                    tbA06.Text = FormatNumber(reader("hBalPrin"))    'Saldo del principal al 31 de diciembre del año del ejercicio
+                    tbA01.Text = FormatNumber(reader("hIntPagDeu"), 2, , , TriState.False)  'Monto del interes pagado o por pagar ene l plazo al 31 de diciem
+                    tbA02.Text = FormatNumber(reader("hHonOrigPre"), 2, , , TriState.False) 'Monto del pago de honorarios del organismo financiero 
+                    tbA03.Text = FormatNumber(reader("hDescPres"), 2, , , TriState.False)   'Importe de los descuentos de la fianza
+                    tbA04.Text = FormatNumber(reader("hRemInt"), 2, , , TriState.False)     'Monto de intereses devengados pendientes de pago al 31 de dicembre del año del ejercicio
+                    tbA05.Text = FormatNumber(reader("hConProp"), 2, , , TriState.False)    'Primas provisionales no devengdas que deberan regresar al servidor publico o patron en un plazo de 5 dias habiles, a partir de la cancelacion del prestamo
+                    tbA06.Text = FormatNumber(reader("hBalPrin"), 2, , , TriState.False)    'Saldo del principal al 31 de diciembre del año del ejercicio
                     tbA07.Text = reader("hNumCtaPres").ToString          'Financiamiento no. igual al numero de la cuenta del inmueble
                     tbA08.Text = CInt(reader("hTermPres")).ToString
                     tbA09.Text = reader("hSegSocCo").ToString           'Registro patronal con el          

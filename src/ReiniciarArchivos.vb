@@ -23,7 +23,7 @@ Public Class ReiniciarArchivos
     Private Sub ReiniciarProcess()
         Using cn As New MySqlConnection(Database.GetMariaConString)
             cn.Open()
-            ' Both commands run on this one transaction, and the commit comes only after both
+            ' The commands run on this one transaction, and the commit comes only after all
             ' succeed.
             Dim tx As MySqlTransaction = cn.BeginTransaction()
             Try
@@ -33,6 +33,11 @@ Public Class ReiniciarArchivos
                 End Using
 
                 err = "UPDATE contratados SET cBorrar = 0"
+                Using cmd As New MySqlCommand(err, cn, tx)
+                    cmd.ExecuteNonQuery()
+                End Using
+
+                err = "TRUNCATE TABLE totales"
                 Using cmd As New MySqlCommand(err, cn, tx)
                     cmd.ExecuteNonQuery()
                 End Using

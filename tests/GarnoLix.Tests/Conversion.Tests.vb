@@ -81,8 +81,8 @@ Public Class ConversionTests
     End Sub
 
     ''' <summary>"Convertir" y la espera del BackgroundWorker, contestando los mensajes.</summary>
-    Private Function Convertir(f As Form) As String
-        Using c As New Contestador()
+    Private Function Convertir(f As Form, ParamArray botones() As String) As String
+        Using c As New Contestador(botones)
             Clic(Campo(f, "ub2"))
             Dim hasta = Now.AddSeconds(60)
             Do While Campo(f, "bgConv").IsBusy AndAlso Now < hasta
@@ -122,13 +122,44 @@ Public Class ConversionTests
     End Sub
 
     <Fact>
+    Public Sub ConvertirOtraVezSustituyeLaCompaniaSiSeContestaSi()
+        Dim db = "ferreteria_lopez_" & Cli
+        Dim ruta = Sdf("Ferreteria Lopez " & Cli)
+        Dim f = Abrir()
+        Escoger(f, ruta)
+        Convertir(f)
+        Campo(f, "ck01").Checked = True
+        Clic(Campo(f, "ub4"))
+        ' Otra vez desde Crear/Editar: "Cancelar" no abre la compañía de la conversión anterior.
+        Dim crear As New CrearEditarComp()
+        Formas.Add(crear)
+        crear.Show()
+        Using c As New Contestador("Cancelar")
+            Clic(Campo(crear, "ub4"))
+        End Using
+        Assert.Equal(0, Variables.FlagM)
+        Assert.False(crear.IsDisposed)
+        ' Lo trabajado en la compañía convertida: "No" lo deja; "Sí" la sustituye con las filas del .sdf.
+        Ejecutar($"DELETE FROM `{db}`.pagos WHERE codigo='F002'")
+        Dim pagos = Function() String.Join(";", Valores($"SELECT CONCAT_WS(' ',codigo,pServPres) FROM `{db}`.pagos ORDER BY pID"))
+        f = Abrir()
+        Escoger(f, ruta)
+        Assert.Contains("¿Seguro de Sustituirlo?", Convertir(f, "No"))
+        Assert.Equal("F001 300.5000000000", pagos())
+        Convertir(f, "Sí")
+        Assert.True(Campo(f, "Panel2").Visible)
+        Assert.Equal("F001 300.5000000000;F002 400.0000000000", pagos())
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM sp_admin.sp_companies WHERE tenant_key=@t AND db_name=@d AND active=1", "@t", Cli, "@d", db))
+    End Sub
+
+    <Fact>
     Public Sub LaConversionRechazaLoQueNoPuede()
         Dim f = Abrir()
         ' Sin archivo escogido.
         Assert.Contains("Escoja la compañía a convertir", Convertir(f))
         ' Un nombre de base que ya existe en el servidor (aunque de otro cliente).
         Escoger(f, Sdf("Dratavio Admin"))
-        Assert.Contains("ya se había", Convertir(f))
+        Assert.Contains("ya se había", Convertir(f, "No"))
         ' Un .sdf sin tablas: el error del trabajo (un MessageBox, cuyo texto Mono dibuja), nada registrado ni creado.
         Escoger(f, Sdf("Vacia " & Cli, False))
         Assert.Equal(": OK", Convertir(f))

@@ -253,10 +253,14 @@ Public Class DialogosTests
         Assert.Equal("0", Valor($"SELECT COUNT(*) FROM `{db}`.pagos"))
     End Sub
 
-    ''' <summary>Llena los campos de DatosEsp (nombre del control sin "tb" = valor).</summary>
+    ''' <summary>Teclea los campos de DatosEsp (nombre del control sin "tb" = valor): un WM_CHAR por letra, como el teclado.</summary>
     Private Sub Llenar(f As Form, ParamArray pares() As String)
         For i = 0 To pares.Length - 2 Step 2
-            DirectCast(Campo(f, "tb" & pares(i)), Control).Text = pares(i + 1)
+            Dim t As TextBox = Campo(f, "tb" & pares(i))
+            t.Text = ""
+            For Each ch As Char In pares(i + 1)
+                Llamar(t, "WndProc", Message.Create(t.Handle, &H102, New IntPtr(AscW(ch)), IntPtr.Zero))
+            Next
         Next
     End Sub
 
@@ -269,7 +273,7 @@ Public Class DialogosTests
         End Using
         Dim f = Mostrar("DatosEsp")
         Llenar(f, "EspNom", "CONTABLES RIVERA", "EspDir1", "CALLE LUNA 5", "EspMun", "BAYAMON", "EspZip", "00959",
-               "EspSS", "584321987", "EspReg", "REG-445", "EspPTIN", "P01234567", "EspNomPatr", "RIVERA CPA INC", "EspSSPatr", "660111222",
+               "EspSS", "584-32-1987", "EspReg", "REG-8899", "EspPTIN", "P01234567", "EspNomPatr", "RIVERA CPA INC", "EspSSPatr", "660111222",
                "PersonaEmail", "rivera@example.com")
         DirectCast(Campo(f, "ckEspImpDatos"), CheckBox).Checked = True
         Assert.Contains("han sido salvados", Responder(Campo(f, "btnGuardar"), "OK"))
@@ -279,7 +283,8 @@ Public Class DialogosTests
         ' Leídos del archivo al volver a abrir la forma.
         FilesDef.DatosPrep = New FilesDef.DatosPreparador()
         Dim g = Mostrar("DatosEsp")
-        Assert.Equal("CONTABLES RIVERA/BAYAMON/00959/584321987/REG-445/RIVERA CPA INC/660111222/rivera@example.com/True",
+        ' Cada valor entero, también el seguro social con guiones y el registro de ocho.
+        Assert.Equal("CONTABLES RIVERA/BAYAMON/00959/584-32-1987/REG-8899/RIVERA CPA INC/660111222/rivera@example.com/True",
                      String.Join("/", {"EspNom", "EspMun", "EspZip", "EspSS", "EspReg", "EspNomPatr", "EspSSPatr", "PersonaEmail"}.Select(Function(n) DirectCast(Campo(g, "tb" & n), Control).Text)) &
                      "/" & DirectCast(Campo(g, "ckEspImpDatos"), CheckBox).Checked)
         Assert.Equal("CONTABLES RIVERA", FilesDef.DatosPrep.EspNom)

@@ -298,19 +298,19 @@ Public Class Otras480xTests
         F.rbT2.Checked = True
         Clic(F.ub1)
         Assert.Equal({$"1|C001|{Ano}|1250.75|95000.00|584123456|PEDRO SOTO|1|||", $"2|C002|{Ano}|300.00|0.00|||2|||"}, Filas())
-        ' Editar la segunda.
+        ' Editar la primera, sólo los intereses: el balance leído en su caja se registra igual.
         Clic(F.ub4)
-        Escoger("C002")
-        Assert.Equal("300.00", F.tbA01.Text)
-        Teclear(F.tbA01, "310.5")
-        Clic(F.ub1)
-        Assert.Equal($"2|C002|{Ano}|310.50|0.00|||2|||", Filas()(1))
-        ' Borrar la primera.
-        Clic(F.ub5)
         Escoger("C001")
+        Assert.Equal("1250.75", F.tbA01.Text)
+        Teclear(F.tbA01, "1310.5")
+        Clic(F.ub1)
+        Assert.Equal($"1|C001|{Ano}|1310.50|95000.00|584123456|PEDRO SOTO|1|||", Filas()(0))
+        ' Borrar la segunda.
+        Clic(F.ub5)
+        Escoger("C002")
         Assert.True(F.Panel4.Visible)
         Clic(F.ub8)
-        Assert.Equal({$"2|C002|{Ano}|310.50|0.00|||2|||"}, Filas())
+        Assert.Equal({$"1|C001|{Ano}|1310.50|95000.00|584123456|PEDRO SOTO|1|||"}, Filas())
     End Sub
 
     <Fact>

@@ -55,8 +55,8 @@ Public Class ServiciosTests
             Assert.Contains("Reinicio de la tabla de pagos completado", c.Todo)
             Assert.DoesNotContain("No se pudo abrir", c.Todo)
         End Using
-        ' Los pagos se vacían y cada contratado vuelve a cBorrar 0; totales no se toca. La compañía se reabre.
-        Assert.Equal("0 0 1", fila())
+        ' Los pagos y los totales se vacían y cada contratado vuelve a cBorrar 0. La compañía se reabre.
+        Assert.Equal("0 0 0", fila())
         Assert.True(f.IsDisposed)
         Assert.True(Variables.CompOn)
         Assert.Equal(Db, Variables.CompanyInUse)
