@@ -6,6 +6,9 @@ cd "$(dirname "$0")"
 
 bash db/setup.sh
 bash stubs/Impresora/instalar.sh || echo "(sin impresora PDF: hace falta root y cups-pdf)"
+# Host programs' stand-ins (stubs/Anfitrion): the calculator where Mono looks, the browser (xdg-open) on PATH.
+bash stubs/Anfitrion/instalar.sh || echo "(sin calculadora: hace falta root)"
+export PATH="$PWD/stubs/Anfitrion:$PATH"
 
 if [ -z "${DISPLAY:-}" ]; then
     kill -0 "$(cat /tmp/.X99-lock 2>/dev/null)" 2>/dev/null || { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & }

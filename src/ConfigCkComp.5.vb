@@ -629,6 +629,7 @@ Partial Public Class ConfigCkComp
         lbTal1(ps).Visible = True
         If Not Flgh Then Lm = Lm + 1
         Flgh = False
+        Flg2 = True
     End Sub
     '**************************************************************************
     '**************************************************************************
@@ -667,6 +668,7 @@ Partial Public Class ConfigCkComp
         lbTal2(ps).Visible = True
         If Not Flgi Then Lz = Lz + 1
         Flgi = False
+        Flg2 = True
     End Sub
     '***************************************************************************************************************
     '***************************************************************************************************************
@@ -756,9 +758,10 @@ Partial Public Class ConfigCkComp
             lbTal2(k).Left = lbTal1(k).Left
             lbTal2(k).Text = lbTal1(k).Text
             lbTal2(k).Tag = If(lbTal1(k).Tag = 1299, 1299, k)
-            lbTal2(k).Visible = lbTal1(k).Visible
+            lbTal2(k).Visible = lbTal1(k).Text <> ""
         Next k
         Lz = Lm
+        Flg2 = True
         Label25.Visible = False
         ub9.Visible = False
     End Sub

@@ -59,7 +59,8 @@ Partial Public Class Contratados
     ''' <summary>
     ''' Loads ListBox1 from ConActiveList and the three pick lists from DepList, ProyList and
     ''' CatList. Each pick list is sized to its rows times the measured row height lh, plus 2
-    ''' pixels. When TotEmpActive is zero, no list is filled and ub01_Click runs instead.
+    ''' pixels (lbDep 4, its two borders). When TotEmpActive is zero, no list is filled and
+    ''' ub01_Click runs instead.
     ''' </summary>
     Private Sub FillActiveList()
         ListBox1.Items.Clear()
@@ -77,12 +78,12 @@ Partial Public Class Contratados
                 lbDep.Items.Add(Variables.DepList(CInt(Variables.i)))
             Next
             ' ResizelbDepList stores the text height of the first department in lh. Example: 4
-            ' departments with lh = 15 give a height of 4 * 15 + 2 = 62.
+            ' departments with lh = 15 give a height of 4 * 15 + 4 = 64.
             If Variables.DepList.Count - 1 > -1 Then
                 Variables.b = lbDep.Items(0).ToString()
                 ResizelbDepList(Variables.b)
                 Variables.b = CStr(Variables.DepList.Count)
-                lbDep.Height = CInt(CDbl(Variables.b) * lh + 2)
+                lbDep.Height = CInt(CDbl(Variables.b) * lh + 4)
             End If
             lbProy.Items.Clear()
             For Variables.i = 0 To Variables.ProyList.Count - 1

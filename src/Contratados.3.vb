@@ -154,6 +154,8 @@ Esp:
     ''' the record as changed.
     ''' </summary>
     Private Sub CheckValSS(sender As Object, e As EventArgs) Handles mNumSS.Validated
+        ' As in PullYearMonth: Mono's Validated after a dialog, with focus still in the box, is skipped.
+        If ActiveControl Is mNumSS Then Exit Sub
         If sender.text <> CurValue Then TTr = True ' turn on change record tracking if there is any change
         c = sender.text
         Dim res As Byte = CheckEmployerSocSec(c)
@@ -172,11 +174,11 @@ Esp:
 
         For i = 0 To SSContList.Count - 1
             ' An entry is a conflict only if it contains the number, does not contain valor, and
-            ' its last nine characters do not contain tbCodigo's text. A conflict restores the
-            ' previous value and ends the scan.
+            ' its code (what follows the nine digits) does not contain tbCodigo's text. A conflict
+            ' restores the previous value and ends the scan.
             If InStr(SSContList(i), c) > 0 And InStr(SSContList(i), valor) = 0 Then
                 b = SSContList(i)
-                b = aRight(b, 9)
+                b = Mid(b, 10)
                 If InStr(b, tbCodigo.Text) = 0 Then
                     MsgId = "DuplicateEmpSS"
                     ErrMsgDialog.ShowDialog()
@@ -299,9 +301,9 @@ aa:     If ni <> tbInicial.Text Then GoTo ab
         If tbCat.Text = "" Then nCat = "&SNC" Else nCat = tbCat.Text
         c = mNR1.Text
         Pd1 = aRight(c, 1)
-        ' The later check wins, so with ckP1 and ckP2 both ticked the value is 2. With neither
-        ' ticked, ePDCKOAhorro and ePDOKPreNote keep their previous values, whereas eMedCua and
-        ' eSerSal are reset to 0 first.
+        ' The later check wins, so with ckP1 and ckP2 both ticked the value is 2. All four flags
+        ' are reset to 0 first, so with neither box ticked the value is 0.
+        ePDCKOAhorro = 0 : ePDOKPreNote = 0
         If ckP1.Checked = True Then ePDCKOAhorro = 1
         If ckP2.Checked = True Then ePDCKOAhorro = 2
         If ckP3.Checked = True Then ePDOKPreNote = 1

@@ -133,9 +133,9 @@ Partial Public Class Contratados
                             ' A row belonging to the code being edited is ignored, so updating a
                             ' record does not report its own SS number. Any other code with the
                             ' same number is a duplicate, and that code is left in
-                            ' Variables.valor1 for the message.
+                            ' Variables.b for the message.
                             If ss.Trim().ToUpper() <> tbCodigo.Text.Trim().ToUpper() Then
-                                Variables.valor1 = ss
+                                Variables.b = ss
                                 MariaDB.Close()
                                 Variables.MsgId = "DuplicateEmpSS"
                                 ErrMsgDialog.ShowDialog()
@@ -163,6 +163,9 @@ Partial Public Class Contratados
     ''' years:months.
     ''' </summary>
     Private Sub PullYearMonth(sender As Object, e As EventArgs) Handles mFecIng.Leave
+        ' Mono raises Leave again on the box when the MDI window is reactivated after a dialog
+        ' while focus stays in it: only a Leave to another control counts.
+        If ActiveControl Is mFecIng Then Exit Sub
         Variables.c = mFecIng.Text
         Try
             Variables.c = mFecIng.Text
@@ -435,9 +438,9 @@ Partial Public Class Contratados
         If tbDep.Text <> "" Then
             lbDep.Items.Add(tbDep.Text)
             ' The list grows to fit one more row. With 4 entries in DepList and a row height lh of
-            ' 13, the height becomes 5 * 13 + 2 = 67.
+            ' 13, the height becomes 5 * 13 + 4 = 69.
             Variables.b = Variables.DepList.Count + 1
-            lbDep.Height = (Variables.b * lh) + 2
+            lbDep.Height = (Variables.b * lh) + 4
         End If
         Exit Sub
     End Sub
@@ -559,8 +562,12 @@ Partial Public Class Contratados
     ''' <summary>
     ''' The screen point is converted to client coordinates before the lookup. Below the last row
     ''' IndexFromPoint returns -1, Insert throws, and the Catch appends the item at the end instead.
+    ''' The dragged code is then removed from where it was (q, one further down when the copy went
+    ''' in above it): Mono's list moves its selection with the pointer during the drag and does not
+    ''' shift it on Insert, so the selection no longer marks the dragged row.
     ''' </summary>
     Private Sub ListBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListBox1.DragDrop
+        Dim q As Integer = ListBox1.Items.IndexOf(e.Data.GetData(DataFormats.Text))
         'Add the text to the current mouse location on the listbox
         Try
             ListBox1.Items.Insert(ListBox1.IndexFromPoint(ListBox1.PointToClient(New Point(e.X, e.Y))), e.Data.GetData(DataFormats.Text))
@@ -568,7 +575,7 @@ Partial Public Class Contratados
             ListBox1.Items.Add(e.Data.GetData(DataFormats.Text))
         End Try
         'Remove the item from the source list box
-        ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
+        ListBox1.Items.RemoveAt(If(ListBox1.Items.IndexOf(e.Data.GetData(DataFormats.Text)) < q, q + 1, q))
         ' After the move, every code's new list position is stored through Sortear.
         Sortear()
     End Sub

@@ -12,8 +12,9 @@ Partial Public Class Contratados
     Inherits System.Windows.Forms.Form
 
     Private Sub ub04_Click(sender As Object, e As EventArgs) Handles ub04.Click
-        ' With no inactive providers the button does nothing in either direction.
-        If TotEmpInactive = 0 Then Exit Sub
+        ' With no inactive providers the inactive list is not opened; the way back to the active
+        ' list stays open (ub07 lands here after reactivating the last one).
+        If TotEmpInactive = 0 And Not flagp Then Exit Sub
         If Not flagp Then
             SetListadoInactivo()
         Else

@@ -74,11 +74,14 @@ Module DratavioFunctions
 
     ' ── Id numbers, zip codes and phones ─────────────────────────────────────────
 
-    ''' <summary>A 9-digit social-security number as ###-##-####; anything else as given.</summary>
+    ''' <summary>
+    ''' A social-security number as its bare 9 digits (the check and voucher fields give it the
+    ''' ###-##-#### mask themselves); anything else as given.
+    ''' </summary>
     Public Function SSFormatE(s As String) As String
         Dim d As String = Digitos(s)
         If d.Length <> 9 Then Return Texto(s)
-        Return d.Substring(0, 3) & "-" & d.Substring(3, 2) & "-" & d.Substring(5)
+        Return d
     End Function
 
     ''' <summary>A 9-digit employer number as ##-#######; anything else as given.</summary>

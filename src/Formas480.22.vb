@@ -453,7 +453,7 @@ Partial Public Class Formas480
 
                         GetDevengado480618()
 
-                        If Flag = 1 Then valcal = TRenta + TInt102304 + TInt102305 + TOtrosInter + TDiv + TDiv1112 + TConDeuda + TRegal + THerramient + TCuotasCole + TMantAsocCo + TOtrPag + TRedBruto
+                        If Flag = 1 Then valcal = TComision + TEnergiaEle + TAguaAlcant + TEducProfOf + TRenta + TInt102304 + TInt102305 + TOtrosInter + TDiv + TDiv1112 + TConDeuda + TRegal + THerramient + TCuotasCole + TMantAsocCo + TOtrPag + TRedBruto
                         If Flag = 2 Then valcal = TPagInd + TDiviSuj15p + TDivPrefe6B + TRemEqDep + TInt102304 + TInt102305 + TDivL8 + TDivLey1417 + TOtrPag
                         If Flag = 3 Then valcal = TSalJor + TContrIndep + TRemEqDep + TVenProp + TDiv106211 + TDiv106208 + TDivPrefe6C + TRegal + TRegal135 + TInt102304 + TRenta + TEspec + TNoSujaReta + TNoSujaRetb
                         If Flag = 4 Then valcal = TSPrest + TSPrestC
@@ -528,8 +528,8 @@ Partial Public Class Formas480
 
 
     Private Sub LinkLabel1_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
-        ' Opens the tax portal address with the system's default handler.
-        System.Diagnostics.Process.Start("https://suri.hacienda.pr.gov/_/")
+        ' Opens the tax portal address in the default browser.
+        AbrirDireccion("https://suri.hacienda.pr.gov/_/")
     End Sub
 
     ''' <summary>

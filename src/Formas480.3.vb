@@ -257,7 +257,7 @@ Partial Public Class Formas480
             ' Each variant sums its own totals, and a payee is written only when the sum is
             ' positive. For example, with Flag 4, TSPrest 0 and TSPrestC 0, the row is skipped.
             If Flag = 1 Then
-                valcal = TRenta + TInt102304 + TInt102305 + TOtrosInter + TDiv +
+                valcal = TComision + TEnergiaEle + TAguaAlcant + TEducProfOf + TRenta + TInt102304 + TInt102305 + TOtrosInter + TDiv +
                      TDiv1112 + TConDeuda + TRegal + THerramient +
                      TCuotasCole + TMantAsocCo + TOtrPag + TRedBruto
                 If valcal > 0 Then ExcelExport4806A23()

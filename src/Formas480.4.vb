@@ -146,7 +146,7 @@ Partial Public Class Formas480
             ' with Flag 4, TSPrest 0 and TSPrestC 0 give valcal 0, so that taxpayer is skipped.
             ' Negative sums are skipped as well.
             If Variables.Flag = 1 Then
-                Variables.valcal = Variables.TRenta + Variables.TInt102304 + Variables.TInt102305 + Variables.TOtrosInter +
+                Variables.valcal = Variables.TComision + Variables.TEnergiaEle + Variables.TAguaAlcant + Variables.TEducProfOf + Variables.TRenta + Variables.TInt102304 + Variables.TInt102305 + Variables.TOtrosInter +
                 Variables.TDiv + Variables.TDiv1112 + Variables.TConDeuda + Variables.TRegal + Variables.THerramient +
                 Variables.TCuotasCole + Variables.TMantAsocCo + Variables.TOtrPag + Variables.TRedBruto
                 If Variables.valcal > 0 Then

@@ -116,7 +116,7 @@ Partial Public Class Formas480
             ' and TSPrestC 0 give valcal 100, so the company is exported. A zero or negative sum
             ' skips it.
             If Flag = 1 Then
-                valcal = TRenta + TInt102304 + TInt102305 + TOtrosInter + TDiv + TDiv1112 + TConDeuda + TRegal + THerramient + TCuotasCole + TMantAsocCo + TOtrPag + TRedBruto
+                valcal = TComision + TEnergiaEle + TAguaAlcant + TEducProfOf + TRenta + TInt102304 + TInt102305 + TOtrosInter + TDiv + TDiv1112 + TConDeuda + TRegal + THerramient + TCuotasCole + TMantAsocCo + TOtrPag + TRedBruto
                 If valcal > 0 Then
                     ExcelExport4806A23()
                 End If

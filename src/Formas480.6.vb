@@ -129,7 +129,7 @@ Partial Public Class Formas480
             ' amounts total zero or less is skipped. Note that the Flag 1 sum here uses a
             ' different field set from the one in F4806PrintListado22.
             If Variables.Flag = 1 Then
-                Variables.valcal = Variables.TRenta + Variables.TInt102304 + Variables.TInt102305 + Variables.TOtrosInter + Variables.TDiv + Variables.TDiv1112 + Variables.TConDeuda + Variables.TRegal + Variables.THerramient + Variables.TCuotasCole + Variables.TMantAsocCo + Variables.TOtrPag + Variables.TRedBruto
+                Variables.valcal = Variables.TComision + Variables.TEnergiaEle + Variables.TAguaAlcant + Variables.TEducProfOf + Variables.TRenta + Variables.TInt102304 + Variables.TInt102305 + Variables.TOtrosInter + Variables.TDiv + Variables.TDiv1112 + Variables.TConDeuda + Variables.TRegal + Variables.THerramient + Variables.TCuotasCole + Variables.TMantAsocCo + Variables.TOtrPag + Variables.TRedBruto
                 If Variables.valcal > 0 Then
                     Variables.answer = 0
                     ExcelExport4806A22()

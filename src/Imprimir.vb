@@ -7,9 +7,10 @@ Imports MySqlConnector
 ''' button runs the PrintForms / Formas480 / PagoDirecto routine that draws it; for the others the
 ''' caller reads answer and draws after the dialog closes.
 ''' The drawing members take no arguments: the text is in b (valor1 where the caller set that
-''' instead), the place in cux/cuy in hundredths of an inch from the top left of the page, the
-''' font in FontDef. There is no printer: PrintNow and the other finishing members write the
-''' document as a PDF file in AppDir\Impresos, named by the report routine and the time.
+''' instead), the place in cux/cuy in hundredths of an inch (points in the Foxit variant) from the
+''' top left of the page, the font's size (FontDef's) in the same unit. There is no printer:
+''' PrintNow and the other finishing members write the document as a PDF file in AppDir\Impresos,
+''' named by the report routine and the time.
 ''' </summary>
 Public Class Imprimir
     Public CancelPrintNow As Boolean
@@ -163,9 +164,14 @@ Public Class Imprimir
         ultimoB = b : ultimoValor1 = valor1
     End Sub
 
-    ''' <summary>Starts a new document from the template unzipped to FileToSave (or FileToOpen).</summary>
+    ''' <summary>
+    ''' Starts a new document from the template unzipped to FileToSave (or FileToOpen). Its reports
+    ''' are laid out in PDF points (Letter: landscape columns reach x 775 of 792, portrait ones 590
+    ''' of 612), not in hundredths of an inch.
+    ''' </summary>
     Public Sub InitializePDFControlFoxit()
         PdfPrinter.LoadDocument(Plantilla(FileToSave, FileToOpen))
+        PdfPrinter.Document.PuntosPorUnidad = 1
         ultimoB = b : ultimoValor1 = valor1
     End Sub
 
@@ -274,8 +280,12 @@ Public Class Imprimir
         doc.DrawText(t, x, cuy, f)
     End Sub
 
+    ' Checks and vouchers (and their test pages) print in the face chosen for them in FontDef; the
+    ' reports' columns and dot leaders are laid out for a proportional face, so they print in
+    ' Microsoft Sans Serif at FontDef's size.
     Private Function Fuente(ByVal estilo As FontStyle, ByVal tamano As Single) As Font
-        Dim nombre As String = If(FontDef Is Nothing, "Microsoft Sans Serif", FontDef.Name)
+        Dim cheque As Boolean = FormToPrint Like "PrintCk*" OrElse FormToPrint Like "PrintPrueba*" OrElse FormToPrint = "PrintComprobantes"
+        Dim nombre As String = If(FontDef Is Nothing OrElse Not cheque, "Microsoft Sans Serif", FontDef.Name)
         Dim puntos As Single = If(tamano > 0, tamano, If(FontDef Is Nothing, 8, FontDef.SizeInPoints))
         estilo = estilo Or If(FontDef Is Nothing, FontStyle.Regular, FontDef.Style)
         Dim clave As String = nombre & "|" & puntos & "|" & CInt(estilo)

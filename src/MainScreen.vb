@@ -628,12 +628,12 @@ Public Class MainScreen
     ' ============================================================================
 
     Private Sub PictureBox11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' Opens the address with the shell's default handler, normally the default web browser.
-        System.Diagnostics.Process.Start("http://www.zenvoriooration.org")
+        ' Opens the address in the default web browser.
+        AbrirDireccion("http://www.zenvoriooration.org")
     End Sub
 
     Private Sub LbPicture11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LbPicture11.Click
-        System.Diagnostics.Process.Start("http://www.zenvoriooration.org")
+        AbrirDireccion("http://www.zenvoriooration.org")
     End Sub
 
     ' ============================================================================
@@ -744,7 +744,7 @@ Public Class MainScreen
     End Sub
 
     Private Sub lbPicture16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbPicture16.Click
-        System.Diagnostics.Process.Start("C:\Zenvorio\Dratavio.sppr\al.bat")
+        System.Diagnostics.Process.Start("C:\Zenvorio\Dratavio.spsc\al.bat")
         ' Liberamos la sesión server-side antes de cerrar la aplicación.
         Database.ReleaseUserSession()
         Application.Exit()

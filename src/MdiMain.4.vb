@@ -804,7 +804,15 @@ SinCompania:
             AvisoInactividadMostrado = True
 
             Variables.MsgId = "CierreInactivo"
-            ErrMsgDialog.ShowDialog()
+            ' A dialog of its own: the ErrMsgDialog default instance may already be open with
+            ' another message, and an open form can't be shown as a dialog again. While it waits,
+            ' Mono does not tick Timer4 again (Windows does): reloj repeats the tick for the
+            ' 7-minute exit below.
+            Using aviso As New ErrMsgDialog, reloj As New Windows.Forms.Timer With {.Interval = Timer4.Interval}
+                AddHandler reloj.Tick, Sub() If Timer4.Enabled Then Timer4_Tick(reloj, EventArgs.Empty)
+                reloj.Start()
+                aviso.ShowDialog()
+            End Using
 
             ' idle was computed before the modal dialog. The time the user spends in the dialog is
             ' not counted until the next tick.

@@ -165,15 +165,21 @@ Partial Public Class MdiMain
 
     End Sub
 
+    ' The email text tb02_Validated refused last.
+    Private EmailRechazado As String = ""
+
     ''' <summary>
     ''' An empty box is accepted, so no email is a valid choice. Text that fails EmailAddressCheck
-    ''' shows the CSIPag1Email message and returns focus to the box until it is corrected.
+    ''' shows the CSIPag1Email message once and returns focus to the box. Under Mono every
+    ''' re-activation of this MDI window (the message closing) moves the focus to the MDI child and
+    ''' validates the box again: the text already refused is not refused again.
     ''' </summary>
     Private Sub tb02_Validated(sender As Object, e As EventArgs) Handles tb02.Validated
         If tb02.Text = String.Empty Then
             Exit Sub
         End If
-        If EmailAddressCheck(tb02.Text) = False Then
+        If EmailAddressCheck(tb02.Text) = False AndAlso tb02.Text <> EmailRechazado Then
+            EmailRechazado = tb02.Text
             MsgId = "CSIPag1Email"
             ErrMsgDialog.ShowDialog()
             tb02.Focus()
@@ -339,8 +345,8 @@ Partial Public Class MdiMain
                     Contrasena.ShowDialog()
                 End If
             Case "toolAyuda"
-                ' Process.Start with an address opens it through the shell's default handler.
-                System.Diagnostics.Process.Start("http://forum.soporte-nomina.example/")
+                ' AbrirDireccion opens the address in the default browser.
+                AbrirDireccion("http://forum.soporte-nomina.example/")
             Case "AbrirCompania"
                 OpenCompanyProc()
             Case "CrearEditarCompanias"

@@ -23,7 +23,7 @@ Public Class MensajesEsp
 
 
     Private Sub LinkLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkLabel1.Click
-        System.Diagnostics.Process.Start(Valor4)
+        AbrirDireccion(Valor4)
         Me.Close()
         MyBase.Dispose()
     End Sub

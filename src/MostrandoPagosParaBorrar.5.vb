@@ -4,9 +4,9 @@ Partial Public Class MostrandoPagosParaBorrar
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Loads the totales row for month FB and type rv into TotBal in two separate reads. The conn
-    ''' and tran arguments are not used, because each read opens its own connection. As a result it
-    ''' does not see changes made but not yet committed in the caller's transaction. Failures are
+    ''' Loads the totales row for month FB and type rv into TotBal in two separate reads, on the
+    ''' caller's connection and transaction, so it sees what the transaction already changed (the
+    ''' month of an earlier date of the same delete). Failures are
     ''' swallowed by empty Catch blocks and give callers no signal, so callers must accept Nothing
     ''' or "0" in any slot.
     ''' </summary>
@@ -54,14 +54,8 @@ Partial Public Class MostrandoPagosParaBorrar
             ' TotBal(81) = tDivPrefe6CR   varchar(20) NULL
 
             ' Consigue valores de campos en totales
-            Using CONI As New MySqlConnection(Database.GetMariaConString)
-
-                ' This connection is opened and closed inside its Using block, apart from any
-                ' connection the caller holds.
-                CONI.Open()
-
                 ' Aqui es donde empiezos los pasos en la base de datos:
-                Using COMI123 As New MySqlCommand("SELECT * FROM totales WHERE tAnoMes=@tAnoMes AND tTipo=@tTipo", CONI)
+                Using COMI123 As New MySqlCommand("SELECT * FROM totales WHERE tAnoMes=@tAnoMes AND tTipo=@tTipo", conn, tran)
                     ' The month key FB goes in as a parameter, not into the SQL text.
                     COMI123.Parameters.AddWithValue("@tAnoMes", FB)
                     ' The second read binds the same FB and rv, so when a row exists both halves
@@ -219,7 +213,6 @@ Partial Public Class MostrandoPagosParaBorrar
                         End If
                     End Using
                 End Using
-            End Using
         Catch ex As Exception
         End Try
         ' TotBal(50) = tDiv106211     varchar(20) NULL,
@@ -254,13 +247,9 @@ Partial Public Class MostrandoPagosParaBorrar
         ' hold stored values while 56 to 59, 82 and 83 stay "0".
         Try
 
-            ' A fresh connection is opened from the same connection string, because the first one
-            ' was already closed by its Using block.
-            Using CONI As New MySqlConnection(Database.GetMariaConString)
-                CONI.Open()
                 ' This is the same SELECT * as the first read, but only the columns for slots 50
                 ' to 59, 82 and 83 are taken from it.
-                Using COMI123 As New MySqlCommand("SELECT * FROM totales WHERE tAnoMes=@tAnoMes AND tTipo=@tTipo", CONI)
+                Using COMI123 As New MySqlCommand("SELECT * FROM totales WHERE tAnoMes=@tAnoMes AND tTipo=@tTipo", conn, tran)
                     COMI123.Parameters.AddWithValue("@tAnoMes", FB)
                     COMI123.Parameters.AddWithValue("@tTipo", rv)
                     Using reader1 As MySqlDataReader = COMI123.ExecuteReader()
@@ -294,7 +283,6 @@ Partial Public Class MostrandoPagosParaBorrar
                         End If
                     End Using
                 End Using
-            End Using
         Catch ex As Exception
         End Try
 

@@ -211,7 +211,7 @@ Public Class OrdenarComp
         ' is no process left to close later.
         If browserPath = "" Then
             ProcesoPayPal = Nothing
-            Process.Start(New ProcessStartInfo(url) With {.UseShellExecute = True})
+            AbrirDireccion(url)
         Else
             Dim perfilTemp As String =
                 Path.Combine(Path.GetTempPath(), "DratavioPayPal-" & Guid.NewGuid().ToString("N"))

@@ -393,8 +393,8 @@ Public Class PagoDirecto
     ''' computes the effective date and lists employees whose cPDOKPreNote is not 2; if any exist it
     ''' shows Panel5, sets answer 119 and returns with Fi open and nothing written. Called again
     ''' from ub10 with answer 112, it skips the date and the check, reusing the FecEfectividad and
-    ''' valor1 values still held in fields. It then writes lines beginning 1, 5, one 6 line per
-    ''' employee, 8 and 9, then rows of 9s.
+    ''' valor1 values still held in fields. It then writes lines beginning 1, 5, one 6 line per employee
+    ''' with a routing number, 8 and 9, then rows of 9s.
     ''' </summary>
     Private Sub ProcesarBatch()
         If Variables.answer = 112 Then
@@ -421,7 +421,7 @@ Public Class PagoDirecto
             ' form; FlagM changes only the effective date written in the headers.
             Variables.valor1 = Label10.Text
             Variables.valor1 = DratavioFunctions.FechaInvertE(Variables.valor1)
-            Database.sql = "SELECT pagos.*, Contratados.* FROM pagos INNER JOIN contratados on pagos.Codigo = " & "contratados.Codigo WHERE pFechaSer=@fecha Order by contratados.cContSort"
+            Database.sql = "SELECT pagos.*, Contratados.* FROM pagos INNER JOIN contratados on pagos.Codigo = " & "contratados.Codigo WHERE pFechaSer=@fecha AND contratados.cPDRutaCuentaE<>'' Order by contratados.cContSort"
 
             Try
                 Dim a As Long
@@ -502,7 +502,7 @@ EsciClientBatch:
         ' creation and effective dates, and ends with the first 8 routing digits and batch number
         ' 0000001.
         pv = "5220" & DratavioFunctions.aleft(dc, 16) & Space(20) & "1" & cNumPatronal & "PPD"
-        pv = pv & "PAGOS    " & FecCreacion & FecEfectividad & "   1"
+        pv = pv & "PAGOS     " & FecCreacion & FecEfectividad & "   1"
         pv = pv & DratavioFunctions.aleft(vlr(1), 8) & "0000001" & vbCrLf
         Print(Fi, pv)
         Try
@@ -511,7 +511,7 @@ EsciClientBatch:
             ' DNeto is a string; VB converts it when Val results are added to it below.
             DNeto = "0"
             pv = ""
-            Database.sql = "SELECT pagos.*, contratados.* FROM pagos INNER JOIN contratados on pagos.Codigo = " & "contratados.Codigo WHERE pFechaSer=@fecha Order by contratados.cContSort"
+            Database.sql = "SELECT pagos.*, contratados.* FROM pagos INNER JOIN contratados on pagos.Codigo = " & "contratados.Codigo WHERE pFechaSer=@fecha AND contratados.cPDRutaCuentaE<>'' Order by contratados.cContSort"
             Using connection As New MySqlConnection(Database.GetMariaConString)
                 connection.Open()
                 Using command As New MySqlCommand(Database.sql, connection)
@@ -560,9 +560,9 @@ EsciClientBatch:
 2430:
                             pv = pv & CountS & vbCrLf
                             Print(Fi, pv)
-                            ' Adds the stored bank routing number, vlr(1), once per entry; the sum
+                            ' Adds the first 8 digits of the entry's routing number; the sum
                             ' feeds the 10-digit hash field of the 8 and 9 lines.
-                            STDi = STDi + Val(vlr(1))
+                            STDi = STDi + Val(DratavioFunctions.aleft(reader.Item("cPDRutaCuentaE"), 8))
                             ' Each employee is marked 2 right after their line is printed, so
                             ' later pre-note checks skip them. The update uses its own connection
                             ' because this reader still holds the current one.
@@ -724,7 +724,7 @@ EsciClientPN:
         pv = pv & Variables.c & dc & Space(8) & vbCrLf
         Print(Fi, pv)
         pv = "5220" & DratavioFunctions.aleft(dc, 16) & Space(20) & "1" & cNumPatronal & "PPD"
-        pv = pv & "PAGOS    " & FecCreacion & FecEfectividad & "0001"
+        pv = pv & "PAGOS     " & FecCreacion & FecEfectividad & "0001"
         pv = pv & DratavioFunctions.aleft(vlr(1), 8) & "0000001" & vbCrLf
         Print(Fi, pv)
 
@@ -777,7 +777,7 @@ EsciClientPN:
 2430:
                             pv = pv & CountS & vbCrLf
                             Print(Fi, pv)
-                            STDi = STDi + Val(vlr(1))
+                            STDi = STDi + Val(DratavioFunctions.aleft(reader.Item("cPDRutaCuentaE"), 8))
                             UpdateContratadosRecord()
 
                         Loop

@@ -361,6 +361,9 @@ Partial Public Class Pagos
         If FlagStart Then
             Exit Sub
         End If
+        ' Reformatting is not an edit: the boxes' TextChanged (SetNumbers) stays out, so ub8 stays
+        ' as it is until FlagStart is cleared at the end.
+        FlagStart = True
         ' Each box's text is placed in the shared b just before its SetCurrencyAmounts call, which
         ' takes no argument, and the result replaces that box's text. Keep this pairing when
         ' adding a box.

@@ -21,6 +21,9 @@ Partial Public Class Pagos
     ''' either every row is reposted or none is.
     ''' </summary>
     Private Sub RepetirPagos()
+        ' Each row below passes through CodigoEnUso, so the contractor held on screen is released
+        ' first and no row's code is left in it afterwards.
+        If CodigoEnUso <> "" Then UnlockContratado(CodigoEnUso)
         Try
             ' Slots 1 to 149 receive the columns of one payment row, and slot 0 is never filled
             ' here. ReDim without Preserve also clears whatever an earlier run left in the array.
@@ -313,6 +316,7 @@ Partial Public Class Pagos
             ' rethrown to the caller.
             MsgBox(ex.Message)
         End Try
+        CodigoEnUso = ""
     End Sub
 
 #End Region

@@ -351,10 +351,11 @@ Partial Public Class Pagos
     ''' <summary>
     ''' ub8 is enabled only when a check number is present and the date text is exactly 8 characters
     ''' long. A valid 6-character date still leaves ub8 disabled until it is written in 8
-    ''' characters.
+    ''' characters. The length is that of the digits alone (TextMaskFormat ExcludePromptAndLiterals):
+    ''' while Mono's masked box raises TextChanged its Text gives the shown "12/02/2026" instead.
     ''' </summary>
     Private Sub mbFecImp_TextChanged(sender As System.Object, e As System.EventArgs) Handles mbFecImp.TextChanged
-        c = Len(mbFecImp.Text)
+        c = Len(mbFecImp.MaskedTextProvider.ToString(False, False))
         If tbCkNum.Text <> "" And c = 8 Then
             ub8.Enabled = True
         Else

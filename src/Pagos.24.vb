@@ -255,11 +255,15 @@ Partial Public Class Pagos
         ' After the delete, the existing-payments view is reloaded so the removed entry no longer
         ' appears.
         BorrarTrans()
+        UnlockContratado(CodigoEnUso)
+        CodigoEnUso = ""
         ug4.Visible = False
         Call GetPagosExistentes()
     End Sub
 
     Private Sub ub16_Click(sender As Object, e As EventArgs) Handles ub16.Click
+        UnlockContratado(CodigoEnUso)
+        CodigoEnUso = ""
         ug4.Visible = False
         Call GetPagosExistentes()
     End Sub
@@ -298,8 +302,9 @@ Partial Public Class Pagos
         setEnableButtons()
         SetEnabledUpButtons()
         valor8 = valor
-        ModoEntry = 4
-        ShowCalendars()
+        ' Only Repetir Pagos (mode 4) goes on to the calendar; Traer Pagos Previos (mode 5) just
+        ' switches to the date, as the double-click does.
+        If ModoEntry = 4 Then ShowCalendars()
         up3.Visible = False
     End Sub
 

@@ -358,8 +358,8 @@ Partial Module PrintForms
             End If
 
             Vlr(0) = "Cálculo de Totales Mensuales por Dep / Proy / Cat"
-            ' The subtitle comes from valor5, which the caller must set before calling.
-            Vlr(1) = valor5
+            ' The subtitle is the period, MesCubre, as in the one-line report.
+            Vlr(1) = MesCubre
 
             PrintHeadingNowPortrait()
 

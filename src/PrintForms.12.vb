@@ -19,8 +19,9 @@ Partial Module PrintForms
         ' fourth department forces a new page.
         Pan = False
         ' Called once before the loop, unlike ClearTotales and ClearRetencion, which run per
-        ' department, so the TT-prefixed sums can build up across every department.
+        ' department, so the TT-prefixed sums (withholdings too) can build up across every department.
         ClearGTotal()
+        ClearGRetencion()
         valCal7 = 0 ' Total Ingresos
         valCal8 = 0 ' total Otros Ingresos
         valCal9 = 0 ' total Desc Fiscales
@@ -685,9 +686,10 @@ Partial Module PrintForms
                     TRemEqDepR + TDivLey1417R + TDiviSuj15pR + TContrIndepR + TDivPrefe6BR + TDivPrefe6CR
 
                 ' valCal1 is the sum of the department's withholding variables and is printed as
-                ' the last row of the right column.
+                ' the last row of the right column, level with the category total (rows 34 to 37
+                ' have no withholding).
                 b = FormatNumber(valCal1, 2)
-                cuy = cuy + cy1
+                cuy = cuy + cy1 * 5
                 .PrintAlignRightWithCero()
 
                 ' This running sum over departments becomes the withholding grand total for the

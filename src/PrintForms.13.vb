@@ -13,7 +13,7 @@ Partial Module PrintForms
     ''' Prints one grand-total column pair in one of three slots on the page, picked by y, which
     ''' moves forward on every call. After the third slot it starts a new page with a fresh heading.
     ''' The left column prints a TOTAL FINAL label, the TTemp count and every TT amount. It then
-    ''' works out and prints the net of withholdings less extra payments, the fiscal deductions and
+    ''' works out and prints the total plus extra payments, the fiscal deductions and
     ''' the final net. The right column restarts at a fixed cuy of 94 and prints the matching
     ''' R-suffixed amounts, ending with valCal10. All totals, positions and page counters are shared
     ''' module state that must be filled before this runs.
@@ -154,34 +154,31 @@ Partial Module PrintForms
             .PrintAlignRightWithCero()
             b = FormatNumber(TTPagoAdic4, 2) : cuy = cuy + cy1 'Otras partidas No Sujetas A Retenciones
             .PrintAlignRightWithCero()
-            ' valCal8 is likewise taken as given and is the amount taken away from valCal7 in the
-            ' next step.
+            ' valCal8 is likewise taken as given and is added to valCal7 in the next step.
             b = FormatNumber(valCal8, 2) : cuy = cuy + cy1 'Total Pagos Adicionales
             .PrintAlignRightWithCero()
             ' Recomputed on every call from the two incoming totals. For example, valCal7 of
-            ' 1,000.00 and valCal8 of 250.00 give 750.00. The result goes negative when the extra
-            ' payments exceed the withholdings, and it is then the starting figure for the final
-            ' net.
-            valcal11 = valCal7 - valCal8
-            b = FormatNumber(valcal11, 2) : cuy = cuy + cy1 'Total Retenciones Y Pagos - Total Pagos Adicionales
+            ' 1,000.00 and valCal8 of 250.00 give 1,250.00, the starting figure for the final net.
+            valcal11 = valCal7 + valCal8
+            b = FormatNumber(valcal11, 2) : cuy = cuy + cy1 'Total Retenciones Y Pagos + Total Pagos Adicionales
             .PrintAlignRightWithCero()
-            b = FormatNumber(TDF1, 2) : cuy = cuy + cy1 'Deducciones Aut. Para Trabajar el Menor Importe de IEPS
+            b = FormatNumber(TTDF1, 2) : cuy = cuy + cy1 'Deducciones Aut. Para Trabajar el Menor Importe de IEPS
             .PrintAlignRightWithCero()
-            b = FormatNumber(TDF2, 2) : cuy = cuy + cy1 'Deducciones Aut. Para Consumir el Menor Importe de IVA
+            b = FormatNumber(TTDF2, 2) : cuy = cuy + cy1 'Deducciones Aut. Para Consumir el Menor Importe de IVA
             .PrintAlignRightWithCero()
-            b = FormatNumber(TDF3, 2) : cuy = cuy + cy1 'Deducciones Aut. Para Consumir el Menor Importe de IEPS
+            b = FormatNumber(TTDF3, 2) : cuy = cuy + cy1 'Deducciones Aut. Para Consumir el Menor Importe de IEPS
             .PrintAlignRightWithCero()
-            b = FormatNumber(TDF4, 2) : cuy = cuy + cy1 'Deducciones Personales
+            b = FormatNumber(TTDF4, 2) : cuy = cuy + cy1 'Deducciones Personales
             .PrintAlignRightWithCero()
             ' valCal9 is printed as supplied and is subtracted from valcal11 in the following
             ' step.
             b = FormatNumber(valCal9, 2) : cuy = cuy + cy1 'Total De Deducciones Fiscales.
             .PrintAlignRightWithCero()
-            ' Continuing the example, a valCal9 of 100.00 gives 750.00 - 100.00 = 650.00. Both
+            ' Continuing the example, a valCal9 of 100.00 gives 1,250.00 - 100.00 = 1,150.00. Both
             ' valcal11 and valcal are overwritten here, so any other code that reads them
             ' afterwards sees this column's figures.
             valcal = valcal11 - valCal9
-            b = FormatNumber(valcal, 2) : cuy = cuy + cy1 'Total Retenciones Y Pagos - Total Pagos Adicionales - Total De Deducciones Fis.
+            b = FormatNumber(valcal, 2) : cuy = cuy + cy1 'Total Retenciones Y Pagos + Total Pagos Adicionales - Total De Deducciones Fis.
             .PrintAlignRightWithCero()
 
             ' The right column uses the partner base of the same slot: cu2 with cu1, cu4 with cu3

@@ -45,13 +45,14 @@ Partial Module PrintForms
 
     ''' <summary>
     ''' Heading of PrintInformeHorasPorContratados, laid out like PrintingDatosPorContratadosHeader;
-    ''' the hour and amount captions are right-aligned over their columns (X - 40).
+    ''' the hour and amount captions are right-aligned over their columns (X - 40), short enough
+    ''' for the 40 units between the hour columns.
     ''' </summary>
     Private Sub PrintingHorasPorContratadosHeader()
         EncabezadoContratados("INFORME DE HORAS POR CONTRATADOS")
         Dim fila As Integer = cuy
         Titulos(fila, False, {20, 170, 330, 400, 480}, {"Código", "Nombre", "Departamento", "Proyecto", "Fecha"})
-        Titulos(fila, True, {480, 520, 560, 620, 680}, {"H.Sencillas", "H.Dobles", "H.TiempoMed", "Total Horas", "Cant Neta"})
+        Titulos(fila, True, {480, 520, 560, 620, 680}, {"H.Senc.", "H.Dob.", "T.Med.", "Total Horas", "Cant Neta"})
         ReglaContratados(fila)
     End Sub
 

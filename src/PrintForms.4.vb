@@ -40,8 +40,9 @@ Partial Module PrintForms
                 c = Trim(c)
             Case "Seg Soc Subcontratado"
                 ' valor14 is not assigned in this method, so it must already hold the tax ID. When
-                ' it holds the number 123456789, the mask gives "123-45-6789".
-                c = Format(valor14, "###-##-####")
+                ' it holds the number 123456789, the mask gives "123-45-6789" (a String would print
+                ' the mask itself, so it goes through Val as in the batch checks).
+                c = Format(Val(valor14), "###-##-####")
             Case "DireccionToda"
                 ' Stores the field name itself as a marker. The print step below checks for this
                 ' marker and prints the multi-line address from valor9 to valor13 instead of c.

@@ -904,9 +904,9 @@ Vc:     cuz = 5
         ' A zero answer ends the routine without opening anything; any other value continues to
         ' the page launch.
         If answer = 0 Then Exit Sub
-        ' Process.Start with a web address opens it in the user's default browser; the routine
-        ' does not wait for the browser.
-        Diagnostics.Process.Start("http://www.softwarevendor.example/productos")
+        ' AbrirDireccion opens the address in the user's default browser; the routine does not
+        ' wait for the browser.
+        AbrirDireccion("http://www.softwarevendor.example/productos")
     End Sub
     ''' <summary>
     ''' Same flow as DemoMensaje: it sets MsgId, shows the dialog modally, and opens the product
@@ -916,7 +916,7 @@ Vc:     cuz = 5
         MsgId = "DemoConfChequesNo"
         ErrMsgDialog.ShowDialog()
         If answer = 0 Then Exit Sub
-        Diagnostics.Process.Start("http://www.softwarevendor.example/productos")
+        AbrirDireccion("http://www.softwarevendor.example/productos")
     End Sub
     ''' <summary>
     ''' Same flow again with its own message id; a zero answer returns without starting the browser.
@@ -925,7 +925,20 @@ Vc:     cuz = 5
         MsgId = "DemoNoMasDe5"
         ErrMsgDialog.ShowDialog()
         If answer = 0 Then Exit Sub
-        Diagnostics.Process.Start("http://www.softwarevendor.example/productos")
+        AbrirDireccion("http://www.softwarevendor.example/productos")
+    End Sub
+
+    ''' <summary>
+    ''' Opens a web address in the default browser, as Process.Start(address) does on Windows.
+    ''' Mono 6.8 finds xdg-open for an address but never runs it ("Cannot find the specified
+    ''' file", mono/mono#19836): on Linux the address is handed to xdg-open itself.
+    ''' </summary>
+    Sub AbrirDireccion(direccion As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Diagnostics.Process.Start("xdg-open", """" & direccion & """")
+        Else
+            Diagnostics.Process.Start(direccion)
+        End If
     End Sub
 
     ''' <summary>

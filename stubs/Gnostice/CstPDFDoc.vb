@@ -1,9 +1,11 @@
 ' Stand-in for Gnostice PDFOne .NET (Gnostice.PDFOne): the PDF document the program draws on
 ' (CstPDFDoc), its standard Type-1 fonts (PDFFont, StdType1Font) and a font resolver over the
 ' machine's installed TrueType fonts. The PDF work is done by PDFsharp 6.2.4 (MIT).
-' Units: DrawRectangle and the text members used by the program's Imprimir form measure in
-' hundredths of an inch from the top left corner of the page; WriteText (used with PDFFont) takes
-' PDF points from the bottom left corner, the PDF's own user space.
+' Units: DrawRectangle and the text members used by the program's Imprimir form measure from the
+' top left corner of the page in hundredths of an inch (PuntosPorUnidad sets another unit), and so
+' does the font's size (a 9-point font is drawn 9 units high, as the callers' columns and line
+' steps assume); WriteText (used with PDFFont) takes PDF points from the bottom left corner, the
+' PDF's own user space.
 Imports System.IO
 Imports PdfSharp.Drawing
 Imports PdfSharp.Fonts
@@ -44,7 +46,8 @@ Namespace Gnostice.PDFOne
     End Class
 
     Public Class CstPDFDoc
-        Const PuntosPorUnidad As Double = 0.72     ' one hundredth of an inch in PDF points
+        ''' <summary>The unit of the Imprimir members in PDF points (0.72: a hundredth of an inch).</summary>
+        Public Property PuntosPorUnidad As Double = 0.72
 
         Private ReadOnly doc As New PdfDocument()
         Private ReadOnly lienzos As New Dictionary(Of PdfPage, XGraphics)
@@ -146,12 +149,12 @@ Namespace Gnostice.PDFOne
 
         ''' <summary>Width of a text in hundredths of an inch in the given font.</summary>
         Public Function MeasureText(ByVal text As String, ByVal fuente As System.Drawing.Font) As Double
-            Return Lienzo().MeasureString(text, ObtenerFuente(fuente.Name, fuente.SizeInPoints, fuente.Style)).Width / PuntosPorUnidad
+            Return Lienzo().MeasureString(text, ObtenerFuente(fuente.Name, fuente.SizeInPoints * PuntosPorUnidad, fuente.Style)).Width / PuntosPorUnidad
         End Function
 
         ''' <summary>Draws a text with its top left corner at (x, y) in hundredths of an inch.</summary>
         Public Sub DrawText(ByVal text As String, ByVal x As Double, ByVal y As Double, ByVal fuente As System.Drawing.Font)
-            Dim xf As XFont = ObtenerFuente(fuente.Name, fuente.SizeInPoints, fuente.Style)
+            Dim xf As XFont = ObtenerFuente(fuente.Name, fuente.SizeInPoints * PuntosPorUnidad, fuente.Style)
             Dim i As Integer = 0
             For Each linea As String In text.Replace(vbCrLf, vbCr).Replace(vbLf, vbCr).Split(CChar(vbCr))
                 Lienzo().DrawString(linea, xf, XBrushes.Black, x * PuntosPorUnidad, y * PuntosPorUnidad + i * xf.GetHeight(), XStringFormats.TopLeft)

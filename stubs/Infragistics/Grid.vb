@@ -449,14 +449,14 @@ Namespace Infragistics.Win.UltraWinGrid
                 If Grid IsNot Nothing Then Grid.View.ColumnHeadersVisible = value
             End Set
         End Property
-        ''' <summary>What binding a differently shaped source (or none) does: the band's layout is thrown away.</summary>
+        ''' <summary>
+        ''' What binding a differently shaped source (or none) does: the band's layout is thrown away,
+        ''' but for its header (caption, look, shown), which stays with the band.
+        ''' </summary>
         Friend Sub ResetLayout()
             Columns.List.Clear()
             Summaries.List.Clear()
-            Header.Caption = Nothing
-            Header.Appearance = New Appearance()
             Override = New UltraGridOverride()
-            _headerVisible = False
             SummaryFooterCaption = Nothing
             If Grid IsNot Nothing Then Grid.View.ColumnHeadersVisible = True
         End Sub

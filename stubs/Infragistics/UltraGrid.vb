@@ -594,7 +594,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Private Function NewDocument() As PrintDocument
             Dim doc As New PrintDocument()
             AddHandler doc.BeginPrint, Sub(s, a) _pr?.Begin()
-            AddHandler doc.PrintPage, Sub(s, a) _pr?.PrintPage(a)
+            AddHandler doc.PrintPage, Sub(s, a) _pr?.PrintPage(a, DirectCast(s, PrintDocument).PrintController.IsPreview)
             Return doc
         End Function
 
@@ -625,16 +625,26 @@ Namespace Infragistics.Win.UltraWinGrid
                 sf.Alignment = If(a = HAlign.Right, StringAlignment.Far, If(a = HAlign.Center, StringAlignment.Center, If(a = HAlign.Left, StringAlignment.Near, fallback)))
                 Return sf
             End Function
-            Sub PrintPage(a As PrintPageEventArgs)
+            Sub PrintPage(a As PrintPageEventArgs, vista As Boolean)
                 _page += 1
                 Dim g As Graphics = a.Graphics
+                ' Mono's printer graphics (in points) place and size text in points whatever the PageUnit, while
+                ' lines follow it: on paper the page is drawn in points scaled to hundredths of an inch, with
+                ' its fonts enlarged by as much. The preview's graphics need neither.
+                Dim esc As Single = 1.0F
+                If Not vista Then
+                    g.PageUnit = GraphicsUnit.Point
+                    g.ScaleTransform(0.72F, 0.72F)
+                    esc = 1 / 0.72F
+                End If
+                Dim Fuente As Func(Of Font, Font) = Function(f) If(esc = 1.0F, f, New Font(f.FontFamily, f.SizeInPoints * esc, f.Style, GraphicsUnit.Point))
                 Dim info As LogicalPageLayoutInfo = _e.DefaultLogicalPageLayoutInfo
                 Dim m As Rectangle = a.MarginBounds
-                Dim baseFont As Font = _g.View.Font
+                Dim baseFont As Font = Fuente(_g.View.Font)
                 Dim y As Single = m.Top
                 ' Page header
                 If Not String.IsNullOrEmpty(info.PageHeader) Then
-                    Using f As Font = If(info.PageHeaderAppearance.FontData.ToFont(baseFont), New Font(baseFont, FontStyle.Bold))
+                    Using f As Font = Fuente(If(info.PageHeaderAppearance.FontData.ToFont(_g.View.Font), New Font(_g.View.Font, FontStyle.Bold)))
                         Dim h As Single = Math.Max(info.PageHeaderHeight, f.GetHeight(g) + 4)
                         g.DrawString(info.PageHeader.Replace("<#>", _page.ToString()), f, Brushes.Black, New RectangleF(m.Left, y, m.Width, h), Fmt(info.PageHeaderAppearance.TextHAlign, StringAlignment.Center))
                         y += h + 4
@@ -727,7 +737,7 @@ Namespace Infragistics.Win.UltraWinGrid
                 End If
                 ' Page footer
                 If footH > 0 Then
-                    Dim f As Font = If(info.PageFooterAppearance.FontData.ToFont(baseFont), baseFont)
+                    Dim f As Font = Fuente(If(info.PageFooterAppearance.FontData.ToFont(_g.View.Font), _g.View.Font))
                     g.DrawString(info.PageFooter.Replace("<#>", _page.ToString()), f, Brushes.Black, New RectangleF(m.Left, m.Bottom - footH, m.Width, footH), Fmt(info.PageFooterAppearance.TextHAlign, StringAlignment.Near))
                 End If
                 a.HasMorePages = Not done

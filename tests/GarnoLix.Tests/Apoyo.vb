@@ -121,6 +121,30 @@ Public Module Apoyo
         Throw New MissingMemberException(obj.GetType().Name, nombre)
     End Function
 
+    ''' <summary>
+    ''' Los programas del anfitrión (stubs/Anfitrion) donde el programa los halla, como los pone .ci/run:
+    ''' calc.exe en /Windows/System32 y xdg-open primero en PATH; cada uno anota en un registro nuevo.
+    ''' </summary>
+    Public Sub Anfitriones()
+        Dim dir = IO.Path.Combine(ChequesTests.RaizRepo(), "stubs", "Anfitrion")
+        Process.Start("bash", IO.Path.Combine(dir, "instalar.sh")).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & Environment.GetEnvironmentVariable("PATH"))
+        For Each registro In {"NAVEGADOR_LOG", "CALCULADORA_LOG"}
+            Environment.SetEnvironmentVariable(registro, IO.Path.Combine(IO.Path.GetTempPath(), registro & Guid.NewGuid().ToString("N")))
+        Next
+    End Sub
+
+    ''' <summary>Lo que anotó el programa del anfitrión del registro dado (corre aparte: se espera hasta 5 s).</summary>
+    Public Function Anotado(registro As String) As String
+        Dim f = Environment.GetEnvironmentVariable(registro)
+        Dim hasta = Now.AddSeconds(5)
+        Do Until IO.File.Exists(f) OrElse Now > hasta
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Return If(IO.File.Exists(f), IO.File.ReadAllText(f), "")
+    End Function
+
     Public Sub Clic(c As Control)
         Dim m = c.GetType().GetMethod("PerformClick", Type.EmptyTypes)
         If m IsNot Nothing Then m.Invoke(c, Nothing) Else Llamar(c, "OnClick", EventArgs.Empty)

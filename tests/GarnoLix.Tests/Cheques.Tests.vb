@@ -26,7 +26,7 @@ Public Class ChequesTests
     ''' <summary>El diseño del cheque como lo deja "Configuración Default" + "Salvar" de ConfigCkComp.</summary>
     Friend Shared Sub DisenoCheque(db As String)
         For Each r In {"1|0|pos@|0", "20|440|Num Ck|1", "50|420|Fecha Ck|1", "95|60|Nombre Subcontratado- - - - - -|1", "95|430|100,000.cn|1",
-                       "125|30|Cantidad Alfabética|1", "35|20|Nombre Subcontratado- - - - - -|2", "55|300|Num Ck|2", "100|20|Total de Pagos----$100,000.00|2"}
+                       "125|30|Cantidad Alfabética|1", "35|20|Nombre Subcontratado- - - - - -|2", "55|300|Num Ck|2", "75|300|Seg Soc Subcontratado|2", "100|20|Total de Pagos----$100,000.00|2"}
             Dim p = r.Split("|"c)
             Ejecutar($"INSERT INTO `{db}`.ckconf (ckTPos,ckLPos,ckNomCampo,ckDondeVa) VALUES (@t,@l,@n,@d)", "@t", p(0), "@l", p(1), "@n", p(2), "@d", p(3))
         Next
@@ -86,6 +86,7 @@ Public Class ChequesTests
         Assert.Equal("1002", Compdata.CkUltImp)
         Dim t = Pdf("PrintCkLive_*.pdf", desde)
         Assert.Contains("ANA RUIZ SOTO", t)
+        Assert.Contains("581-20-4377", t)
         Assert.Contains("1,125.45", t)
         Assert.Contains("SETECIENTOS VEINTE", t.ToUpper())
         Assert.Matches("1002[\s\S]*BENITO PEREZ|BENITO PEREZ[\s\S]*1002", t)
@@ -322,6 +323,38 @@ Public Class ChequesTests
         End Using
         If File.Exists(Path.Combine(Variables.AppDir, "CkDefault.sppr")) Then Assert.Equal("", Etiquetas(f, "lbNuev"))
         Assert.NotEqual("", antes)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TalonarioCambiadoTrasSalvarSeMuestraYSeSalva()
+        Dim db = Datos("cf")
+        ' La instancia que abre el lanzador, mostrada (sin su MdiMain): los paneles ocultos se leen como en pantalla.
+        Variables.cuy = 0
+        Dim f = Forma("ConfigCkComp")
+        f.Show()
+        Application.DoEvents()
+        Dim Pos = Function(dondeVa As Integer) Valor($"SELECT CONCAT(ckTPos,',',ckLPos) FROM `{db}`.ckconf WHERE ckDondeVa={dondeVa} AND ckNomCampo='Departamento--------'")
+        Using c As New Contestador()
+            Pulsar(f, "ub1")
+            Pulsar(f, "ub5")
+            ' Después del primer "Salvar", un campo soltado en el Talonario 1 se salva.
+            Pulsar(f, "rb2")
+            Soltar(f, "PanelTal1", "Departamento--------", 40, 120)
+            Pulsar(f, "ub5")
+            Assert.DoesNotContain("No hay nada en pantalla", c.Todo)
+        End Using
+        Assert.Equal("120,40", Pos(2))
+        Assert.Null(Pos(3))
+        ' "Sí" copia el Talonario 1 al 2: se ve en el Talonario 2 y "Salvar" lo guarda.
+        Pulsar(f, "rb3")
+        Pulsar(f, "ub9")
+        Assert.True(DirectCast(Campo(f, "lbTal2"), Label()).First(Function(l) l.Text = "Departamento--------").Visible)
+        Using c As New Contestador()
+            Pulsar(f, "ub5")
+            Assert.Contains("Su configuracion de cheques fue salvada", c.Todo)
+        End Using
+        Assert.Equal("120,40", Pos(3))
         f.Close()
     End Sub
 End Class

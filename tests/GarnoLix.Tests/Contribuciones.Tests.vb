@@ -81,6 +81,54 @@ Public Class ContribucionesTests
         Return IO.Path.GetFileName(nuevo) & vbLf & texto
     End Function
 
+    ''' <summary>Las palabras del PDF (pdftotext -bbox): texto, página y caja en puntos; cada página da antes una fila "" con su ancho en X1.</summary>
+    Friend Shared Function Palabras(archivo As String) As List(Of (Texto As String, Pag As Integer, X0 As Double, Y0 As Double, X1 As Double, Y1 As Double))
+        Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-bbox """ & archivo & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+        Dim html = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Dim l As New List(Of (Texto As String, Pag As Integer, X0 As Double, Y0 As Double, X1 As Double, Y1 As Double))
+        Dim n = 0
+        For Each m As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(html, "<page width=""([\d.]+)""|<word xMin=""([\d.]+)"" yMin=""([\d.]+)"" xMax=""([\d.]+)"" yMax=""([\d.]+)"">([^<]*)</word>")
+            Dim g = m.Groups
+            If g(1).Success Then
+                n += 1
+                l.Add(("", n, 0, 0, Val(g(1).Value), 0))
+            Else
+                l.Add((Net.WebUtility.HtmlDecode(g(6).Value), n, Val(g(2).Value), Val(g(3).Value), Val(g(4).Value), Val(g(5).Value)))
+            End If
+        Next
+        Return l
+    End Function
+
+    ''' <summary>Pares de palabras de una misma línea cuyas cajas se tocan o se montan (las reglas de "_" aparte).</summary>
+    Friend Shared Function Encimadas(archivo As String) As List(Of String)
+        Dim w = Palabras(archivo).Where(Function(x) x.Texto.Trim("_"c) <> "").ToList()
+        Dim l As New List(Of String)
+        For i = 0 To w.Count - 1
+            For j = i + 1 To w.Count - 1
+                Dim a = w(i), b = w(j)
+                If a.Pag = b.Pag AndAlso Math.Min(a.Y1, b.Y1) - Math.Max(a.Y0, b.Y0) > (a.Y1 - a.Y0) / 2 AndAlso Math.Min(a.X1, b.X1) - Math.Max(a.X0, b.X0) > -0.5 Then l.Add(a.Texto & " / " & b.Texto)
+            Next
+        Next
+        Return l
+    End Function
+
+    ''' <summary>El texto del PDF que la impresora (cups-pdf, compartida) dejó desde entonces con ese texto; espera hasta 30 s.</summary>
+    Friend Shared Function ImpresoraPdf(desde As Date, contiene As String) As String
+        Dim carpeta = If(Environment.GetEnvironmentVariable("IMPRESORA_PDF"), "/tmp/impresora-pdf")
+        Dim hasta = Now.AddSeconds(30)
+        Do
+            For Each a In IO.Directory.GetFiles(carpeta, "*.pdf").Where(Function(x) IO.File.GetLastWriteTime(x) >= desde.AddSeconds(-1))
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & a & """ -") With {.RedirectStandardOutput = True, .RedirectStandardError = True, .UseShellExecute = False})
+                Dim t = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                If t.Contains(contiene) Then Return t
+            Next
+            Threading.Thread.Sleep(250)
+        Loop Until Now > hasta
+        Return ""
+    End Function
+
     <Fact>
     Public Sub TotalesMensualesDelPeriodoEImprimir()
         Datos("contr")
@@ -104,6 +152,9 @@ Public Class ContribucionesTests
             Assert.StartsWith("PrintTotalesMensualesUnaLinea_", pdf)
             Assert.Contains("3,500.00", pdf)
             Assert.Contains("350.00", pdf)
+            ' Este informe (la variante Foxit) se mide en puntos de la página: "Página 1", en x 550, cae cerca del margen derecho.
+            Dim w = Palabras(IO.Path.Combine(Variables.AppDir, "Impresos", pdf.Split(CChar(vbLf))(0)))
+            Assert.InRange(w.First(Function(x) x.Texto = "Página").X0 / w(0).X1, 0.85, 0.95)
         Finally
             f.Close()
         End Try
@@ -112,7 +163,17 @@ Public Class ContribucionesTests
     <Fact>
     Public Sub TotalesPorDepartamentoEImprimir()
         Datos("contr")
+        ' Un departamento solo, impreso antes: sus totales de retención no pasan al informe de TODOS.
         Dim f = Abrir("Contribuciones")
+        Clic(Campo(f, "rbC1")) : Clic(Campo(f, "rbT2"))
+        Clic(Campo(f, "rbD2"))
+        CType(Campo(f, "ListBox2"), ListBox).SelectedItem = "ADMIN"
+        Using c As New Contestador()
+            Clic(Campo(f, "ub4"))
+        End Using
+        Assert.StartsWith("PrintTotalesMensualesUnaLinea_", ImprimirPdf(Campo(f, "ub6")))
+        f.Close()
+        f = Abrir("Contribuciones")
         Try
             Clic(Campo(f, "rbC1")) : Clic(Campo(f, "rbT2"))
             Clic(Campo(f, "rbD2"))
@@ -132,6 +193,12 @@ Public Class ContribucionesTests
             Assert.StartsWith("PrintTotalesMensualesPorDep_", pdf)
             Assert.Matches("ADMIN +VENTAS +TOTAL FINAL", pdf)
             Assert.Matches("Servicios Prestados +2,000.00 +200.00 +1,500.00 +150.00 +3,500.00 +350.00", pdf)
+            ' El período, la retención de cada departamento en la fila del total y el TOTAL FINAL con sus pagos adicionales y deducciones.
+            Assert.Contains("Cubre de Enero 2025 hasta Febrero 2025", pdf)
+            Assert.Matches("Total de Pagos +2,000.00 +200.00 +1,500.00 +150.00 +3,500.00 +350.00", pdf)
+            Assert.Contains("3,550.00", pdf)
+            Assert.Matches("Deducción Fija 1 +30.00 +40.00 +70.00", pdf)
+            Assert.Matches("Total Menos Ded Fija *1,970.00 +1,510.00 +3,480.00", pdf)
         Finally
             f.Close()
         End Try
@@ -176,10 +243,18 @@ Public Class ContribucionesTests
             Next
             Assert.Equal({"JUAN DEL PUEBLO|01/15/2025|20.00||0.00||0.00||0.00|", "MARIA LOPEZ RIVERA|01/20/2025|30.00||0.00||0.00||0.00|",
                           "JUAN DEL PUEBLO|02/10/2025|20.00||0.00||0.00||0.00|", "TOTALES||70.00||0.00||0.00||0.00|"}, l)
+            ' El grid de deducciones se ve (no queda dentro del Panel1 que se esconde).
+            Assert.True(CType(ug, Control).Visible)
+            Dim desde = Now
             Dim pdf = ImprimirPdf(Campo(f, "ub6"))
             Assert.StartsWith("PrintDeduccionMensuales_", pdf)
             ' Cada deducción en su columna: DF1 70.00, DF2 a DF4 en cero.
             Assert.Matches("TOTALES +70.00 +0.00 +0.00 +0.00", pdf)
+            ' "Imprimir" también manda el grid a la impresora: con su título, los encabezados y las celdas.
+            Dim impreso = ImpresoraPdf(desde, "DETALLE DE DEDUCCIONES")
+            Assert.Contains("Ded Fija 1", impreso)
+            Assert.Matches("01/20/2025 +30.00", impreso)
+            Assert.Matches("TOTALES +70.00", impreso)
         Finally
             f.Close()
         End Try

@@ -232,6 +232,28 @@ Public Class Formas480Tests
         End Using
         Assert.True(F.Enabled AndAlso Not GarnoLix.My.MyProject.Forms.MensajesEsp.Visible)
     End Sub
+
+    <Fact>
+    Public Sub EscogerTodosYExportarLa4806ACuentanLasComisiones()
+        ' C005 sólo cobró comisiones en 2025: la lista (clic) lo acepta, "Escoger Todos" y la exportación también.
+        Ejecutar($"INSERT INTO `{Db}`.contratados (codigo,cActivo,cNombre,cApePat,cApeMat,cDir1,cCiud,cPais,cZip,cSegSoc,cTipoEnt,cFechaIng) VALUES ('C005',0,'ROSA','VEGA','','CALLE MAR 4','PONCE','PR','00717','584998877','1','01012019')")
+        Ejecutar($"INSERT INTO `{Db}`.pagos (codigo,pFechaSer,pComision) VALUES ('C005','20250601',300)")
+        Database.ReadContratado()
+        Buscar(2025, F.rbL1)
+        Clic(F.ub29)
+        Clic(Campo(F, "ub45"))
+        Assert.Equal("C004,C005", Grid(F.ug9))
+        Using c As New Contestador()
+            Clic(F.ub43)
+            Assert.Contains("Exportación terminada", c.Todo)
+        End Using
+        Dim archivo = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Dratavio-SPPR-Export",
+                                   FilesDef.UC(0), "2025", "F4806A-" & FilesDef.UC(0) & "-25.xlsx")
+        Using libro As New XLWorkbook(archivo)
+            Assert.Equal("584556677", libro.Worksheet(3).Cell("B16").GetString())
+            Assert.Equal("584998877", libro.Worksheet(3).Cell("B17").GetString())
+        End Using
+    End Sub
 End Class
 
 Public Class Otras480xTests

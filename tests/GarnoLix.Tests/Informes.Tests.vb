@@ -28,7 +28,8 @@ Public Class InformesTests
     End Function
 
     ' Cada informe de la cinta (FlagM), una fila que su grid debe tener, su rutina de Imprimir y una
-    ' línea que el PDF debe tener (los totales de los tres pagos: 3500 brutos, 350 retenidos, 3130 netos).
+    ' línea que el PDF debe tener (los totales de los tres pagos: 3500 brutos, 350 retenidos, 3130 netos);
+    ' en el PDF ninguna palabra se monta en otra, y las celdas vecinas dadas salen como palabras aparte.
     <Theory>
     <InlineData(0, "MARIA LOPEZ RIVERA|01/20/2025|ADMIN|P2|B|102|1770.00|200.00", "PrintInformeChequesPagos_", "3130")>
     <InlineData(1, "JUAN DEL PUEBLO|01/15/2025|VENTAS|50.00||0.00||0.00||0.00||930.00", "PrintInformePagosAdicGrid_", "50.00")>
@@ -36,9 +37,9 @@ Public Class InformesTests
     <InlineData(3, "MARIA LOPEZ RIVERA|01/20/2025|P2|30||0||0||0||1770", "PrintInformeDedFijaGrid_", "70.00")>
     <InlineData(4, "JUAN DEL PUEBLO|01/15/2025|P1|50.00||0.00||0.00||0.00||930.00", "PrintInformePagosAdicGrid_", "930.00")>
     <InlineData(5, "01/20/2025|1|2000.00|0.00|0.00|0.00|0.00|0.00|0.00|2000.00|200.00|1770.00", "PrintInformeTotalesPorFechas_", "3500.00")>
-    <InlineData(6, "C002|MARIA LOPEZ RIVERA|ADMIN|P2|B|581-11-1111|01/02/2024|12.50|0.00|0.00|1,000.00", "PrintInformeDatosPorContratados_", "MARIA LOPEZ RIVERA")>
-    <InlineData(7, "C002|MARIA LOPEZ RIVERA|ADMIN|P2|01/20/2025|20|0|0|20|1770", "PrintInformeHorasPorContratados_", "35")>
-    Public Sub InformeDeLaCintaEImprimir(flag As Integer, fila As String, rutina As String, enPdf As String)
+    <InlineData(6, "C002|MARIA LOPEZ RIVERA|ADMIN|P2|B|581-11-1111|01/02/2024|12.50|0.00|0.00|1,000.00", "PrintInformeDatosPorContratados_", "MARIA LOPEZ RIVERA", "581-11-1111 01/02/2024 12.50")>
+    <InlineData(7, "C002|MARIA LOPEZ RIVERA|ADMIN|P2|01/20/2025|20|0|0|20|1770", "PrintInformeHorasPorContratados_", "35", "01/20/2025 20 1770")>
+    Public Sub InformeDeLaCintaEImprimir(flag As Integer, fila As String, rutina As String, enPdf As String, Optional aparte As String = "")
         Dim f = Informe(flag)
         Try
             Dim l = Volcar(Campo(f, "ug1"))
@@ -46,6 +47,12 @@ Public Class InformesTests
             Dim pdf = ContribucionesTests.ImprimirPdf(Campo(f, "ub1"))
             Assert.StartsWith(rutina, pdf)
             Assert.Contains(enPdf, pdf)
+            Dim archivo = IO.Path.Combine(Variables.AppDir, "Impresos", pdf.Split(CChar(vbLf))(0))
+            Assert.Empty(ContribucionesTests.Encimadas(archivo))
+            Dim palabras = ContribucionesTests.Palabras(archivo).Select(Function(x) x.Texto).ToList()
+            For Each p In aparte.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+                Assert.Contains(p, palabras)
+            Next
         Finally
             f.Close()
         End Try

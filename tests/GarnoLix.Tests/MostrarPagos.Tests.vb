@@ -60,6 +60,8 @@ Public Class MostrarPagosTests
             Clic(Campo(f, "ub2"))
             Dim t = PT.PdfNuevos(desde)
             Assert.Contains("INFORME DE PAGOS POR CONTRATADO", t)
+            ' El contratado, del título de la banda que ShowPagos pone antes de volver a enlazar la tabla.
+            Assert.Contains("PAGOS DE: C001", t)
             Assert.Contains("1,500.00", t)
         End Using
     End Sub
@@ -82,11 +84,19 @@ Public Class MostrarPagosTests
     <Fact>
     Public Sub BorrarMultiplesPagos()
         Dim db = Datos()
+        ' Una segunda fecha en marzo: las dos restan de la misma fila de totales.
+        Dim p = PT.Abrir()
+        PT.Fecha(p, New Date(2025, 3, 28))
+        PT.Anadir(p, "C002", "400")
+        Clic(Campo(p, "ub9"))
+        ' La ventana que dejó abierta otra prueba lista las fechas de entonces.
+        DirectCast(Campo(MisFormas(), "MostrandoPagosParaBorrar"), Form).Close()
         Using c As New Contestador("Sí")
             Dim f = PT.Abrir("MostrandoPagosParaBorrarlos", "MostrandoPagosParaBorrar")
             Dim lb As ListBox = Campo(f, "ListBox1")
             lb.ClearSelected()
-            lb.SelectedItem = "03/14/2025"
+            lb.SelectedItems.Add("03/14/2025")
+            lb.SelectedItems.Add("03/28/2025")
             Clic(Campo(f, "ub03"))
             Assert.Equal("20250411", String.Join(";", Valores($"SELECT DISTINCT pFechaSer FROM `{db}`.pagos")))
             Assert.Equal("0.00/0.00/0.00/0.00", PT.Totales(db, "202503"))

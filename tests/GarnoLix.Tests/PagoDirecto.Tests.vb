@@ -134,4 +134,46 @@ Public Class PagoDirectoTests
         Assert.Contains("B002", t)
         f.Close()
     End Sub
+
+    ''' <summary>B002 en otro banco; C003 cobra el mismo día sin cuenta (con los indicadores que otra pantalla le dejó).</summary>
+    Private Shared Function DatosConUnoSinCuenta(notaA As String, notaB As String) As String
+        Dim db = Datos(notaA, notaB)
+        Ejecutar($"UPDATE `{db}`.contratados SET cPDRutaCuentaE='221571415' WHERE codigo='B002'")
+        Ejecutar($"INSERT INTO `{db}`.contratados (codigo,cActivo,cNombre,cApePat,cSegSoc,cPDCKOAhorro,cPDOkPreNote,cContSort) VALUES ('C003',1,'CARLOS','DIAZ','583445566','2',@n,'C003')", "@n", notaA)
+        Ejecutar($"INSERT INTO `{db}`.pagos (codigo,pNombre,pApePat,pFechaPag,pFechaSer,pTServPres,pPagTotal) VALUES ('C003','CARLOS','DIAZ','03152024','20240315',800,770)")
+        Return db
+    End Function
+
+    <Fact>
+    Public Sub ArchivoSoloConLosDeCuentaRegistrosDe94YHashDeLasRutas()
+        Dim db = DatosConUnoSinCuenta("2", "2")
+        Dim f = Abrir()
+        Banco(f)
+        ChequesTests.Pulsar(f, "ub1")
+        Dim l = File.ReadAllLines(Archivo(db, "TraPagD.nmi"))
+        Assert.All(l, Sub(x) Assert.Equal(94, x.Length))
+        Assert.Contains("PPDPAGOS     ", l(1))
+        Assert.Equal({"622021502011", "632221571415"}, l.Where(Function(x) x.StartsWith("6")).Select(Function(x) x.Substring(0, 12)))
+        ' Hash: 02150201 + 22157141.
+        Assert.StartsWith("8220000002" & "0024307342" & "000000000000" & "000000184545", l(4))
+        Assert.StartsWith("900000100000100000002" & "0024307342", l(5))
+        Assert.Equal("2|2|2", String.Join("|", Valores($"SELECT cPDOkPreNote FROM `{db}`.contratados ORDER BY codigo")))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PreNotasConElHashDeLasRutas()
+        Dim db = Datos("1", "1")
+        Ejecutar($"UPDATE `{db}`.contratados SET cPDRutaCuentaE='221571415' WHERE codigo='B002'")
+        Dim f = Abrir()
+        Banco(f)
+        ChequesTests.Pulsar(f, "ub6")
+        ChequesTests.Pulsar(f, "ub9")
+        Dim l = File.ReadAllLines(Archivo(db, "PreNotes.nmi"))
+        Assert.All(l, Sub(x) Assert.Equal(94, x.Length))
+        Assert.Equal({"623021502011", "633221571415"}, l.Where(Function(x) x.StartsWith("6")).Select(Function(x) x.Substring(0, 12)))
+        Assert.StartsWith("8220000002" & "0024307342", l(4))
+        Assert.Equal("2|2", String.Join("|", Valores($"SELECT cPDOkPreNote FROM `{db}`.contratados ORDER BY codigo")))
+        f.Close()
+    End Sub
 End Class

@@ -127,6 +127,10 @@ Public Class PagosTests
             Clic(Campo(f, "ub15"))
             Assert.Equal("C001", String.Join(";", Valores($"SELECT codigo FROM `{db}`.pagos")))
             Assert.Equal("1000.00/50.00/200.00/1000.00", Totales(db, "202503"))
+            ' "Sí" y "No" sueltan el contratado escogido.
+            Escoger(f, "C001")
+            Clic(Campo(f, "ub16"))
+            Assert.Equal("0", Fila(db, "SELECT COUNT(*) FROM `{db}`.contratados WHERE locked_by IS NOT NULL"))
             Assert.Equal("", c.Todo)
         End Using
     End Sub
@@ -139,13 +143,16 @@ Public Class PagosTests
             Fecha(f, New Date(2025, 3, 14))
             Anadir(f, "C001", "1000", "200")
             Anadir(f, "C002", "300")
-            Clic(Campo(f, "ub9"))
+            ' Con C001 escogido en "Editar Pagos".
+            Clic(Campo(f, "ub5"))
+            Escoger(f, "C001")
             Clic(Campo(f, "ub2"))
             Assert.Equal("03/14/2025", Campo(f, "lbFechaR").Text)
             Clic(Campo(f, "ub18"))
             Campo(f, "UltraCalendarInfo1").SelectDay(New Date(2025, 3, 28))
             Assert.Equal("C001:1000.00/50.00;C002:300.00/0.00", String.Join(";", Valores($"SELECT CONCAT(codigo,':',pTServPres,'/',pServPresR) FROM `{db}`.pagos WHERE pFechaSer='20250328' AND pFechaPag='03282025' ORDER BY codigo")))
             Assert.Equal("2600.00/100.00/400.00/2600.00", Totales(db, "202503"))
+            Assert.Equal("0", Fila(db, "SELECT COUNT(*) FROM `{db}`.contratados WHERE locked_by IS NOT NULL"))
             Assert.Equal("", c.Todo)
         End Using
     End Sub
@@ -170,6 +177,11 @@ Public Class PagosTests
             Assert.Equal("10.00/500", FilesDef.UC(7) & "/" & FilesDef.UC(8))
             Clic(Campo(f, "ub5"))
             Assert.Equal("C001", String.Join(";", CType(Campo(f, "lbCodigos"), ListBox).Items.Cast(Of String)()))
+            ' "ok" toma la fecha más reciente y sólo cambia a ella: ningún calendario para repetir.
+            Clic(Campo(f, "ub3"))
+            Clic(Campo(f, "ub18"))
+            Assert.Equal("04/11/2025", Campo(f, "tbFechaP").Text)
+            Assert.False(Campo(f, "up1").Visible)
             Assert.Equal("", c.Todo)
         End Using
     End Sub
@@ -191,7 +203,7 @@ Public Class PagosTests
     <Fact>
     Public Sub ImprimirCK()
         Dim db = Datos("pag")
-        For Each r In {New Object() {1, 0, "pos@"}, New Object() {50, 100, "Nombre Subcontratado- - - - - -"}, New Object() {50, 600, "100,000.cn"}, New Object() {20, 600, "Num Ck"}}
+        For Each r In {New Object() {1, 0, "pos@"}, New Object() {50, 100, "Nombre Subcontratado- - - - - -"}, New Object() {50, 600, "100,000.cn"}, New Object() {20, 600, "Num Ck"}, New Object() {80, 100, "Seg Soc Subcontratado"}}
             Ejecutar($"INSERT INTO `{db}`.ckconf (ckTPos, ckLPos, ckNomCampo, ckDondeVa) VALUES (@t,@l,@n,1)", "@t", r(0), "@l", r(1), "@n", r(2))
         Next
         Dim desde = Now
@@ -200,14 +212,20 @@ Public Class PagosTests
             Fecha(f, New Date(2025, 3, 14))
             Clic(Campo(f, "ub4"))
             Escoger(f, "C001")
-            Campo(f, "tb01").Text = "1000"
+            Campo(f, "tb01").Text = "2000"
             Campo(f, "tbCkNum").Text = "4711"
             Campo(f, "mbFecImp").Text = "03142025"
-            ' Mono da el texto con las barras dentro de TextChanged, así que ub8 no se habilita aquí: el manejador directo.
-            Llamar(f, "ub8_Click", Campo(f, "ub8"), EventArgs.Empty)
+            Assert.True(Campo(f, "ub8").Enabled)
+            Clic(Campo(f, "ub7"))
+            ' El pago guardado, traído con "Editar Pagos" (tb01 "2,000.00"); el clic en "Imprimir CK" deja antes el monto.
+            Clic(Campo(f, "ub5"))
+            Escoger(f, "C001")
+            Llamar(f, "ValidateAmounts", Campo(f, "tb01"), New ComponentModel.CancelEventArgs())
+            Clic(Campo(f, "ub8"))
             Dim t = PdfNuevos(desde)
             Assert.Contains("JUAN RIVERA CRUZ", t)
-            Assert.Contains("950.00", t)
+            Assert.Contains("581-11-1111", t)
+            Assert.Contains("1850.00", t)
             Assert.Contains("4711", t)
             Assert.Contains("Imprimir", c.Todo)
         End Using

@@ -76,6 +76,7 @@ Public Class ServiciosTests
 
     <Fact>
     Public Sub OrdenarCreaLaOrdenSinPagar()
+        Anfitriones()
         LoginScreen.TokenLoginCompra = New String("b"c, 64)
         Dim f = Mostrar(New OrdenarComp())
         Assert.Equal("$301.95", Total(f, "rb02", "rbU03", "rbB02"))
@@ -92,6 +93,9 @@ Public Class ServiciosTests
         Dim ahora = Ordenes()
         Assert.NotEqual(antes, ahora)
         Assert.Matches("""companias"":20,""usuarios"":3,""estado"":""CREATED""}]$", ahora)
+        ' La página de PayPal va al navegador y el seguimiento de la orden queda consultando su estado.
+        Assert.Contains(" https://www.sandbox.paypal.com/checkoutnow?token=", Anotado("NAVEGADOR_LOG"))
+        Assert.True(Campo(f, "TimerSeguimiento").Enabled)
         Assert.False(f.IsDisposed)
         Assert.NotEqual(DialogResult.OK, f.DialogResult)
     End Sub
@@ -175,6 +179,23 @@ Public Class ServiciosTests
         ' El email queda guardado para el usuario y el panel se cierra.
         Assert.Equal("ana@example.com", Valor("SELECT email FROM sp_admin.sp_users WHERE tenant_key=@t AND username='ana'", "@t", Cli))
         Assert.False(Campo(mdi, "Panel2").Visible)
+    End Sub
+
+    ''' <summary>Un email que no sirve se rechaza una vez al salir del campo (MdiMain al reactivarse no lo repite).</summary>
+    <Fact>
+    Public Sub ReportarProblemaRechazaElEmailUnaVez()
+        Dim mdi = Panel()
+        Campo(mdi, "tb02").Text = "ana.rivera@"
+        Campo(mdi, "tb02").Focus()
+        Using c As New Contestador()
+            Campo(mdi, "tb01").Focus()
+            Dim hasta = Now.AddSeconds(3)
+            Do While Now < hasta
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
+            Assert.Equal(1, c.Textos.Where(Function(t) t.Contains("Corrija la dirección de Email")).Count())
+        End Using
     End Sub
 
     <Fact>

@@ -87,6 +87,44 @@ Public Class SesionTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' Inactividad (Timer4) con un aviso ATENCION ya abierto: el aviso de cierre sale en su propia caja y, sin
+    ''' respuesta, a los 7 minutos la sesión se libera y el programa se cierra.
+    ''' </summary>
+    <Fact>
+    Public Sub LaInactividadCierraConUnAvisoAbierto()
+        Dim mdi = Principal()
+        ' El latido de las pruebas (actividad cada 30 s) no cae en los segundos que siguen.
+        DirectCast(GetType(Apoyo).GetField("Latido", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Threading.Timer).Change(30000, 30000)
+        Variables.LastAppActivity = Date.Now.AddMinutes(-6.98)
+        Variables.MsgId = "CSIPag1Email"
+        Dim aviso = False
+        Dim limite = Now.AddSeconds(15)
+        Using t As New Windows.Forms.Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   aviso = aviso OrElse Application.OpenForms.OfType(Of ErrMsgDialog)().Any(Function(f) Campo(f, "bt1").Text = "Cerrar Programa")
+                                   If Now > limite Then Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
+                               End Sub
+            t.Start()
+            DirectCast(Campo(MisFormas(), "ErrMsgDialog"), Form).ShowDialog()
+        End Using
+        Assert.True(aviso)
+        Assert.True(mdi.IsDisposed)
+        Assert.Equal("0", Valor("SELECT is_logged FROM sp_admin.dratavio_users WHERE tenant_key=@t AND username='jefe'", "@t", Cli))
+    End Sub
+
+    ''' <summary>Calculadora y Ayuda de la cinta llegan a los programas del anfitrión; el programa sigue abierto.</summary>
+    <Fact>
+    Public Sub CalculadoraYAyudaAbrenSusProgramas()
+        Anfitriones()
+        Dim mdi = Principal()
+        Campo(mdi, "MenuStrip").PerformToolClick("Menu_Calculadora")
+        Campo(mdi, "MenuStrip").PerformToolClick("toolAyuda")
+        Assert.Contains(" calc.exe", Anotado("CALCULADORA_LOG"))
+        Assert.EndsWith(" http://forum.soporte-nomina.example/" & vbLf, Anotado("NAVEGADOR_LOG"))
+        Assert.False(mdi.IsDisposed)
+    End Sub
+
     ''' <summary>Latido (Timer9) sobre la sesión abierta; al cerrar: is_logged = 0 y la carpeta DratavioPr borrada.</summary>
     <Fact>
     Public Sub LatidoYSalida()
