@@ -157,10 +157,10 @@ Partial Public Class Pagos
                 b = lbCodigos.Items(0).ToString
                 ResizelbDepList(b)
                 b = lbCodigos.Items.Count
-                ' Height rule: one item gives 26, otherwise count × lh + 10, capped at 500. With
+                ' Height rule: one item gives lh + 10, otherwise count × lh + 10, capped at 500. With
                 ' lh = 20, 12 items give 250, while 30 items give 610 and are cut to 500.
                 If b = 1 Then
-                    lbCodigos.Height = 26
+                    lbCodigos.Height = lh + x2
                 Else
                     lbCodigos.Height = (b * lh) + x2
                 End If

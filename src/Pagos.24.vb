@@ -38,8 +38,8 @@ Partial Public Class Pagos
         If TotEmpActive = 0 Then
             TotEmpActive = 0
         Else
-            ' The list is sized to its contents: one item gives a height of 26, otherwise count
-            ' times lh plus Loc. For example, if lh were 20, 5 items would give 110. The result is
+            ' The list is sized to its contents: one item gives a height of lh plus Loc, otherwise
+            ' count times lh plus Loc. For example, if lh were 20, 5 items would give 110. The result is
             ' capped at 500.
             If (lbCodigos.Items.Count - 1) > -1 Then
                 b = lbCodigos.Items(0).ToString
@@ -47,7 +47,7 @@ Partial Public Class Pagos
                 b = lbCodigos.Items.Count.ToString
                 ' b holds the count as a string and is converted back for this comparison.
                 If b = 1 Then
-                    lbCodigos.Height = 26
+                    lbCodigos.Height = lh + Loc
                 Else
                     lbCodigos.Height = CDbl(b) * lh + Loc
                 End If

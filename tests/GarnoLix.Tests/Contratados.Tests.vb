@@ -176,6 +176,9 @@ Public Class ContratadosTests
         Clic(T("ub07"))
         Assert.Equal("0;0", Q("SELECT cActivo FROM `{db}`.contratados"))
         Assert.Equal("", Lista())
+        ' Sin inactivos ya, "Activos" aún vuelve a la lista de activos.
+        Clic(T("ub04"))
+        Assert.Equal("C1,C2", Lista())
     End Sub
 
     <Fact>
@@ -285,7 +288,7 @@ Public Class ContratadosTests
     <InlineData("NUEVO", "1", "", "", "apellido")>
     <InlineData("NUEVO", "2", "PEREZ", "", "Corporación, Sociedad")>
     <InlineData("NUEVO", "1", "PEREZ", "123", "relevo")>
-    <InlineData("NUEVO", "1", "PEREZ", "DUPSS", "ya existe en el récord")>
+    <InlineData("NUEVO", "1", "PEREZ", "DUPSS", "abajo: " & vbCrLf & vbCrLf & "C1")>
     Public Sub RegistrarRechazaLoIncompleto(codigo As String, tipo As String, apellido As String, relevo As String, texto As String)
         Fila("C1", "PEDRO", "ZAYAS", "A000001", ss:="589999999")
         Abrir()
@@ -308,6 +311,131 @@ Public Class ContratadosTests
             Assert.Contains(texto, c.Todo, StringComparison.OrdinalIgnoreCase)
         End Using
         Assert.Equal("C1", Q("SELECT GROUP_CONCAT(codigo) FROM `{db}`.contratados"))
+    End Sub
+
+    ''' <summary>
+    ''' El segundo contratado toma el departamento del primero de su lista: escrito letra a letra
+    ''' (tbDep_KeyUp) y escogido con un clic (lbDep). Con un solo departamento la lista debe caber una
+    ''' fila para que Mono pueda seleccionarla.
+    ''' </summary>
+    <Fact>
+    Public Sub AnadirConDepartamentoDeLaLista()
+        Abrir()
+        For Each codigo In {"PRIMERO", "SEGUNDO"}
+            For Each p In {("tbCodigo", codigo), ("tbNombre", "JUAN"), ("tbApePat", codigo), ("tbDirP1", "CALLE 2"), ("tbMunP", "CAGUAS"), ("tbPaisP", "PR"), ("mZipP", "00725"), ("mNumSS", If(codigo = "PRIMERO", "581234567", "582345678")), ("mFecIng", "01022021")}
+                T(p.Item1).Text = p.Item2
+            Next
+            If codigo = "PRIMERO" Then T("tbDep").Text = "VENTAS" : Clic(T("ub05"))
+        Next
+        Dim tbDep As TextBox = T("tbDep"), lbDep As ListBox = T("lbDep")
+        F.ActiveControl = tbDep
+        For Each k In {Keys.V, Keys.E}
+            tbDep.Text &= k.ToString()
+            Llamar(F, "tbDep_KeyUp", tbDep, New KeyEventArgs(k))
+        Next
+        Assert.Equal("VENTAS", lbDep.SelectedItem)
+        ' El clic sobre la fila: la lista la escoge al bajar el botón y da Click al soltarlo.
+        Dim r = lbDep.GetItemRectangle(0)
+        Llamar(lbDep, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + 5, 0))
+        Llamar(lbDep, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + 5, 0))
+        Assert.False(lbDep.Visible)
+        Clic(T("ub05"))
+        Assert.Equal("PRIMERO:VENTAS;SEGUNDO:VENTAS", Q("SELECT CONCAT(codigo,':',cDepartamento) FROM `{db}`.contratados ORDER BY codigo"))
+    End Sub
+
+    ''' <summary>
+    ''' Una fecha de ingreso vacía se rechaza una vez al salir de ella (PullYearMonth) y deja al usuario en
+    ''' la caja; el Leave que Mono repite al volver del mensaje (la caja sigue activa) no lo repite.
+    ''' </summary>
+    <Fact>
+    Public Sub FechaDeIngresoVaciaSeRechazaUnaVez()
+        Abrir()
+        Dim mFecIng As Control = T("mFecIng")
+        F.ActiveControl = mFecIng
+        Using c As New Contestador("OK")
+            F.ActiveControl = T("tbDep")
+            Llamar(F, "PullYearMonth", mFecIng, EventArgs.Empty)
+            Assert.Single(c.Textos)
+            Assert.Contains("día primero y mes después", c.Todo)
+        End Using
+        Assert.Same(mFecIng, F.ActiveControl)
+    End Sub
+
+    ''' <summary>
+    ''' Un seguro social de otro contratado, al salir de la caja (CheckValSS): un mensaje con el código
+    ''' de ese contratado, el número de antes y el usuario en la caja.
+    ''' </summary>
+    <Fact>
+    Public Sub SeguroSocialRepetidoNombraAlOtroUnaVez()
+        Fila("RIVERA", "JUAN", "RIVERA", "A000001", ss:="581111111")
+        Fila("PEREZ", "ANA", "PEREZ", "A000002", ss:="582222222")
+        Abrir()
+        Escoger("PEREZ")
+        Dim mNumSS As Control = T("mNumSS")
+        F.ActiveControl = mNumSS
+        mNumSS.Text = "581111111"
+        Using c As New Contestador("OK")
+            F.ActiveControl = T("mFecIng")
+            Llamar(F, "CheckValSS", mNumSS, EventArgs.Empty)
+            Assert.Single(c.Textos)
+            Assert.Contains("abajo: " & vbCrLf & vbCrLf & "RIVERA", c.Todo)
+        End Using
+        Assert.Equal("582222222", mNumSS.Text)
+        Assert.Same(mNumSS, F.ActiveControl)
+    End Sub
+
+    ''' <summary>
+    ''' Montos de mil o más como los deja NumberFormat ("1,500.00") se graban enteros al añadir, y al
+    ''' actualizar se conservan con el tiempo de servicio ("06:09").
+    ''' </summary>
+    <Fact>
+    Public Sub MontosConComasYTiempoDeServicio()
+        Abrir()
+        For Each p In {("tbCodigo", "ACME"), ("tbNombre", "ACME INC"), ("tbDirP1", "CALLE 2"), ("tbMunP", "CAGUAS"), ("tbPaisP", "PR"), ("mZipP", "00725"), ("mNumSS", "661234567"), ("mFecIng", "01022021"), ("tbDep", "VENTAS"),
+                       ("tbCanFij", "1500"), ("tbDed1", "1250"), ("tbTip1", "1000")}
+            T(p.Item1).Text = p.Item2
+            If p.Item1.StartsWith("tbCan") OrElse p.Item1.StartsWith("tbDed") OrElse p.Item1.StartsWith("tbTip") Then Llamar(F, "NumberFormat", T(p.Item1), EventArgs.Empty)
+        Next
+        DirectCast(T("rb2"), RadioButton).Checked = True
+        Assert.Equal("1,500.00", T("tbCanFij").Text)
+        Clic(T("ub05"))
+        Assert.Equal("1500/1250/1000", Q("SELECT CONCAT_WS('/',cSueldo,cDedFija1,cTipo1) FROM `{db}`.contratados"))
+        Ejecutar($"UPDATE `{Db}`.contratados SET cTiempoSer='06:09'")
+        Escoger("ACME")
+        Clic(T("ub05"))
+        Assert.Equal("1500.00/1250/1000/06:09", Q("SELECT CONCAT_WS('/',cSueldo,cDedFija1,cTipo1,cTiempoSer) FROM `{db}`.contratados"))
+    End Sub
+
+    ''' <summary>Las marcas de pago directo de un contratado no pasan al siguiente que se graba sin ellas.</summary>
+    <Fact>
+    Public Sub MarcasDePagoDirectoNoPasanAlSiguiente()
+        Fila("C1", "PEDRO", "ZAYAS", "A000001")
+        Fila("C2", "ANA", "BONILLA", "A000002", ss:="582222222")
+        Ejecutar($"UPDATE `{Db}`.contratados SET cPDRutaCuentaE='021502011', cPDNumCuentaE='12345678', cPDCKOAhorro='2', cPDOkPreNote='2' WHERE codigo='C1'")
+        Abrir()
+        Escoger("C1")
+        Clic(T("ub05"))
+        Escoger("C2")
+        Clic(T("ub05"))
+        Assert.Equal("C1:2/2;C2:0/0", Q("SELECT CONCAT(codigo,':',cPDCKOAhorro,'/',cPDOkPreNote) FROM `{db}`.contratados ORDER BY codigo"))
+    End Sub
+
+    ''' <summary>
+    ''' La cuarta fila soltada sobre la primera: durante el arrastre la lista de Mono deja escogida la fila
+    ''' bajo el puntero (la primera), no la arrastrada.
+    ''' </summary>
+    <Fact>
+    Public Sub ArrastrarLaCuartaFilaSobreLaPrimera()
+        For n As Integer = 1 To 4
+            Fila("C" & n, "N" & n, "A" & n, "A00000" & n, ss:="58" & n & "111111")
+        Next
+        Abrir()
+        Dim lb As ListBox = T("ListBox1")
+        lb.SelectedIndex = 0
+        Dim p = lb.PointToScreen(New Drawing.Point(5, 2))
+        Llamar(F, "ListBox1_DragDrop", lb, New DragEventArgs(New DataObject(DataFormats.Text, "C4"), 0, p.X, p.Y, DragDropEffects.Move, DragDropEffects.Move))
+        Assert.Equal("C4,C1,C2,C3", Lista())
+        Assert.Equal("C4:A000001;C1:A000002;C2:A000003;C3:A000004", Q("SELECT CONCAT(codigo,':',cContSort) FROM `{db}`.contratados ORDER BY cContSort"))
     End Sub
 
     <Fact>

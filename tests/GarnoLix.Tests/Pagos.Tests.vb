@@ -325,4 +325,27 @@ Public Class PagosTests
             Assert.Equal(2, c.Textos.Count)
         End Using
     End Sub
+
+    ''' <summary>
+    ''' "Editar Pagos" con un solo pago en la fecha y la letra que ReSize agranda en una pantalla grande
+    ''' (1920x1200): la lista de códigos cabe una fila y escribir el código lo escoge (tbCodigo_KeyUp).
+    ''' </summary>
+    <Fact>
+    Public Sub EditarPagosConUnSoloCodigoEnLetraGrande()
+        Dim db = Datos("pag")
+        Using c As New Contestador()
+            Dim f = Abrir()
+            Fecha(f, New Date(2025, 3, 14))
+            Anadir(f, "C001", "1000")
+            Dim lb As ListBox = Campo(f, "lbCodigos"), tb As TextBox = Campo(f, "tbCodigo")
+            lb.Font = New Font(lb.Font.FontFamily, 15)
+            Clic(Campo(f, "ub5"))
+            For Each k In {Keys.C, Keys.D0}
+                tb.Text &= If(k = Keys.C, "C", "0")
+                Llamar(f, "tbCodigo_KeyUp", tb, New KeyEventArgs(k))
+            Next
+            Assert.Equal("C001", lb.SelectedItem)
+            Assert.Equal("", c.Todo)
+        End Using
+    End Sub
 End Class
