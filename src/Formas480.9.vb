@@ -50,6 +50,7 @@ Partial Public Class Formas480
                     cux = cu4 : b = TTSPrest : .PrintAlignRight()
                     cuy = cuy + cy1
                     cux = cu4 : b = TTSPrestC : .PrintAlignRight()
+                    cuy = cuy + cy1
                 End If
             End If
             ' These three totals print the same way in every branch.

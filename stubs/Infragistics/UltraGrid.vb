@@ -628,35 +628,34 @@ Namespace Infragistics.Win.UltraWinGrid
             Sub PrintPage(a As PrintPageEventArgs, vista As Boolean)
                 _page += 1
                 Dim g As Graphics = a.Graphics
-                ' Mono's printer graphics (in points) place and size text in points whatever the PageUnit, while
-                ' lines follow it: on paper the page is drawn in points scaled to hundredths of an inch, with
-                ' its fonts enlarged by as much. The preview's graphics need neither.
-                Dim esc As Single = 1.0F
+                ' Mono's printer graphics (in points) place text in points whatever the PageUnit, while lines
+                ' follow it: on paper the page is drawn in points scaled to hundredths of an inch, which text
+                ' follows too. Heights are taken at 100 dpi, in hundredths either way.
                 If Not vista Then
                     g.PageUnit = GraphicsUnit.Point
                     g.ScaleTransform(0.72F, 0.72F)
-                    esc = 1 / 0.72F
                 End If
-                Dim Fuente As Func(Of Font, Font) = Function(f) If(esc = 1.0F, f, New Font(f.FontFamily, f.SizeInPoints * esc, f.Style, GraphicsUnit.Point))
                 Dim info As LogicalPageLayoutInfo = _e.DefaultLogicalPageLayoutInfo
                 Dim m As Rectangle = a.MarginBounds
-                Dim baseFont As Font = Fuente(_g.View.Font)
+                Dim baseFont As Font = _g.View.Font
                 Dim y As Single = m.Top
                 ' Page header
                 If Not String.IsNullOrEmpty(info.PageHeader) Then
-                    Using f As Font = Fuente(If(info.PageHeaderAppearance.FontData.ToFont(_g.View.Font), New Font(_g.View.Font, FontStyle.Bold)))
-                        Dim h As Single = Math.Max(info.PageHeaderHeight, f.GetHeight(g) + 4)
+                    Using f As Font = If(info.PageHeaderAppearance.FontData.ToFont(baseFont), New Font(baseFont, FontStyle.Bold))
+                        Dim h As Single = Math.Max(info.PageHeaderHeight, f.GetHeight(100) + 4)
                         g.DrawString(info.PageHeader.Replace("<#>", _page.ToString()), f, Brushes.Black, New RectangleF(m.Left, y, m.Width, h), Fmt(info.PageHeaderAppearance.TextHAlign, StringAlignment.Center))
                         y += h + 4
                     End Using
                 End If
                 Dim footH As Single = 0
-                If Not String.IsNullOrEmpty(info.PageFooter) Then footH = Math.Max(info.PageFooterHeight, baseFont.GetHeight(g) + 4)
+                If Not String.IsNullOrEmpty(info.PageFooter) Then footH = Math.Max(info.PageFooterHeight, baseFont.GetHeight(100) + 4)
                 ' Columns shrunk to the page width when they would not fit
                 Dim cols As List(Of DataGridViewColumn) = VisibleCols()
                 Dim total As Single = cols.Sum(Function(c) CSng(c.Width))
                 Dim scale As Single = Math.Min(1.0F, m.Width / Math.Max(1.0F, total))
-                Dim rowH As Single = baseFont.GetHeight(g) + 6
+                ' Fitting the page width shrinks the text with the columns, as FitWidthToPages does.
+                If scale < 1.0F Then baseFont = New Font(baseFont.FontFamily, baseFont.SizeInPoints * scale, baseFont.Style, GraphicsUnit.Point)
+                Dim rowH As Single = baseFont.GetHeight(100) + 6
                 Dim pl As UltraGridLayout = _e.PrintLayout
                 Dim hdr As Appearance = pl.Bands(0).Header.Appearance
                 ' Band caption
@@ -737,7 +736,7 @@ Namespace Infragistics.Win.UltraWinGrid
                 End If
                 ' Page footer
                 If footH > 0 Then
-                    Dim f As Font = Fuente(If(info.PageFooterAppearance.FontData.ToFont(_g.View.Font), _g.View.Font))
+                    Dim f As Font = If(info.PageFooterAppearance.FontData.ToFont(baseFont), baseFont)
                     g.DrawString(info.PageFooter.Replace("<#>", _page.ToString()), f, Brushes.Black, New RectangleF(m.Left, m.Bottom - footH, m.Width, footH), Fmt(info.PageFooterAppearance.TextHAlign, StringAlignment.Near))
                 End If
                 a.HasMorePages = Not done

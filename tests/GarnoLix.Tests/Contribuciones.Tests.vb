@@ -253,7 +253,7 @@ Public Class ContribucionesTests
             ' "Imprimir" también manda el grid a la impresora: con su título, los encabezados y las celdas.
             Dim impreso = ImpresoraPdf(desde, "DETALLE DE DEDUCCIONES")
             Assert.Contains("Ded Fija 1", impreso)
-            Assert.Matches("01/20/2025 +30.00", impreso)
+            Assert.Matches("MARIA LOPEZ RIVERA +01/20/2025 +30.00", impreso)
             Assert.Matches("TOTALES +70.00", impreso)
         Finally
             f.Close()
