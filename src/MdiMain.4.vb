@@ -795,6 +795,10 @@ SinCompania:
     ''' other answer falls through to the 7-minute check.
     ''' </summary>
     Private Sub Timer4_Tick(sender As Object, e As EventArgs) Handles Timer4.Tick
+        If Saliendo Then
+            ReleaseExit()
+            Exit Sub
+        End If
         Dim idle As Double =
             (DateTime.Now - Variables.LastAppActivity).TotalMinutes
 
@@ -837,11 +841,23 @@ SinCompania:
 
     End Sub
 
+    ' True once ReleaseExit has begun closing the open dialogs.
+    Private Saliendo As Boolean = False
+
     ''' <summary>
     ''' Timer4 is stopped first so no further tick can start another shutdown while the session is
-    ''' being released.
+    ''' being released. Under Mono, Application.Exit inside a dialog's message loop closes every
+    ''' window but leaves the loops below it waiting for ever (the program stays, with no window):
+    ''' open dialogs are closed first, the newest one on each tick, and the tick after the last
+    ''' one exits.
     ''' </summary>
     Private Sub ReleaseExit()
+        Dim dialogos = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+        If dialogos.Count > 0 Then
+            Saliendo = True
+            dialogos.Last().Close()
+            Exit Sub
+        End If
         Timer4.Stop()
         Database.ReleaseUserSession()
         Application.Exit()

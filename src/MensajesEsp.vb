@@ -25,7 +25,8 @@ Public Class MensajesEsp
     Private Sub LinkLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkLabel1.Click
         AbrirDireccion(Valor4)
         Me.Close()
-        MyBase.Dispose()
+        ' Disposed once the click is over: Mono's LinkLabel still repaints the link after Click.
+        BeginInvoke(New MethodInvoker(AddressOf MyBase.Dispose))
     End Sub
 
 End Class

@@ -930,8 +930,8 @@ Vc:     cuz = 5
 
     ''' <summary>
     ''' Opens a web address in the default browser, as Process.Start(address) does on Windows.
-    ''' Mono 6.8 finds xdg-open for an address but never runs it ("Cannot find the specified
-    ''' file", mono/mono#19836): on Linux the address is handed to xdg-open itself.
+    ''' Mono 6.8 hands an address to no browser (Process.Start throws "Cannot find the specified
+    ''' file"): on Linux the address is handed to xdg-open itself.
     ''' </summary>
     Sub AbrirDireccion(direccion As String)
         If Environment.OSVersion.Platform = PlatformID.Unix Then

@@ -107,6 +107,11 @@ Public Class SesionTests
                                End Sub
             t.Start()
             DirectCast(Campo(MisFormas(), "ErrMsgDialog"), Form).ShowDialog()
+            ' Cerrados los avisos, la salida llega en el siguiente tick de Timer4.
+            Do Until mdi.IsDisposed OrElse Now > limite
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
         End Using
         Assert.True(aviso)
         Assert.True(mdi.IsDisposed)
