@@ -104,6 +104,7 @@ Public Class PagoDirectoTests
     <Fact>
     Public Sub PreNotasYListadoDeLosQueNoTienenDatos()
         Dim db = Datos("1", "2")
+        Ejecutar($"UPDATE `{db}`.contratados SET cPDRutaCuentaE='221571415' WHERE codigo='B002'")
         Dim f = Abrir()
         Banco(f)
         ChequesTests.Pulsar(f, "ub6")
@@ -112,7 +113,10 @@ Public Class PagoDirectoTests
         Dim l = File.ReadAllLines(Archivo(db, "PreNotes.nmi"))
         Assert.Equal(10, l.Length)
         Assert.StartsWith("623021502011" & "12345678         " & "0000000000", l(2))
-        Assert.StartsWith("633021502011" & "87654321         ", l(3))
+        Assert.StartsWith("633221571415" & "87654321         ", l(3))
+        ' Registros de 94; el hash suma las rutas de los bancos que reciben: 02150201 + 22157141.
+        Assert.All(l, Sub(x) Assert.Equal(94, x.Length))
+        Assert.StartsWith("8220000002" & "0024307342", l(4))
         Assert.Equal("2|2", String.Join("|", Valores($"SELECT cPDOkPreNote FROM `{db}`.contratados ORDER BY codigo")))
         ' Todos con pre-nota: no hay nada que enviar.
         Using c As New Contestador("Sí", "OK")
@@ -158,22 +162,6 @@ Public Class PagoDirectoTests
         Assert.StartsWith("8220000002" & "0024307342" & "000000000000" & "000000184545", l(4))
         Assert.StartsWith("900000100000100000002" & "0024307342", l(5))
         Assert.Equal("2|2|2", String.Join("|", Valores($"SELECT cPDOkPreNote FROM `{db}`.contratados ORDER BY codigo")))
-        f.Close()
-    End Sub
-
-    <Fact>
-    Public Sub PreNotasConElHashDeLasRutas()
-        Dim db = Datos("1", "1")
-        Ejecutar($"UPDATE `{db}`.contratados SET cPDRutaCuentaE='221571415' WHERE codigo='B002'")
-        Dim f = Abrir()
-        Banco(f)
-        ChequesTests.Pulsar(f, "ub6")
-        ChequesTests.Pulsar(f, "ub9")
-        Dim l = File.ReadAllLines(Archivo(db, "PreNotes.nmi"))
-        Assert.All(l, Sub(x) Assert.Equal(94, x.Length))
-        Assert.Equal({"623021502011", "633221571415"}, l.Where(Function(x) x.StartsWith("6")).Select(Function(x) x.Substring(0, 12)))
-        Assert.StartsWith("8220000002" & "0024307342", l(4))
-        Assert.Equal("2|2", String.Join("|", Valores($"SELECT cPDOkPreNote FROM `{db}`.contratados ORDER BY codigo")))
         f.Close()
     End Sub
 End Class
