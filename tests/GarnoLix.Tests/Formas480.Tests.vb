@@ -55,6 +55,11 @@ Public Class Formas480Tests
         Ejecutar("DELETE FROM sp_admin.sp_companies WHERE db_name=@d", "@d", Db)
     End Sub
 
+    ''' <summary>La carpeta donde las exportaciones 480 dejan los libros de la compañía de prueba.</summary>
+    Private Function Exportados() As String
+        Return Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Dratavio-SPPR-Export", FilesDef.UC(0))
+    End Function
+
     Private Function Grid(g As Infragistics.Win.UltraWinGrid.UltraGrid) As String
         Return String.Join(",", Enumerable.Range(0, g.Rows.Count).Select(Function(i) CStr(g.Rows(i).Cells(0).Value)))
     End Function
@@ -141,8 +146,7 @@ Public Class Formas480Tests
             Clic(F.ub43)
             Assert.Contains("Exportación terminada", c.Todo)
         End Using
-        Dim archivo = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Dratavio-SPPR-Export",
-                                   FilesDef.UC(0), "2025", "F4806SP-" & FilesDef.UC(0) & "-25.xlsx")
+        Dim archivo = Path.Combine(Exportados(), "2025", "F4806SP-" & FilesDef.UC(0) & "-25.xlsx")
         Using libro As New XLWorkbook(archivo)
             Dim h = libro.Worksheet(3)
             Assert.Equal("584123456", h.Cell("B16").GetString())
@@ -179,7 +183,7 @@ Public Class Formas480Tests
         Clic(F.ub43)
         Assert.Equal({"Complete la Dirección línea 1 de C001", "Complete el País de C001", "Complete la zona postal de C001",
                       "Fecha de ingreso incorrecta en C001"}, F.ListBox4.Items.Cast(Of String)().ToArray())
-        Dim carpeta = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Dratavio-SPPR-Export", FilesDef.UC(0))
+        Dim carpeta = Exportados()
         Assert.False(Directory.Exists(carpeta))
         Clic(Campo(F, "ub32"))
         Ejecutar($"UPDATE `{Db}`.contratados SET cDir1='CALLE 1', cPais='PR', cZip='00901', cFechaIng='01012020' WHERE codigo='C001'")
@@ -247,8 +251,7 @@ Public Class Formas480Tests
             Clic(F.ub43)
             Assert.Contains("Exportación terminada", c.Todo)
         End Using
-        Dim archivo = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Dratavio-SPPR-Export",
-                                   FilesDef.UC(0), "2025", "F4806A-" & FilesDef.UC(0) & "-25.xlsx")
+        Dim archivo = Path.Combine(Exportados(), "2025", "F4806A-" & FilesDef.UC(0) & "-25.xlsx")
         Using libro As New XLWorkbook(archivo)
             Assert.Equal("584556677", libro.Worksheet(3).Cell("B16").GetString())
             Assert.Equal("584998877", libro.Worksheet(3).Cell("B17").GetString())
