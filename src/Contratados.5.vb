@@ -596,6 +596,9 @@ Partial Public Class Contratados
                     Database.ExecuteMariaSQLCmd(Database.sql)
                 Next
             End Using
+            ' The records are reread, as ListBox2_DoubleClick does, so ConActiveList, which
+            ' fills ListBox1 when the form opens, keeps the new order.
+            Database.ReadContratado()
         Catch ex As System.Exception
             MsgBox(ex.Message)
         End Try

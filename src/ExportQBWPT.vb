@@ -39,8 +39,9 @@ Public Class ExportQBWPT
     ''' </summary>
     Private Flagx As Boolean
     ''' <summary>
-    ''' VerificarNumerosCheques sets 33 when no stored check number already exists in QuickBooks;
-    ''' ProcesarInterfase stops on any other value, and ub3 resets it to 0.
+    ''' VerificarNumerosCheques sets 33 when no stored check number already exists in QuickBooks,
+    ''' and ub2 ("Usar") sets it to go on with the duplicates; ProcesarInterfase stops on any other
+    ''' value, and ub1 and ub3 reset it to 0.
     ''' </summary>
     Private Paso As SByte
     ''' <summary>
@@ -488,8 +489,8 @@ Public Class ExportQBWPT
 pasoX:
 
         ' With ck2 set the check numbers become "To Print", so a duplicate check would have
-        ' nothing to compare and is skipped.
-        If ck1.Checked Then
+        ' nothing to compare and is skipped; after "Usar" (Paso 33) the numbers were already checked.
+        If ck1.Checked And Paso <> 33 Then
             If ck2.Checked Then
                 GoTo pasoW
             End If
@@ -497,7 +498,7 @@ pasoX:
             Label8.Text = "Verificando que no se dupliquen los números de cheques" : Me.Refresh()
             VerificarNumerosCheques()
             ' Without 33 the duplicates are shown in Panel4 and the run ends here with ub1 still
-            ' disabled until ub3 is pressed.
+            ' disabled until ub2 ("Usar") or ub3 is pressed.
             If Paso <> 33 Then
                 Return
             End If
@@ -841,7 +842,7 @@ pasoY:
     ''' <summary>
     ''' Fetches all checks from QuickBooks once, then compares each non-empty pNumeroCk of the
     ''' chosen date with every check's RefNumber and lists the matches in ListBox2. With matches,
-    ''' Panel4 asks the user and Paso is left unchanged; with none, Paso becomes 33.
+    ''' Panel4 asks the user and Paso stays 0 as ub1 set it; with none, Paso becomes 33.
     ''' </summary>
     Private Sub VerificarNumerosCheques()
         Dim cont As Integer
@@ -1417,16 +1418,20 @@ Step2:
 
 
         cOn = 0
+        Paso = 0
+        ' The duplicates panel's captions go back to the names panel's (print, close) for a new run.
+        ub2.Text = "Imprimir" : ub3.Text = "Cerrar"
 
         ProcesarInterfase()
 
     End Sub
 
     ''' <summary>
-    ''' Prints whatever ListBox2 holds at the moment, either unmatched names or duplicate check
-    ''' numbers.
+    ''' Prints the unmatched names ListBox2 holds; as "Usar" on the duplicate check numbers it goes
+    ''' on with the export from the check-number step, with the same numbers.
     ''' </summary>
     Private Sub ub2_Click(sender As Object, e As EventArgs) Handles ub2.Click
+        If ub2.Text = "Usar" Then Panel4.Visible = False : ListBox2.Items.Clear() : Paso = 33 : cOn = 1 : ProcesarInterfase() : Return
         usepage = "PrintExpEmpleados"
 
         PrintExpEmpleados()

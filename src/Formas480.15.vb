@@ -70,7 +70,7 @@ Partial Public Class Formas480
         oSheet.Range("T" & i3).Value = FormatNumber(TRenta, 2, True)
         oSheet.Range("U" & i3).Value = FormatNumber(TInt102304, 2, True)
         oSheet.Range("V" & i3).Value = FormatNumber(TInt102305, 2, True)
-        oSheet.Range("W" & i3).Value = FormatNumber(TTOtrosInter, 2, True)
+        oSheet.Range("W" & i3).Value = FormatNumber(TOtrosInter, 2, True)
         oSheet.Range("X" & i3).Value = FormatNumber(TDiv, 2, True)
         oSheet.Range("Y" & i3).Value = FormatNumber(TDiv1112, 2, True)
         oSheet.Range("Z" & i3).Value = FormatNumber(TConDeuda, 2, True)

@@ -41,7 +41,7 @@ Partial Public Class Formas480
         oSheet.Range("S" & i3).Value = FormatNumber(TRenta, 2, TriState.True) 'Int102303
         oSheet.Range("T" & i3).Value = FormatNumber(TInt102304, 2, TriState.True) 'Int102304
         oSheet.Range("U" & i3).Value = FormatNumber(TInt102305, 2, TriState.True) 'Int102305
-        oSheet.Range("V" & i3).Value = FormatNumber(TTOtrosInter, 2, TriState.True)  'Div1102402
+        oSheet.Range("V" & i3).Value = FormatNumber(TOtrosInter, 2, TriState.True)  'Div1102402
         oSheet.Range("W" & i3).Value = FormatNumber(TDiv, 2, TriState.True)  'Div1102
         oSheet.Range("X" & i3).Value = FormatNumber(TDiv1112, 2, TriState.True)
         oSheet.Range("Y" & i3).Value = FormatNumber(TConDeuda, 2, TriState.True)  'Con102501

@@ -392,7 +392,7 @@ Partial Public Class Formas480
             ' Adds up the amount boxes that belong to the selected form. For example, with Flag 4,
             ' TSPrest 500 and TSPrestC 0 give 500, and the payee is queued. If both are 0, nothing
             ' is added.
-            If Flag = 1 Then valcal = TComision + TRenta + TInt102304 + TInt102305 + TDiv + TDiv1112 + TConDeuda + TRegal + TEnergiaEle + TAguaAlcant + TCuotasCole + TEducProfOf + TMantAsocCo + TOtrPag + TRedBruto
+            If Flag = 1 Then valcal = TComision + TRenta + TInt102304 + TInt102305 + TDiv + TDiv1112 + TConDeuda + TRegal + TEnergiaEle + TAguaAlcant + TCuotasCole + TEducProfOf + TMantAsocCo + TOtrPag + TRedBruto + TOtrosInter + THerramient
             If Flag = 2 Then valcal = TPagInd + TDiviSuj15p + TDivPrefe6B + TRemEqDep + TInt102304 + TInt102305 + TDivL8 + TDivLey1417 + TOtrPag
             If Flag = 3 Then valcal = TSalJor + TContrIndep + TRemEqDep + TVenProp + TDiv106211 + TDiv106208 + TDivPrefe6C + TRegal + TRegal135 + TInt102304 + TRenta + TEspec + TNoSujaReta + TNoSujaRetb
             If Flag = 4 Then valcal = TSPrest + TSPrestC

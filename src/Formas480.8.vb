@@ -673,7 +673,7 @@ Partial Public Class Formas480
                 cux = cu4
                 b = TSPrest
                 .PrintAlignRight()
-                ' TSerIExen is set only on this branch; the other branches leave it as it was.
+                ' TSerIExen is set only on this branch; ClearTotales sets it back to 0 for the next payee.
                 TSerIExen = TSPrest
 
                 cuy = cuy + cy1

@@ -27,17 +27,20 @@ Partial Public Class Formas480
                 cux = cu4 : b = TTSerIExen : .PrintAlignRight()
                 cuy = cuy + cy1
                 cux = cu4 : b = 0 : .PrintAlignRight()
+                cuy = cuy + cy1
                 cux = cu4 : b = 0 : .PrintAlignRight()
                 cuy = cuy + cy1
                 cux = cu4 : b = 0 : .PrintAlignRight()
                 cuy = cuy + cy1
             Else
                 ' This branch is reached only when the first test fails. Example: valor13 is
-                ' non-empty, TTSerIExen is 0 and TTSerCExen is 250, so the lines print 0, 250, 0.
+                ' non-empty, TTSerIExen is 0 and TTSerCExen is 250, so the lines print 0, 250, 0, 0.
                 If valor13 <> "" And TTSerCExen > 0 Then
                     cux = cu4 : b = 0 : .PrintAlignRight()
                     cuy = cuy + cy1
                     cux = cu4 : b = TTSerCExen : .PrintAlignRight()
+                    cuy = cuy + cy1
+                    cux = cu4 : b = 0 : .PrintAlignRight()
                     cuy = cuy + cy1
                     cux = cu4 : b = 0 : .PrintAlignRight()
                     cuy = cuy + cy1

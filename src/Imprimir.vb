@@ -23,8 +23,6 @@ Public Class Imprimir
     Const AnchoColumna As Integer = 80
 
     Private escogido As Boolean
-    Private ultimoB As String
-    Private ultimoValor1 As String
     Private ReadOnly fuentes As New Dictionary(Of String, Font)
 
     Public Sub New()
@@ -161,7 +159,6 @@ Public Class Imprimir
     ''' <summary>Starts a new document from the template in FileToOpen (or FileToSave).</summary>
     Public Sub InitializePDFControl()
         PdfPrinter.LoadDocument(Plantilla(FileToOpen, FileToSave))
-        ultimoB = b : ultimoValor1 = valor1
     End Sub
 
     ''' <summary>
@@ -172,7 +169,6 @@ Public Class Imprimir
     Public Sub InitializePDFControlFoxit()
         PdfPrinter.LoadDocument(Plantilla(FileToSave, FileToOpen))
         PdfPrinter.Document.PuntosPorUnidad = 1
-        ultimoB = b : ultimoValor1 = valor1
     End Sub
 
     ' The first of the given paths that exists; a bare name is also looked for in AppDir and in the
@@ -261,11 +257,9 @@ Public Class Imprimir
         Dibujar(Texto(), 2, FontStyle.Bold)
     End Sub
 
-    ' The text is in b, except where the caller put it in valor1 and left b as it was.
+    ' The text is in whichever of b and valor1 the caller set last (headings put it in valor1).
     Private Function Texto() As String
-        Dim t As String = If(b <> ultimoB OrElse valor1 = ultimoValor1, b, valor1)
-        ultimoB = b : ultimoValor1 = valor1
-        Return If(t, "")
+        Return If(If(ValorUnoAlFinal, valor1, b), "")
     End Function
 
     ' alinear: 0 left at cux, 1 right edge at cux + AnchoColumna, 2 centred between cux and the

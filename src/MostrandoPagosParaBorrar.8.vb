@@ -131,7 +131,7 @@ DateError:
 
         If e.Button = Windows.Forms.MouseButtons.Right Then
             If FlagStart Then Exit Sub
-            mFecIng.Text = ""
+            mFecIng.Text = "" : CurValue = ""
             indexOfItemUnderMouseToDrag = ListBox1.IndexFromPoint(e.Location)
             ' IndexFromPoint gives a negative index when the click is not on an item, so the panel
             ' stays closed.

@@ -170,49 +170,49 @@ Partial Public Class Pagos
                 c = cbo01.SelectedItem
                 TotV1 = Val(tb02.Text)
                 CalculatePercentage()
-                If TotV1 > 0 Then tbR02.Text = FormatNumber(TotV1, 2)
+                If TotV1 > 0 Then tbR02.Text = FormatNumber(TotV1, 2, , , TriState.False)
             End If
             If Val(tb03.Text) > 0 Then
                 c = cbo02.SelectedItem
                 TotV1 = Val(tb03.Text)
                 CalculatePercentage()
-                If TotV1 > 0 Then tbR03.Text = FormatNumber(TotV1, 2)
+                If TotV1 > 0 Then tbR03.Text = FormatNumber(TotV1, 2, , , TriState.False)
             End If
             If Val(tb04.Text) > 0 Then
                 c = cbo03.SelectedItem
                 TotV1 = Val(tb04.Text)
                 CalculatePercentage()
-                If TotV1 > 0 Then tbR04.Text = FormatNumber(TotV1, 2)
+                If TotV1 > 0 Then tbR04.Text = FormatNumber(TotV1, 2, , , TriState.False)
             End If
             If Val(tb05.Text) > 0 Then
                 c = cbo04.SelectedItem
                 TotV1 = Val(tb05.Text)
                 CalculatePercentage()
-                If TotV1 > 0 Then tbR05.Text = FormatNumber(TotV1, 2)
+                If TotV1 > 0 Then tbR05.Text = FormatNumber(TotV1, 2, , , TriState.False)
             End If
             If Val(tb06.Text) > 0 Then
                 c = cbo05.SelectedItem
                 TotV1 = Val(tb06.Text)
                 CalculatePercentage()
-                If TotV1 > 0 Then tbR06.Text = FormatNumber(TotV1, 2)
+                If TotV1 > 0 Then tbR06.Text = FormatNumber(TotV1, 2, , , TriState.False)
             End If
             If Val(tb07.Text) > 0 Then
                 c = cbo06.SelectedItem
                 TotV1 = Val(tb07.Text)
                 CalculatePercentage()
-                If TotV1 > 0 Then tbR07.Text = FormatNumber(TotV1, 2)
+                If TotV1 > 0 Then tbR07.Text = FormatNumber(TotV1, 2, , , TriState.False)
             End If
             If Val(tb08.Text) > 0 Then
                 c = cbo07.SelectedItem
                 TotV1 = Val(tb08.Text)
                 CalculatePercentage()
-                If TotV1 > 0 Then tbR08.Text = FormatNumber(TotV1, 2)
+                If TotV1 > 0 Then tbR08.Text = FormatNumber(TotV1, 2, , , TriState.False)
             End If
             If Val(tb09.Text) > 0 Then
                 c = cbo08.SelectedItem
                 TotV1 = Val(tb09.Text)
                 CalculatePercentage()
-                If TotV1 > 0 Then tbR09.Text = FormatNumber(TotV1, 2)
+                If TotV1 > 0 Then tbR09.Text = FormatNumber(TotV1, 2, , , TriState.False)
             End If
 
             ' When valor10 names a row's amount box or result box and that amount is zero, the

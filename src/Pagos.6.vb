@@ -76,9 +76,9 @@ Partial Public Class Pagos
                 Variables.valcal14 = Val(tbP09.Text)
 
             End If
-            ' valcal14 is a percentage, so a base of 2000 with 12.5 in the box gives 2000 * 12.5 /
-            ' 100 = 250.
-            Variables.TotV1 = Val(Variables.valcal) * Variables.valcal14 / 100
+            ' valcal14 is a percentage applied to the line's amount preloaded in TotV1, so a line of
+            ' 2000 with 12.5 in the box gives 2000 * 12.5 / 100 = 250.
+            Variables.TotV1 = Val(Variables.TotV1) * Variables.valcal14 / 100
         End If
     End Sub
     Private Sub Calculate5Percent()
@@ -140,7 +140,7 @@ Partial Public Class Pagos
                     ' 1300 - 1000 = 300, withholding 30.00, and Max becomes 1300.
                     If Max > Val(FilesDef.UC(8)) Then
                         Variables.valCal8 = (Variables.b) * y1 / 100
-                        tbR01.Text = FormatNumber(Variables.valCal8, 2)
+                        tbR01.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                         ' Max grows by the full amount, not just the taxed part, so the next line
                         ' is compared against the true cumulative total.
                         Max += Variables.b
@@ -148,7 +148,7 @@ Partial Public Class Pagos
                         If Max + Variables.b > Val(FilesDef.UC(8)) Then
                             Variables.valCal2 = Val(Max + Variables.b) - Val(FilesDef.UC(8))
                             Variables.valCal8 = Val(Variables.valCal2) * y1 / 100
-                            tbR01.Text = FormatNumber(Variables.valCal8, 2)
+                            tbR01.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                         End If
                         ' Even when nothing is withheld, the amount still counts toward reaching
                         ' the limit.
@@ -172,13 +172,13 @@ Partial Public Class Pagos
                 ' Max at 1300 is taxed in full, giving 20.00.
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
-                    tbR02.Text = FormatNumber(Variables.valCal8, 2)
+                    tbR02.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     Max += Variables.b
                 Else
                     If Max + Variables.b > Val(FilesDef.UC(8)) Then
                         Variables.valCal2 = Val(Max + Variables.b) - Val(FilesDef.UC(8))
                         Variables.valCal8 = Val(Variables.valCal2) * y1 / 100
-                        tbR02.Text = FormatNumber(Variables.valCal8, 2)
+                        tbR02.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     End If
                     Max += Variables.b
                 End If
@@ -196,13 +196,13 @@ L2:
                 End If
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
-                    tbR03.Text = FormatNumber(Variables.valCal8, 2)
+                    tbR03.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     Max += Variables.b
                 Else
                     If Max + Variables.b > Val(FilesDef.UC(8)) Then
                         Variables.valCal2 = Val(Max + Variables.b) - Val(FilesDef.UC(8))
                         Variables.valCal8 = Val(Variables.valCal2) * y1 / 100
-                        tbR03.Text = FormatNumber(Variables.valCal8, 2)
+                        tbR03.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     End If
                     Max += Variables.b
                 End If
@@ -218,13 +218,13 @@ L3:
                 End If
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
-                    tbR04.Text = FormatNumber(Variables.valCal8, 2)
+                    tbR04.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     Max += Variables.b
                 Else
                     If Max + Variables.b > Val(FilesDef.UC(8)) Then
                         Variables.valCal2 = Val(Max + Variables.b) - Val(FilesDef.UC(8))
                         Variables.valCal8 = Val(Variables.valCal2) * y1 / 100
-                        tbR04.Text = FormatNumber(Variables.valCal8, 2)
+                        tbR04.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     End If
                     Max += Variables.b
                 End If
@@ -242,13 +242,13 @@ L4:
                 End If
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
-                    tbR05.Text = FormatNumber(Variables.valCal8, 2)
+                    tbR05.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     Max += Variables.b
                 Else
                     If Max + Variables.b > Val(FilesDef.UC(8)) Then
                         Variables.valCal2 = Val(Max + Variables.b) - Val(FilesDef.UC(8))
                         Variables.valCal8 = Val(Variables.valCal2) * y1 / 100
-                        tbR05.Text = FormatNumber(Variables.valCal8, 2)
+                        tbR05.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     End If
                     Max += Variables.b
                 End If
@@ -264,13 +264,13 @@ L5:
                 End If
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
-                    tbR06.Text = FormatNumber(Variables.valCal8, 2)
+                    tbR06.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     Max += Variables.b
                 Else
                     If Max + Variables.b > Val(FilesDef.UC(8)) Then
                         Variables.valCal2 = Val(Max + Variables.b) - Val(FilesDef.UC(8))
                         Variables.valCal8 = Val(Variables.valCal2) * y1 / 100
-                        tbR06.Text = FormatNumber(Variables.valCal8, 2)
+                        tbR06.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     End If
                     Max += Variables.b
                 End If
@@ -286,13 +286,13 @@ L6:
                 End If
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
-                    tbR07.Text = FormatNumber(Variables.valCal8, 2)
+                    tbR07.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     Max += Variables.b
                 Else
                     If Max + Variables.b > Val(FilesDef.UC(8)) Then
                         Variables.valCal2 = Val(Max + Variables.b) - Val(FilesDef.UC(8))
                         Variables.valCal8 = Val(Variables.valCal2) * y1 / 100
-                        tbR07.Text = FormatNumber(Variables.valCal8, 2)
+                        tbR07.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     End If
                     Max += Variables.b
                 End If
@@ -308,13 +308,13 @@ L7:
                 End If
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
-                    tbR08.Text = FormatNumber(Variables.valCal8, 2)
+                    tbR08.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     Max += Variables.b
                 Else
                     If Max + Variables.b > Val(FilesDef.UC(8)) Then
                         Variables.valCal2 = Val(Max + Variables.b) - Val(FilesDef.UC(8))
                         Variables.valCal8 = Val(Variables.valCal2) * y1 / 100
-                        tbR08.Text = FormatNumber(Variables.valCal8, 2)
+                        tbR08.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     End If
                     Max += Variables.b
                 End If
@@ -331,13 +331,13 @@ L8:
                 End If
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
-                    tbR09.Text = FormatNumber(Variables.valCal8, 2)
+                    tbR09.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     Max += Variables.b
                 Else
                     If Max + Variables.b > Val(FilesDef.UC(8)) Then
                         Variables.valCal2 = Val(Max + Variables.b) - Val(FilesDef.UC(8))
                         Variables.valCal8 = Val(Variables.valCal2) * y1 / 100
-                        tbR09.Text = FormatNumber(Variables.valCal8, 2)
+                        tbR09.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
                     End If
                     ' After the ninth line, Max holds the total of all processed amounts and
                     ' carries into the next call.

@@ -117,7 +117,7 @@ Partial Public Class Pagos
 
             ' pCanPorApl goes to tbDesc7, whose value is later subtracted from the gross total to
             ' give the net payment.
-            tbDesc7.Text = FormatNumber(Val(drLocal("pCanPorApl")), 2)
+            tbDesc7.Text = FormatNumber(Val(drLocal("pCanPorApl")), 2, , , TriState.False)
 
             vlc(19) = drLocal("pDiv106211")
             vlc(20) = drLocal("pDiv106208")
@@ -259,7 +259,7 @@ Partial Public Class Pagos
             ' vlr holds the R-suffixed columns in slots 1 to 26, and vlp holds the three
             ' percentage columns. vlp is later copied into the percent box next to whichever combo
             ' shows the matching category.
-            tbR01.Text = FormatNumber(Val(drLocal("pServPresR")), 2)
+            tbR01.Text = FormatNumber(Val(drLocal("pServPresR")), 2, , , TriState.False)
             vlr(1) = drLocal("pSPresCorpR")
             vlr(2) = drLocal("pComisionR")
             vlr(3) = drLocal("pRentaR")
@@ -320,7 +320,7 @@ Partial Public Class Pagos
             ' 28 pCanPorApl, 29-30 the subject and not-subject amounts, 31-49 the R columns of
             ' 1-19, and 50-55 the three Div columns with their R columns. The order differs from
             ' vlc at 12-14, and the totals loop sums only some of these ranges.
-            Variables.TotTmp(1) = drLocal("pServPres")
+            Variables.TotTmp(1) = drLocal("pTServPres")
             Variables.TotTmp(2) = drLocal("pSPresCorp")
             Variables.TotTmp(3) = drLocal("pComision")
             Variables.TotTmp(4) = drLocal("pRenta")

@@ -74,7 +74,7 @@ Module PrintForms
             b = FormatNumber(TRegal, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
             b = FormatNumber(TSalJor, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
             b = FormatNumber(TEspec, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
-            b = FormatNumber(TRegal, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
+            b = FormatNumber(TRegal135, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
             b = FormatNumber(TInt102305, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
             b = FormatNumber(TInt102304, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
             b = FormatNumber(TDivL8, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
@@ -149,9 +149,7 @@ Module PrintForms
             b = FormatNumber(TRegalR, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero() : TTRegalR = TTRegalR + TRegalR
             b = FormatNumber(TSalJorR, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero() : TTSalJorR = TTSalJorR + TSalJorR
             b = FormatNumber(TEspecR, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero() : TTEspecR = TTEspecR + TEspecR
-            ' TRegalR is printed and accumulated here as well as on the earlier TRegalR line.
-            ' TTRegalR therefore grows by twice TRegalR on each call.
-            b = FormatNumber(TRegalR, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero() : TTRegalR = TTRegalR + TRegalR
+            b = FormatNumber(TRegal135R, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero() : TTRegal135R = TTRegal135R + TRegal135R
 
             b = FormatNumber(TInt102305R, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero() : TTInt102305R = TTInt102305R + TInt102305R
             b = FormatNumber(TInt102304R, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero() : TTInt102304R = TTInt102304R + TInt102304R

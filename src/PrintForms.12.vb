@@ -231,10 +231,10 @@ Partial Module PrintForms
                 TTEspec = TTEspec + TEspec
 
                 '15
-                b = FormatNumber(TRegal, 2)
+                b = FormatNumber(TRegal135, 2)
                 cuy = cuy + cy1
                 .PrintAlignRightWithCero()
-                TTRegal = TTRegal + TRegal
+                TTRegal135 = TTRegal135 + TRegal135
 
                 '16
                 b = FormatNumber(TInt102305, 2)
@@ -572,10 +572,10 @@ Partial Module PrintForms
                 TTEspecR = TTEspecR + TEspecR
 
                 '15
-                b = FormatNumber(TRegalR, 2)
+                b = FormatNumber(TRegal135R, 2)
                 cuy = cuy + cy1
                 .PrintAlignRightWithCero()
-                TTRegalR = TTRegalR + TRegalR
+                TTRegal135R = TTRegal135R + TRegal135R
 
                 '16
                 b = FormatNumber(TInt102305R, 2)

@@ -95,7 +95,7 @@ Partial Module PrintForms
             .PrintAlignRightWithCero()
             b = FormatNumber(TTEspec, 2) : cuy = cuy + cy1 'Otros pagos por Especie
             .PrintAlignRightWithCero()
-            b = FormatNumber(TTRegal, 2) : cuy = cuy + cy1 'Regalías
+            b = FormatNumber(TTRegal135, 2) : cuy = cuy + cy1 'Regalías Ley 135
             .PrintAlignRightWithCero()
             b = FormatNumber(TTInt102305, 2) : cuy = cuy + cy1 'Intereses por Mutuo Hipotecario 10% Gobierno
             .PrintAlignRightWithCero()
@@ -219,7 +219,7 @@ Partial Module PrintForms
             .PrintAlignRightWithCero()
             b = FormatNumber(TTEspecR, 2) : cuy = cuy + cy1 'Otros pagos por Especie
             .PrintAlignRightWithCero()
-            b = FormatNumber(TTRegalR, 2) : cuy = cuy + cy1 'Regalías
+            b = FormatNumber(TTRegal135R, 2) : cuy = cuy + cy1 'Regalías Ley 135
             .PrintAlignRightWithCero()
             b = FormatNumber(TTInt102305R, 2) : cuy = cuy + cy1 'Intereses por Mutuo Hipotecario 10% Gobierno
             .PrintAlignRightWithCero()

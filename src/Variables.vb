@@ -61,7 +61,16 @@ Module Variables
     Public WDir As String
     Public UseForm As String
     Public QinF As Boolean = False
-    Public b As String
+    ''' <summary>The text Imprimir prints when b was set after valor1 (ValorUnoAlFinal False).</summary>
+    Public Property b As String
+        Get
+            Return textoB
+        End Get
+        Set(value As String)
+            textoB = value : ValorUnoAlFinal = False
+        End Set
+    End Property
+    Private textoB As String
     Public b1 As String
     Public ib As String
     Public c As String
@@ -94,7 +103,17 @@ Module Variables
     Public ChangedMP As Boolean = True
     Public ChangedMC As Boolean = True
     Public valor As String
-    Public valor1 As String
+    ''' <summary>The headings' print text: Imprimir prints it when it was set after b.</summary>
+    Public Property valor1 As String
+        Get
+            Return textoValor1
+        End Get
+        Set(value As String)
+            textoValor1 = value : ValorUnoAlFinal = True
+        End Set
+    End Property
+    Private textoValor1 As String
+    Public ValorUnoAlFinal As Boolean
     Public valor2 As String
     Public valor3 As String
     Public valor4 As String
@@ -700,6 +719,8 @@ Vc:     cuz = 5
         TDivL8 = 0.0
         TDPlanPen = 0.0
         TSalJor = 0.0
+        TSerIExen = 0
+        TSerCExen = 0
         TDF1 = 0.0
         TDF2 = 0.0
         TDF3 = 0.0
@@ -854,6 +875,8 @@ Vc:     cuz = 5
         TTNoSujaRetb = 0
         TTOtrosInter = 0
         TTHerramient = 0
+        TTSerIExen = 0
+        TTSerCExen = 0
     End Sub
 
     ''' <summary>

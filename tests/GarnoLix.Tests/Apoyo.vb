@@ -164,7 +164,7 @@ Public Class Contestador
 
     Public Sub New(ParamArray botones() As String)
         Drenar()
-        For Each b In botones : Me.Botones.Enqueue(b) : Next
+        For Each boton In botones : Me.Botones.Enqueue(boton) : Next
         T.Start()
     End Sub
 

@@ -160,6 +160,10 @@ Public Class ContratadosTests
         Llamar(F, "ListBox1_DragDrop", lb, New DragEventArgs(New DataObject(DataFormats.Text, "C1"), 0, p.X, p.Y, DragDropEffects.Move, DragDropEffects.Move))
         Assert.Equal("C2,C3,C1", Lista())
         Assert.Equal("C2:A000001;C3:A000002;C1:A000003", Q("SELECT CONCAT(codigo,':',cContSort) FROM `{db}`.contratados ORDER BY cContSort"))
+        ' "Pantalla Principal" y Contratados otra vez (como MdiMain, sin releer): el orden arrastrado queda.
+        Clic(T("ub26"))
+        F = Campo(MisFormas(), "Contratados") : F.Show() : Application.DoEvents()
+        Assert.Equal("C2,C3,C1", Lista())
     End Sub
 
     <Fact>

@@ -162,7 +162,9 @@ Public Class ContribucionesTests
 
     <Fact>
     Public Sub TotalesPorDepartamentoEImprimir()
-        Datos("contr")
+        Dim db = Datos("contr")
+        ' ADMIN (enero) con Regalías 1,000/100 y Regalías Ley 135 300/36: cada una en su fila.
+        Ejecutar($"UPDATE `{db}`.totales SET tRegalias=1000, tRegaliasR=100, tRegalias135=300, tRegalias135R=36 WHERE tAnoMes='202501' AND tTipo IN ('&TOTAL','ADMIN','P2','B')")
         ' Un departamento solo, impreso antes: sus totales de retención no pasan al informe de TODOS.
         Dim f = Abrir("Contribuciones")
         Clic(Campo(f, "rbC1")) : Clic(Campo(f, "rbT2"))
@@ -171,7 +173,10 @@ Public Class ContribucionesTests
         Using c As New Contestador()
             Clic(Campo(f, "ub4"))
         End Using
-        Assert.StartsWith("PrintTotalesMensualesUnaLinea_", ImprimirPdf(Campo(f, "ub6")))
+        Dim una = ImprimirPdf(Campo(f, "ub6"))
+        Assert.StartsWith("PrintTotalesMensualesUnaLinea_", una)
+        Assert.Matches("Regalías +1,000.00 +100.00", una)
+        Assert.Matches("Regalías Ley 135 +300.00 +36.00", una)
         f.Close()
         f = Abrir("Contribuciones")
         Try
@@ -195,10 +200,12 @@ Public Class ContribucionesTests
             Assert.Matches("Servicios Prestados +2,000.00 +200.00 +1,500.00 +150.00 +3,500.00 +350.00", pdf)
             ' El período, la retención de cada departamento en la fila del total y el TOTAL FINAL con sus pagos adicionales y deducciones.
             Assert.Contains("Cubre de Enero 2025 hasta Febrero 2025", pdf)
-            Assert.Matches("Total de Pagos +2,000.00 +200.00 +1,500.00 +150.00 +3,500.00 +350.00", pdf)
-            Assert.Contains("3,550.00", pdf)
+            Assert.Matches("Regalías +1,000.00 +100.00 +0.00 +0.00 +1,000.00 +100.00", pdf)
+            Assert.Matches("Regalías Ley 135 +300.00 +36.00 +0.00 +0.00 +300.00 +36.00", pdf)
+            Assert.Matches("Total de Pagos +3,300.00 +336.00 +1,500.00 +150.00 +4,800.00 +486.00", pdf)
+            Assert.Contains("4,850.00", pdf)
             Assert.Matches("Deducción Fija 1 +30.00 +40.00 +70.00", pdf)
-            Assert.Matches("Total Menos Ded Fija *1,970.00 +1,510.00 +3,480.00", pdf)
+            Assert.Matches("Total Menos Ded Fija *3,270.00 +1,510.00 +4,780.00", pdf)
         Finally
             f.Close()
         End Try

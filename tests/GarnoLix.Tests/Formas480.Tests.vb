@@ -228,6 +228,26 @@ Public Class Formas480Tests
     End Sub
 
     <Fact>
+    Public Sub LosTotalesDelListadoConExentoQuedanEnSuLineaYNoSeSumanAlRepetir()
+        ' C001 (individuo) y la corporación C002 tienen código de exención; lo exento de C001 se cuenta una vez.
+        Ejecutar($"UPDATE `{Db}`.contratados SET cExenCod='B' WHERE codigo IN ('C001','C002')")
+        Ejecutar($"INSERT INTO `{Db}`.pagos (codigo,pFechaSer,pAportL48) VALUES ('C001','20250701',48)")
+        Buscar(2025, F.rbL4)
+        Anadir("C001") : Anadir("C002")
+        Dim t = ""
+        For vez = 1 To 2
+            Using New Contestador("Imprimir")
+                Clic(Campo(F, "ub44"))
+            End Using
+            t = Pdf("F4806PrintListado22")
+        Next
+        Dim totales = t.Substring(t.IndexOf("FIN DEL LISTADO")).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        Assert.Matches("Serv Prest Ind Exentos\.* +1500\.50", totales(0))
+        Assert.Matches("Aportación +Ley 48-2013\.* +48\.00", totales(4))
+        Assert.Matches("Pago Proveedores Salud\.* +0\b", totales(6))
+    End Sub
+
+    <Fact>
     Public Sub LaInformacionDeSuriSeMuestraYSeCierra()
         Using c As New Contestador()
             Clic(F.ub42)
@@ -255,6 +275,20 @@ Public Class Formas480Tests
         Using libro As New XLWorkbook(archivo)
             Assert.Equal("584556677", libro.Worksheet(3).Cell("B16").GetString())
             Assert.Equal("584998877", libro.Worksheet(3).Cell("B17").GetString())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub La4806ALlevaLosOtrosInteresesDelContratado()
+        ' C004 sin su renta: se escoge sólo por sus Otros Intereses.
+        Ejecutar($"UPDATE `{Db}`.pagos SET pRenta=0, pOtrosInter=75 WHERE codigo='C004'")
+        Buscar(2025, F.rbL1)
+        Anadir("C004")
+        Using New Contestador()
+            Clic(F.ub43)
+        End Using
+        Using libro As New XLWorkbook(Path.Combine(Exportados(), "2025", "F4806A-" & FilesDef.UC(0) & "-25.xlsx"))
+            Assert.Equal(75.0, libro.Worksheet(3).Cell("W16").GetDouble())
         End Using
     End Sub
 End Class

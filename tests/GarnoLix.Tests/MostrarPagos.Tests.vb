@@ -87,7 +87,7 @@ Public Class MostrarPagosTests
         ' Una segunda fecha en marzo: las dos restan de la misma fila de totales.
         Dim p = PT.Abrir()
         PT.Fecha(p, New Date(2025, 3, 28))
-        PT.Anadir(p, "C002", "400")
+        PT.Anadir(p, "C002", "400", ley135:="300")
         Clic(Campo(p, "ub9"))
         ' La ventana que dejó abierta otra prueba lista las fechas de entonces.
         DirectCast(Campo(MisFormas(), "MostrandoPagosParaBorrar"), Form).Close()
@@ -100,6 +100,7 @@ Public Class MostrarPagosTests
             Clic(Campo(f, "ub03"))
             Assert.Equal("20250411", String.Join(";", Valores($"SELECT DISTINCT pFechaSer FROM `{db}`.pagos")))
             Assert.Equal("0.00/0.00/0.00/0.00", PT.Totales(db, "202503"))
+            Assert.Equal("0.00/0.00/0.00/0.00", PT.Categorias(db, "202503"))
             Assert.Equal("500.00/50.00/0.00/500.00", PT.Totales(db, "202504"))
         End Using
     End Sub
@@ -111,12 +112,15 @@ Public Class MostrarPagosTests
             Dim f = PT.Abrir("MostrandoPagosParaBorrarlos", "MostrandoPagosParaBorrar")
             Dim lb As ListBox = Campo(f, "ListBox1")
             Dim r = lb.GetItemRectangle(lb.Items.IndexOf("04/11/2025"))
+            ' La fecha que otra pantalla (Pagos) dejó en CurValue no es la que se restaura.
+            Variables.CurValue = "02122026"
             Llamar(f, "ListBox1_MouseDown", lb, New MouseEventArgs(MouseButtons.Right, 1, r.X + 2, r.Y + 2, 0))
             Dim m As MaskedTextBox = Campo(f, "mFecIng")
             For Each malo In {"13452025", Today.AddDays(1).ToString("MMddyyyy")}
                 m.Text = malo
                 Llamar(f, "CheckFecha")
                 Assert.Equal("", m.Text)
+                Clic(Campo(f, "ub06"))
             Next
             m.Text = "04182025"
             Llamar(f, "CheckFecha")

@@ -70,29 +70,43 @@ Public Class PagosTests
         Campo(f, "tb01").Text = "1000"
         Campo(f, "tb02").Text = "200"
         Assert.Equal("50.00", Campo(f, "tbR01").Text)
+        Campo(f, "cbo03").SelectedIndex = 10 : Campo(f, "tbP04").Text = "12" : Campo(f, "tb04").Text = "300"
+        Assert.Equal("36.00", Campo(f, "tbR04").Text)
         Clic(Campo(f, "ub7"))
         Escoger(f, "C002")
         Campo(f, "tb01").Text = "300"
         Clic(Campo(f, "ub7"))
-        Assert.Equal("C001:1000.00/50.00/200.00/1150.00;C002:300.00/0.00/0.00/300.00",
+        Assert.Equal("C001:1000.00/50.00/200.00/1414.00;C002:300.00/0.00/0.00/300.00",
                      String.Join(";", Valores($"SELECT CONCAT(codigo,':',pTServPres,'/',pServPresR,'/',pComision,'/',pPagTotal) FROM `{db}`.pagos WHERE pFechaSer='20250314' ORDER BY codigo")))
         Assert.Equal("1300.00/50.00/200.00/1300.00", Fila(db, "SELECT CONCAT(tServPres,'/',tServPresR,'/',tComision,'/',tPagSujRet) FROM `{db}`.totales WHERE tAnoMes='202503' AND tTipo='&TOTAL'"))
+        ' Regalías Ley 135 sigue en su columna tras el segundo pago del mes.
+        Assert.Equal("0.00/0.00/300.00/36.00", Categorias(db, "202503"))
         Assert.Equal("0", Fila(db, "SELECT COUNT(*) FROM `{db}`.contratados WHERE locked_by IS NOT NULL OR cBorrar<>1"))
         Assert.Equal("", c.Todo)
         End Using
     End Sub
 
-    ''' <summary>"Añadir Pagos", el contratado, los montos de servicios (tb01) y comisiones (tb02), "Registrar Pagos".</summary>
-    Friend Shared Sub Anadir(f As Form, codigo As String, servicios As String, Optional comisiones As String = "")
+    ''' <summary>
+    ''' "Añadir Pagos", el contratado, los montos de servicios (tb01) y comisiones (tb02), Regalías Ley 135 al 12 %
+    ''' en la tercera línea (cbo03, tb04), horas sencillas a 30 (tbPHS1), "Registrar Pagos".
+    ''' </summary>
+    Friend Shared Sub Anadir(f As Form, codigo As String, servicios As String, Optional comisiones As String = "", Optional ley135 As String = "", Optional horas As String = "")
         Clic(Campo(f, "ub4"))
         Escoger(f, codigo)
         Campo(f, "tb01").Text = servicios
         If comisiones <> "" Then Campo(f, "tb02").Text = comisiones
+        If ley135 <> "" Then Campo(f, "cbo03").SelectedIndex = 10 : Campo(f, "tbP04").Text = "12" : Campo(f, "tb04").Text = ley135
+        If horas <> "" Then Campo(f, "tbPHS1").Text = horas : Campo(f, "tbHSR1").Text = "30"
         Clic(Campo(f, "ub7"))
     End Sub
 
     Friend Shared Function Totales(db As String, mes As String) As String
         Return Fila(db, "SELECT CONCAT(tServPres,'/',tServPresR,'/',tComision,'/',tPagSujRet) FROM `{db}`.totales WHERE tAnoMes=@m AND tTipo='&TOTAL'", "@m", mes)
+    End Function
+
+    ''' <summary>Salarios, Espectáculos, Regalías Ley 135 y su retención en la fila &amp;TOTAL del mes.</summary>
+    Friend Shared Function Categorias(db As String, mes As String) As String
+        Return Fila(db, "SELECT CONCAT(tSalarJorn,'/',tEspectaculos,'/',tRegalias135,'/',tRegalias135R) FROM `{db}`.totales WHERE tAnoMes=@m AND tTipo='&TOTAL'", "@m", mes)
     End Function
 
     <Fact>
@@ -101,15 +115,15 @@ Public Class PagosTests
         Using c As New Contestador()
             Dim f = Abrir()
             Fecha(f, New Date(2025, 3, 14))
-            Anadir(f, "C001", "1000", "200")
+            Anadir(f, "C001", "1000", "200", horas:="5")
             Anadir(f, "C002", "300")
             Clic(Campo(f, "ub5"))
             Escoger(f, "C001")
             Assert.Equal("JUAN", Campo(f, "tbNombre").Text)
             Campo(f, "tb01").Text = "1500"
             Clic(Campo(f, "ub7"))
-            Assert.Equal("1500.00/100.00/200.00", Fila(db, "SELECT CONCAT(pTServPres,'/',pServPresR,'/',pComision) FROM `{db}`.pagos WHERE codigo='C001'"))
-            Assert.Equal("1800.00/100.00/200.00/1800.00", Totales(db, "202503"))
+            Assert.Equal("1650.00/115.00/200.00", Fila(db, "SELECT CONCAT(pTServPres,'/',pServPresR,'/',pComision) FROM `{db}`.pagos WHERE codigo='C001'"))
+            Assert.Equal("1950.00/115.00/200.00/1950.00", Totales(db, "202503"))
             Assert.Equal("", c.Todo)
         End Using
     End Sub
@@ -121,7 +135,7 @@ Public Class PagosTests
             Dim f = Abrir()
             Fecha(f, New Date(2025, 3, 14))
             Anadir(f, "C001", "1000", "200")
-            Anadir(f, "C002", "300")
+            Anadir(f, "C002", "300", horas:="5")
             Clic(Campo(f, "ub6"))
             Escoger(f, "C002")
             Clic(Campo(f, "ub15"))
@@ -141,7 +155,7 @@ Public Class PagosTests
         Using c As New Contestador()
             Dim f = Abrir()
             Fecha(f, New Date(2025, 3, 14))
-            Anadir(f, "C001", "1000", "200")
+            Anadir(f, "C001", "1000", "200", "300")
             Anadir(f, "C002", "300")
             ' Con C001 escogido en "Editar Pagos".
             Clic(Campo(f, "ub5"))
@@ -152,6 +166,7 @@ Public Class PagosTests
             Campo(f, "UltraCalendarInfo1").SelectDay(New Date(2025, 3, 28))
             Assert.Equal("C001:1000.00/50.00;C002:300.00/0.00", String.Join(";", Valores($"SELECT CONCAT(codigo,':',pTServPres,'/',pServPresR) FROM `{db}`.pagos WHERE pFechaSer='20250328' AND pFechaPag='03282025' ORDER BY codigo")))
             Assert.Equal("2600.00/100.00/400.00/2600.00", Totales(db, "202503"))
+            Assert.StartsWith("0.00/0.00/600.00/", Categorias(db, "202503"))
             Assert.Equal("0", Fila(db, "SELECT COUNT(*) FROM `{db}`.contratados WHERE locked_by IS NOT NULL"))
             Assert.Equal("", c.Todo)
         End Using
@@ -346,6 +361,26 @@ Public Class PagosTests
             Next
             Assert.Equal("C001", lb.SelectedItem)
             Assert.Equal("", c.Todo)
+        End Using
+    End Sub
+
+    ''' <summary>Una retención de 1,000 o más se suma y guarda entera; el 12 % de Regalías Ley 135 es sobre el monto de su línea (300), no el bruto.</summary>
+    <Fact>
+    Public Sub RetencionDeMilYLey135()
+        Dim db = Datos("pag")
+        Using c As New Contestador()
+            Dim f = Abrir()
+            Fecha(f, New Date(2025, 3, 14))
+            Clic(Campo(f, "ub4"))
+            Escoger(f, "C001")
+            Campo(f, "cbo01").SelectedItem = "Regalías Ley 135"
+            Campo(f, "tb01").Text = "20000"
+            Campo(f, "tb02").Text = "300"
+            Campo(f, "tbP02").Text = "12"
+            Assert.Equal("36.00", Campo(f, "tbR02").Text)
+            Clic(Campo(f, "ub7"))
+            Assert.Equal("1950.00/36.00/1986.00/18314.00", Fila(db, "SELECT CONCAT(pServPresR,'/',pRegalias135R,'/',pCanPorApl,'/',pPagTotal) FROM `{db}`.pagos WHERE codigo='C001'"))
+            Assert.Equal("1950.00/1986.00", Fila(db, "SELECT CONCAT(tServPresR,'/',tCanPorApl) FROM `{db}`.totales WHERE tTipo='&TOTAL'"))
         End Using
     End Sub
 End Class

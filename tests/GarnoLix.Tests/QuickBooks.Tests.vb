@@ -57,6 +57,7 @@ Public Class QuickBooksTests
         Assert.Equal("Banco Popular", Valor($"SELECT sCtaBanco FROM `{db}`.sysdat"))
         ' Fecha de impresión de los cheques distinta de la de la nómina.
         Campo(f, "mbFecImp").Text = "03202024"
+        DirectCast(Campo(f, "ck1"), CheckBox).Checked = True
         Using c As New Contestador()
             ChequesTests.Pulsar(f, "ub1")
             Assert.Equal("", c.Todo)
@@ -68,6 +69,15 @@ Public Class QuickBooksTests
         Assert.Equal("OtherCurrentLiability", cuentas("Retención 10%"))
         Assert.Equal("OtherCurrentLiability", cuentas("Ded Fija 1"))
         Assert.Equal("CHEQUES QB INC|03/15/2024", String.Join("|", Valores($"SELECT COALESCE(oNombreComp, oFechaTrasla) FROM `{db}`.otrainfo")))
+        ' Otra vez, "Sí": el 1001 ya está en QuickBooks; nada se escribe hasta "Usar", que repite los números.
+        Dim antes = Cheques(qb)
+        Using c As New Contestador("Sí")
+            ChequesTests.Pulsar(f, "ub1")
+        End Using
+        Assert.Equal("1001", ChequesTests.Lista(f, "ListBox2"))
+        Assert.Equal(antes, Cheques(qb))
+        ChequesTests.Pulsar(f, "ub2")
+        Assert.Equal(antes & "|" & antes, Cheques(qb))
         f.Close()
     End Sub
 
