@@ -364,23 +364,16 @@ Public Class PagosTests
         End Using
     End Sub
 
-    ''' <summary>Una retención de 1,000 o más se suma y guarda entera; el 12 % de Regalías Ley 135 es sobre el monto de su línea (300), no el bruto.</summary>
+    ''' <summary>Una retención de 1,000 o más se suma y guarda entera (la de Regalías Ley 135 la cubre AnadirPagos).</summary>
     <Fact>
-    Public Sub RetencionDeMilYLey135()
+    Public Sub RetencionDeMilOMas()
         Dim db = Datos("pag")
         Using c As New Contestador()
             Dim f = Abrir()
             Fecha(f, New Date(2025, 3, 14))
-            Clic(Campo(f, "ub4"))
-            Escoger(f, "C001")
-            Campo(f, "cbo01").SelectedItem = "Regalías Ley 135"
-            Campo(f, "tb01").Text = "20000"
-            Campo(f, "tb02").Text = "300"
-            Campo(f, "tbP02").Text = "12"
-            Assert.Equal("36.00", Campo(f, "tbR02").Text)
-            Clic(Campo(f, "ub7"))
-            Assert.Equal("1950.00/36.00/1986.00/18314.00", Fila(db, "SELECT CONCAT(pServPresR,'/',pRegalias135R,'/',pCanPorApl,'/',pPagTotal) FROM `{db}`.pagos WHERE codigo='C001'"))
-            Assert.Equal("1950.00/1986.00", Fila(db, "SELECT CONCAT(tServPresR,'/',tCanPorApl) FROM `{db}`.totales WHERE tTipo='&TOTAL'"))
+            Anadir(f, "C001", "20000")
+            Assert.Equal("1950.00/1950.00/18050.00", Fila(db, "SELECT CONCAT(pServPresR,'/',pCanPorApl,'/',pPagTotal) FROM `{db}`.pagos WHERE codigo='C001'"))
+            Assert.Equal("1950.00/1950.00", Fila(db, "SELECT CONCAT(tServPresR,'/',tCanPorApl) FROM `{db}`.totales WHERE tTipo='&TOTAL'"))
         End Using
     End Sub
 End Class
