@@ -28,9 +28,9 @@ Partial Public Class Formas480
     ''' <summary>
     ''' Call once per record, after the per-record T* amounts are set. Each call adds them again, so
     ''' a second call for the same record counts it twice. When valor13 is non-empty, only the
-    ''' exempt service totals take part in the service branch. Otherwise valor7 routes TSPrest: with
-    ''' valor7 "2" and TSPrest 100, TTSPrestC grows by 100 and TTSPrest is unchanged. Any other
-    ''' valor7 adds it to neither total.
+    ''' exempt service totals take part in the service branch. Otherwise valor7 picks the total: an
+    ''' individual ("1") adds TSPrest to TTSPrest, a corporation ("2") adds TSPrestC, the amount its
+    ''' line prints on Serv Prest Corp, to TTSPrestC. Any other valor7 adds to neither total.
     ''' </summary>
     Public Sub SumarGTotales4806()
         If valor13 <> "" Then
@@ -41,7 +41,7 @@ Partial Public Class Formas480
                 TTSPrest = TTSPrest + TSPrest
             End If
             If valor7 = "2" Then
-                TTSPrestC = TTSPrestC + TSPrest
+                TTSPrestC = TTSPrestC + TSPrestC
             End If
         End If
         TTComision = TTComision + TComision

@@ -224,6 +224,7 @@ Public Class Formas480Tests
         Assert.Contains("ACME SERVICES CORP", t)
         Assert.Contains("1500.50", t)
         Assert.Contains("2000.00", t)
+        Assert.Matches("Serv Prest Corp \.+ +2000\.00", t.Substring(t.IndexOf("FIN DEL LISTADO")))
         Assert.Contains("Número Conf. Electrónica: A1234567890", t)
     End Sub
 
