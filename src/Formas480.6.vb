@@ -126,8 +126,7 @@ Partial Public Class Formas480
             Refresh()
 
             ' Only a positive sum of the form's fields produces an entry, so a supplier whose
-            ' amounts total zero or less is skipped. Note that the Flag 1 sum here uses a
-            ' different field set from the one in F4806PrintListado22.
+            ' amounts total zero or less is skipped.
             If Variables.Flag = 1 Then
                 Variables.valcal = Variables.TComision + Variables.TEnergiaEle + Variables.TAguaAlcant + Variables.TEducProfOf + Variables.TRenta + Variables.TInt102304 + Variables.TInt102305 + Variables.TOtrosInter + Variables.TDiv + Variables.TDiv1112 + Variables.TConDeuda + Variables.TRegal + Variables.THerramient + Variables.TCuotasCole + Variables.TMantAsocCo + Variables.TOtrPag + Variables.TRedBruto
                 If Variables.valcal > 0 Then
@@ -383,7 +382,7 @@ Finish:
             GetDatosSubContratados()
 
             If Variables.Flag = 1 Then
-                Variables.valcal = Variables.TComision + Variables.TRenta + Variables.TInt102304 + Variables.TInt102305 + Variables.TDiv + Variables.TDiv1112 + Variables.TConDeuda + Variables.TRegal + Variables.TEnergiaEle + Variables.TAguaAlcant + Variables.TCuotasCole + Variables.TEducProfOf + Variables.TMantAsocCo + Variables.TOtrPag + Variables.TRedBruto
+                Variables.valcal = Variables.TComision + Variables.TRenta + Variables.TInt102304 + Variables.TInt102305 + Variables.TDiv + Variables.TDiv1112 + Variables.TConDeuda + Variables.TRegal + Variables.TEnergiaEle + Variables.TAguaAlcant + Variables.TCuotasCole + Variables.TEducProfOf + Variables.TMantAsocCo + Variables.TOtrPag + Variables.TRedBruto + Variables.TOtrosInter + Variables.THerramient
                 If Variables.valcal > 0 Then
                     F480Ano2022PrintListado4806A()
                     SumarGTotales4806()

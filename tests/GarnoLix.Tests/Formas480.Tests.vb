@@ -291,6 +291,12 @@ Public Class Formas480Tests
         Using libro As New XLWorkbook(Path.Combine(Exportados(), "2025", "F4806A-" & FilesDef.UC(0) & "-25.xlsx"))
             Assert.Equal(75.0, libro.Worksheet(3).Cell("W16").GetDouble())
         End Using
+        ' Y el listado de la 480.6A lo incluye.
+        F.tbNumConf19.Text = "A1234567890"
+        Using New Contestador("Imprimir")
+            Clic(Campo(F, "ub44"))
+        End Using
+        Assert.Contains("LUIS ORTIZ", Pdf("F4806PrintListado22"))
     End Sub
 End Class
 
