@@ -27,22 +27,18 @@ Partial Public Class Formas480
 
     ''' <summary>
     ''' Call once per record, after the per-record T* amounts are set. Each call adds them again, so
-    ''' a second call for the same record counts it twice. When valor13 is non-empty, only the
-    ''' exempt service totals take part in the service branch. Otherwise valor7 picks the total: an
-    ''' individual ("1") adds TSPrest to TTSPrest, a corporation ("2") adds TSPrestC, the amount its
-    ''' line prints on Serv Prest Corp, to TTSPrestC. Any other valor7 adds to neither total.
+    ''' a second call for the same record counts it twice. The service totals follow the rows the
+    ''' record's block prints: when valor13 is non-empty, only the exempt service totals take part;
+    ''' otherwise TSPrest (Serv Prest Ind) goes to TTSPrest and TSPrestC (Serv Prest Corp) to
+    ''' TTSPrestC, whatever the payee's type.
     ''' </summary>
     Public Sub SumarGTotales4806()
         If valor13 <> "" Then
             TTSerIExen = TTSerIExen + TSerIExen
             TTSerCExen = TTSerCExen + TSerCExen
         Else
-            If valor7 = "1" Then
-                TTSPrest = TTSPrest + TSPrest
-            End If
-            If valor7 = "2" Then
-                TTSPrestC = TTSPrestC + TSPrestC
-            End If
+            TTSPrest = TTSPrest + TSPrest
+            TTSPrestC = TTSPrestC + TSPrestC
         End If
         TTComision = TTComision + TComision
 
@@ -96,14 +92,9 @@ Partial Public Class Formas480
 
         TTResProvS = TTResProvS + TResProvS
 
-        ' The withheld service amount is routed by valor7 whatever valor13 holds, unlike the gross
-        ' amount above.
-        If valor7 = "1" Then
-            TTSPrestR = TTSPrestR + TSPrestR
-        End If
-        If valor7 = "2" Then
-            TTSPrestCR = TTSPrestCR + TSPrestR
-        End If
+        ' The withheld service amounts are added whatever valor13 holds, as the blocks print them.
+        TTSPrestR = TTSPrestR + TSPrestR
+        TTSPrestCR = TTSPrestCR + TSPrestCR
 
         TTComisionR = TTComisionR + TComisionR
 
@@ -186,7 +177,7 @@ Partial Public Class Formas480
         TTDivPrefe6CR = TTDivPrefe6CR + TDivPrefe6CR
 
         ' Only for years from 2021 on and Flag 4 (type NumSer4806SP) are service amounts also
-        ' tallied here, split by valor7 as above. ValServTI "200" plus TSPrest 50 becomes "250",
+        ' tallied here, split by valor7. ValServTI "200" plus TSPrest 50 becomes "250",
         ' because the Double result is stored back as text.
         If AnoInUse >= 2021 And Flag = 4 Then
             If valor7 = "1" Then

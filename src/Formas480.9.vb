@@ -11,8 +11,7 @@ Partial Public Class Formas480
     ''' Prints the closing totals row of the listing after the column titles, starting at row cy2.
     ''' The print calls take no arguments, so each value goes through the shared cux (column), cuy
     ''' (row) and b (value) that are set just before the call. Each printed line moves cuy down by
-    ''' cy1. The exemption code valor13 that GetDatosSubContratados reads decides which exemption
-    ''' totals appear.
+    ''' cy1.
     ''' </summary>
     Private Sub F480PrintListado4806SPTotal22() 'Elemento por Elemento
         F480Ano2022PrintTitulosCuentas4806Sp()
@@ -21,42 +20,15 @@ Partial Public Class Formas480
             cux = cu1
             b = "------------- FIN DEL LISTADO (Totales)"
             .PrintText()
-            ' A non-empty exemption code with an individual exempt total above zero prints only
-            ' TTSerIExen, and the rest of this block as zeros.
-            If valor13 <> "" And TTSerIExen > 0 Then
-                cux = cu4 : b = TTSerIExen : .PrintAlignRight()
-                cuy = cuy + cy1
-                cux = cu4 : b = 0 : .PrintAlignRight()
-                cuy = cuy + cy1
-                cux = cu4 : b = 0 : .PrintAlignRight()
-                cuy = cuy + cy1
-                cux = cu4 : b = 0 : .PrintAlignRight()
-                cuy = cuy + cy1
-            Else
-                ' This branch is reached only when the first test fails. Example: valor13 is
-                ' non-empty, TTSerIExen is 0 and TTSerCExen is 250, so the lines print 0, 250, 0, 0.
-                If valor13 <> "" And TTSerCExen > 0 Then
-                    cux = cu4 : b = 0 : .PrintAlignRight()
-                    cuy = cuy + cy1
-                    cux = cu4 : b = TTSerCExen : .PrintAlignRight()
-                    cuy = cuy + cy1
-                    cux = cu4 : b = 0 : .PrintAlignRight()
-                    cuy = cuy + cy1
-                    cux = cu4 : b = 0 : .PrintAlignRight()
-                    cuy = cuy + cy1
-                Else
-                    ' With no exemption code, all four service totals print in order.
-                    cux = cu4 : b = TTSerIExen : .PrintAlignRight()
-                    cuy = cuy + cy1
-                    cux = cu4 : b = TTSerCExen : .PrintAlignRight()
-                    cuy = cuy + cy1
-                    cux = cu4 : b = TTSPrest : .PrintAlignRight()
-                    cuy = cuy + cy1
-                    cux = cu4 : b = TTSPrestC : .PrintAlignRight()
-                    cuy = cuy + cy1
-                End If
-            End If
-            ' These three totals print the same way in every branch.
+            ' All four service totals print in order, whichever payee was listed last.
+            cux = cu4 : b = TTSerIExen : .PrintAlignRight()
+            cuy = cuy + cy1
+            cux = cu4 : b = TTSerCExen : .PrintAlignRight()
+            cuy = cuy + cy1
+            cux = cu4 : b = TTSPrest : .PrintAlignRight()
+            cuy = cuy + cy1
+            cux = cu4 : b = TTSPrestC : .PrintAlignRight()
+            cuy = cuy + cy1
             cux = cu4 : b = TTAportL48 : .PrintAlignRight()
             cuy = cuy + cy1
             cux = cu4 : b = TTGasRem1 : .PrintAlignRight()

@@ -230,11 +230,13 @@ Public Class Formas480Tests
 
     <Fact>
     Public Sub LosTotalesDelListadoConExentoQuedanEnSuLineaYNoSeSumanAlRepetir()
-        ' C001 (individuo) y la corporación C002 tienen código de exención; lo exento de C001 se cuenta una vez.
-        Ejecutar($"UPDATE `{Db}`.contratados SET cExenCod='B' WHERE codigo IN ('C001','C002')")
+        ' C001 (individuo) tiene código de exención y sale último; lo exento de C001 se cuenta una vez. La
+        ' corporación C002 cobra también servicios prestados: cada total es la suma de su línea en los bloques.
+        Ejecutar($"UPDATE `{Db}`.contratados SET cExenCod='B' WHERE codigo='C001'")
         Ejecutar($"INSERT INTO `{Db}`.pagos (codigo,pFechaSer,pAportL48) VALUES ('C001','20250701',48)")
+        Ejecutar($"INSERT INTO `{Db}`.pagos (codigo,pFechaSer,pTServPres,pServPresR) VALUES ('C002','20250702',4000,350)")
         Buscar(2025, F.rbL4)
-        Anadir("C001") : Anadir("C002")
+        Anadir("C002") : Anadir("C001")
         Dim t = ""
         For vez = 1 To 2
             Using New Contestador("Imprimir")
@@ -244,6 +246,8 @@ Public Class Formas480Tests
         Next
         Dim totales = t.Substring(t.IndexOf("FIN DEL LISTADO")).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
         Assert.Matches("Serv Prest Ind Exentos\.* +1500\.50", totales(0))
+        Assert.Matches("Serv Prest Ind \.+ +4000\.00 +Ret\. Serv Prest Ind \.+ +500\.05", totales(2))
+        Assert.Matches("Serv Prest Corp \.+ +2000\.00 +Ret\. Serv Prest Corp \.+ +200\.00", totales(3))
         Assert.Matches("Aportación +Ley 48-2013\.* +48\.00", totales(4))
         Assert.Matches("Pago Proveedores Salud\.* +0\b", totales(6))
     End Sub
