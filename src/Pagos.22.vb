@@ -100,7 +100,7 @@ Partial Public Class Pagos
             ' The percent helpers take their input through valcal instead of a parameter and leave
             ' their output in shared state, so each block must keep its set, call, read order. The
             ' slots move in step: flag TotTmp(94+k) selects input TotTmp(26+k) and output
-            ' TotTmp(71+k), for k from 0 to 18.
+            ' TotTmp(71+k), for k from 0 to 7.
             valcal = Val(TotTmp(26)) 'Se carga el valor a calcular retencion
             CalculatePercent() 'Se manda a calcular el porcentaje
             ' Example: if TotTmp(94) is "0", the amount in TotTmp(26) is computed and the result
@@ -142,61 +142,8 @@ Partial Public Class Pagos
             CalculatePercent() 'Se manda a calcular el porcentaje
             TotTmp(78) = b 'Se le asigna el valor obtenido
         End If
-        If TotTmp(102) = "0" Then 'si esta en cero se realiza la retencion
-            valcal = Val(TotTmp(34)) 'Se carga el valor a calcular retencion
-            CalculatePercent() 'Se manda a calcular el porcentaje
-            TotTmp(79) = b 'Se le asigna el valor obtenido
-        End If
-        If TotTmp(103) = "0" Then 'si esta en cero se realiza la retencion
-            valcal = Val(TotTmp(35)) 'Se carga el valor a calcular retencion
-            CalculatePercent() 'Se manda a calcular el porcentaje
-            TotTmp(80) = b 'Se le asigna el valor obtenido
-        End If
-        If TotTmp(104) = "0" Then 'si esta en cero se realiza la retencion
-            valcal = Val(TotTmp(36)) 'Se carga el valor a calcular retencion
-            CalculatePercent() 'Se manda a calcular el porcentaje
-            TotTmp(81) = b 'Se le asigna el valor obtenido
-        End If
-        If TotTmp(105) = "0" Then 'si esta en cero se realiza la retencion
-            valcal = Val(TotTmp(37)) 'Se carga el valor a calcular retencion
-            CalculatePercent() 'Se manda a calcular el porcentaje
-            TotTmp(82) = b 'Se le asigna el valor obtenido
-        End If
-        If TotTmp(106) = "0" Then 'si esta en cero se realiza la retencion
-            valcal = Val(TotTmp(38)) 'Se carga el valor a calcular retencion
-            CalculatePercent() 'Se manda a calcular el porcentaje
-            TotTmp(83) = b 'Se le asigna el valor obtenido
-        End If
-        If TotTmp(107) = "0" Then 'si esta en cero se realiza la retencion
-            valcal = Val(TotTmp(39)) 'Se carga el valor a calcular retencion
-            CalculatePercent() 'Se manda a calcular el porcentaje
-            TotTmp(84) = b 'Se le asigna el valor obtenido
-        End If
-        If TotTmp(108) = "0" Then 'si esta en cero se realiza la retencion
-            valcal = Val(TotTmp(40)) 'Se carga el valor a calcular retencion
-            CalculatePercent() 'Se manda a calcular el porcentaje
-            TotTmp(85) = b 'Se le asigna el valor obtenido
-        End If
-        If TotTmp(109) = "0" Then 'si esta en cero se realiza la retencion
-            valcal = Val(TotTmp(41)) 'Se carga el valor a calcular retencion
-            CalculatePercent() 'Se manda a calcular el porcentaje
-            TotTmp(86) = b 'Se le asigna el valor obtenido
-        End If
-        If TotTmp(110) = "0" Then 'si esta en cero se realiza la retencion
-            valcal = Val(TotTmp(42)) 'Se carga el valor a calcular retencion
-            CalculatePercent() 'Se manda a calcular el porcentaje
-            TotTmp(87) = b 'Se le asigna el valor obtenido
-        End If
-        If TotTmp(111) = "0" Then 'si esta en cero se realiza la retencion
-            valcal = Val(TotTmp(43)) 'Se carga el valor a calcular retencion
-            CalculatePercent() 'Se manda a calcular el porcentaje
-            TotTmp(88) = b 'Se le asigna el valor obtenido
-        End If
-        If TotTmp(112) = "0" Then 'si esta en cero se realiza la retencion
-            valcal = Val(TotTmp(44)) 'Se carga el valor a calcular retencion
-            CalculatePercent() 'Se manda a calcular el porcentaje
-            TotTmp(89) = b 'Se le asigna el valor obtenido
-        End If
+        ' The copy keeps the source's withholding on pPagIndem to pInt102304 (Regalías, Ley 135...): their
+        ' flags, pLb09 to pLb19, hold "0" on every saved payment, and CalculatePercent reads the screen.
         '----------------------------------------Reporte ISR 2024------------------------------------------
         If TotTmp(113) = "0" Then 'si esta en cero se realiza la retencion
             ' From here on, the same slot is both tested and read as input, the helper is

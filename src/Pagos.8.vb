@@ -71,7 +71,8 @@ Partial Public Class Pagos
 
             ' Val reads the leading number of the column's text, and FormatNumber shows it with
             ' two decimals and digit grouping. For example, 1234.5 becomes 1,234.50 under a
-            ' culture using those separators, and a non-numeric value shows as 0.00.
+            ' culture using those separators, and a non-numeric value shows as 0.00. The amount
+            ' boxes go without grouping (TriState.False): the saves read them back with Val.
             tbPHS1.Text = FormatNumber(Val(drLocal("pHrsSencA")), 2)
             tbPHS2.Text = FormatNumber(Val(drLocal("pHrsSencB")), 2)
             tbPHD1.Text = FormatNumber(Val(drLocal("pHrsDoblA")), 2)
@@ -84,15 +85,15 @@ Partial Public Class Pagos
             tbHDR2.Text = FormatNumber(Val(drLocal("pTipoHra4")), 2)
             tbHMR1.Text = FormatNumber(Val(drLocal("pTipoHra5")), 2)
             tbHMR2.Text = FormatNumber(Val(drLocal("pTipoHra6")), 2)
-            tbTHS1.Text = FormatNumber(Val(drLocal("pTotSenA")), 2)
-            tbTHS2.Text = FormatNumber(Val(drLocal("pTotSenB")), 2)
-            tbTHD1.Text = FormatNumber(Val(drLocal("pTotDobA")), 2)
-            tbTHD2.Text = FormatNumber(Val(drLocal("pTotDobB")), 2)
-            tbTHM1.Text = FormatNumber(Val(drLocal("pTotTMeA")), 2)
-            tbTHM2.Text = FormatNumber(Val(drLocal("pTotTMeB")), 2)
-            tbTotHora.Text = FormatNumber(Val(drLocal("pTotPHora")), 2)
-            tb01.Text = FormatNumber(Val(drLocal("pServPres")), 2)
-            tbTSp.Text = FormatNumber(Val(drLocal("pTServPres")), 2)
+            tbTHS1.Text = FormatNumber(Val(drLocal("pTotSenA")), 2, , , TriState.False)
+            tbTHS2.Text = FormatNumber(Val(drLocal("pTotSenB")), 2, , , TriState.False)
+            tbTHD1.Text = FormatNumber(Val(drLocal("pTotDobA")), 2, , , TriState.False)
+            tbTHD2.Text = FormatNumber(Val(drLocal("pTotDobB")), 2, , , TriState.False)
+            tbTHM1.Text = FormatNumber(Val(drLocal("pTotTMeA")), 2, , , TriState.False)
+            tbTHM2.Text = FormatNumber(Val(drLocal("pTotTMeB")), 2, , , TriState.False)
+            tbTotHora.Text = FormatNumber(Val(drLocal("pTotPHora")), 2, , , TriState.False)
+            tb01.Text = FormatNumber(Val(drLocal("pServPres")), 2, , , TriState.False)
+            tbTSp.Text = FormatNumber(Val(drLocal("pTServPres")), 2, , , TriState.False)
             ' vlc holds the category amounts from the non-R columns in slots 1 to 40, numbered in
             ' this read order. TotTmp numbers the same columns differently (pRegalias135 is
             ' vlc(11) but TotTmp(14)), so an index in one array does not carry over to the other.
@@ -148,11 +149,11 @@ Partial Public Class Pagos
             ' These three nullable columns are shown directly in text boxes rather than stored in
             ' vlc.
             If Not IsDBNull(drLocal("pAportL48")) Then
-                tb13.Text = FormatNumber(Val(drLocal("pAportL48")), 2)
+                tb13.Text = FormatNumber(Val(drLocal("pAportL48")), 2, , , TriState.False)
             End If
 
             If Not IsDBNull(drLocal("pResProvS")) Then
-                tb14.Text = FormatNumber(Val(drLocal("pResProvS")), 2)
+                tb14.Text = FormatNumber(Val(drLocal("pResProvS")), 2, , , TriState.False)
             End If
 
             If Not IsDBNull(drLocal("pPorcRet")) Then
@@ -218,17 +219,17 @@ Partial Public Class Pagos
             ' tbTotPA, filled from pPagNSujRet, is the amount later added to the net payment in
             ' the totals chain.
             tbSujRet.Text = FormatNumber(Val(drLocal("pPagSujRet")), 2, , , TriState.False) ' sin comas: CalMax lo lee con Val
-            tbTotPA.Text = FormatNumber(Val(drLocal("pPagNSujRet")), 2)
+            tbTotPA.Text = FormatNumber(Val(drLocal("pPagNSujRet")), 2, , , TriState.False)
 
-            tbPA1.Text = FormatNumber(Val(drLocal("pPagAdic1")), 2)
-            tbPA2.Text = FormatNumber(Val(drLocal("pPagAdic2")), 2)
-            tbPA3.Text = FormatNumber(Val(drLocal("pPagAdic3")), 2)
-            tbPA4.Text = FormatNumber(Val(drLocal("pPagAdic4")), 2)
+            tbPA1.Text = FormatNumber(Val(drLocal("pPagAdic1")), 2, , , TriState.False)
+            tbPA2.Text = FormatNumber(Val(drLocal("pPagAdic2")), 2, , , TriState.False)
+            tbPA3.Text = FormatNumber(Val(drLocal("pPagAdic3")), 2, , , TriState.False)
+            tbPA4.Text = FormatNumber(Val(drLocal("pPagAdic4")), 2, , , TriState.False)
 
-            tbDF1.Text = FormatNumber(Val(drLocal("pDedFij1")), 2)
-            tbDF2.Text = FormatNumber(Val(drLocal("pDedFij2")), 2)
-            tbDF3.Text = FormatNumber(Val(drLocal("pDedFij3")), 2)
-            tbDF4.Text = FormatNumber(Val(drLocal("pDedFij4")), 2)
+            tbDF1.Text = FormatNumber(Val(drLocal("pDedFij1")), 2, , , TriState.False)
+            tbDF2.Text = FormatNumber(Val(drLocal("pDedFij2")), 2, , , TriState.False)
+            tbDF3.Text = FormatNumber(Val(drLocal("pDedFij3")), 2, , , TriState.False)
+            tbDF4.Text = FormatNumber(Val(drLocal("pDedFij4")), 2, , , TriState.False)
 
             ' CDF keeps the four fixed deductions as Decimal alongside their formatted boxes; CDec
             ' fails on a null column, which the Catch reports.
@@ -394,10 +395,10 @@ Partial Public Class Pagos
             End If
 
             If Not IsDBNull(drLocal("pGasRem1")) Then
-                tbGR1.Text = FormatNumber(Val(drLocal("pGasRem1")), 2)
+                tbGR1.Text = FormatNumber(Val(drLocal("pGasRem1")), 2, , , TriState.False)
             End If
             If Not IsDBNull(drLocal("pGasRem2")) Then
-                tbGR2.Text = FormatNumber(Val(drLocal("pGasRem2")), 2)
+                tbGR2.Text = FormatNumber(Val(drLocal("pGasRem2")), 2, , , TriState.False)
             End If
 
             If Not IsDBNull(drLocal("pPrimaSeg")) Then
@@ -508,9 +509,11 @@ Partial Public Class Pagos
         cbo07.SelectedIndex = Mid(FCol(7), 2, 2)
         cbo08.SelectedIndex = Mid(FCol(8), 2, 2)
         ' These three calls are made only after all eight combo indices have been set from FCol.
+        ' ResetOnOrOff empties the withholding box of a blocked category, and Regalías and the
+        ' 1023.04 and 1023.05(b) interest still carry one, so the boxes are filled after it.
         SetTbEnabledTrue()
-        GetCamposYCantidadesOutput()
         ResetOnOrOff()
+        GetCamposYCantidadesOutput()
 
         ' Each combo cboNN fills the percent box one number higher, so cbo01 fills tbP02. 6B uses
         ' vlp(1), 6C uses vlp(2) and Regalías Ley 135 uses vlp(3), and since a combo shows one

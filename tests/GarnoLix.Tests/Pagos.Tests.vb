@@ -121,9 +121,16 @@ Public Class PagosTests
             Escoger(f, "C001")
             Assert.Equal("JUAN", Campo(f, "tbNombre").Text)
             Campo(f, "tb01").Text = "1500"
+            Campo(f, "cbo04").SelectedIndex = 9 : Campo(f, "tb05").Text = "1000"
             Clic(Campo(f, "ub7"))
-            Assert.Equal("1650.00/115.00/200.00", Fila(db, "SELECT CONCAT(pTServPres,'/',pServPresR,'/',pComision) FROM `{db}`.pagos WHERE codigo='C001'"))
-            Assert.Equal("1950.00/115.00/200.00/1950.00", Totales(db, "202503"))
+            Dim p = "SELECT CONCAT(pServPres,'/',pTServPres,'/',pServPresR,'/',pComision,'/',pRegalias,'/',pRegaliasR,'/',pCanPorApl) FROM `{db}`.pagos WHERE codigo='C001'"
+            Assert.Equal("1500.00/1650.00/115.00/200.00/1000.00/100.00/215.00", Fila(db, p))
+            ' Sólo un comentario: cada monto de 1,000 o más y la retención de Regalías quedan, y totales = SUM(pagos).
+            Clic(Campo(f, "ub5")) : Escoger(f, "C001") : Campo(f, "tbCom").Text = "NOTA" : Clic(Campo(f, "ub7"))
+            Assert.Equal("1500.00/1650.00/115.00/200.00/1000.00/100.00/215.00", Fila(db, p))
+            Assert.Equal(Fila(db, "SELECT CONCAT(SUM(pTServPres),'/',SUM(pServPresR),'/',SUM(pComision),'/',SUM(pRegalias),'/',SUM(pRegaliasR),'/',SUM(pCanPorApl)) FROM `{db}`.pagos"),
+                         Fila(db, "SELECT CONCAT(tServPres,'/',tServPresR,'/',tComision,'/',tRegalias,'/',tRegaliasR,'/',tCanPorApl) FROM `{db}`.totales WHERE tAnoMes='202503' AND tTipo='&TOTAL'"))
+            Assert.Equal("NOTA", Fila(db, "SELECT pComAdic FROM `{db}`.pagos WHERE codigo='C001'"))
             Assert.Equal("", c.Todo)
         End Using
     End Sub
@@ -156,7 +163,12 @@ Public Class PagosTests
             Dim f = Abrir()
             Fecha(f, New Date(2025, 3, 14))
             Anadir(f, "C001", "1000", "200", "300")
-            Anadir(f, "C002", "300")
+            ' C002 con Regalías, Salarios y Jornales y Espectáculos en las líneas 3 a 5.
+            Clic(Campo(f, "ub4")) : Escoger(f, "C002") : Campo(f, "tb01").Text = "300"
+            Campo(f, "cbo02").SelectedIndex = 9 : Campo(f, "tb03").Text = "1000"
+            Campo(f, "cbo03").SelectedIndex = 11 : Campo(f, "tb04").Text = "400"
+            Campo(f, "cbo04").SelectedIndex = 12 : Campo(f, "tb05").Text = "250"
+            Clic(Campo(f, "ub7"))
             ' Con C001 escogido en "Editar Pagos".
             Clic(Campo(f, "ub5"))
             Escoger(f, "C001")
@@ -165,8 +177,13 @@ Public Class PagosTests
             Clic(Campo(f, "ub18"))
             Campo(f, "UltraCalendarInfo1").SelectDay(New Date(2025, 3, 28))
             Assert.Equal("C001:1000.00/50.00;C002:300.00/0.00", String.Join(";", Valores($"SELECT CONCAT(codigo,':',pTServPres,'/',pServPresR) FROM `{db}`.pagos WHERE pFechaSer='20250328' AND pFechaPag='03282025' ORDER BY codigo")))
-            Assert.Equal("2600.00/100.00/400.00/2600.00", Totales(db, "202503"))
-            Assert.StartsWith("0.00/0.00/600.00/", Categorias(db, "202503"))
+            Assert.Equal("2600.00/100.00/400.00/5900.00", Totales(db, "202503"))
+            ' Cada copia guarda la retención de cada línea del original, y totales = SUM(pagos).
+            Dim r = "SELECT GROUP_CONCAT(CONCAT(pRegaliasR,'/',pRegalias135R,'/',pSalarJornR,'/',pEspectaculosR,'/',pCanPorApl) ORDER BY codigo) FROM `{db}`.pagos WHERE pFechaSer="
+            Assert.Equal("0.00/36.00/0.00/0.00/86.00,80.00/0.00/40.00/25.00/145.00", Fila(db, r & "'20250314'"))
+            Assert.Equal(Fila(db, r & "'20250314'"), Fila(db, r & "'20250328'"))
+            Assert.Equal(Fila(db, "SELECT CONCAT(SUM(pServPresR+pRegaliasR+pRegalias135R+pSalarJornR+pEspectaculosR),'/',SUM(pRegaliasR),'/',SUM(pRegalias135R),'/',SUM(pSalarJornR),'/',SUM(pEspectaculosR),'/',SUM(pCanPorApl)) FROM `{db}`.pagos"),
+                         Fila(db, "SELECT CONCAT(tServPresR+tRegaliasR+tRegalias135R+tSalarJornR+tEspectaculosR,'/',tRegaliasR,'/',tRegalias135R,'/',tSalarJornR,'/',tEspectaculosR,'/',tCanPorApl) FROM `{db}`.totales WHERE tAnoMes='202503' AND tTipo='&TOTAL'"))
             Assert.Equal("0", Fila(db, "SELECT COUNT(*) FROM `{db}`.contratados WHERE locked_by IS NOT NULL"))
             Assert.Equal("", c.Todo)
         End Using
