@@ -113,7 +113,7 @@ Public Class Mantenimiento
     ''' <summary>
     ''' Borra totales y los vuelve a sumar de pagos, todo en una transacción. Devuelve las filas creadas.
     ''' </summary>
-    Private Function ReconstruirTotales() As Integer
+    Friend Shared Function ReconstruirTotales() As Integer
         Dim tCols As New List(Of String)
         Dim pCols As New List(Of String)
         For Each par In MapaTotales.Split(" "c)

@@ -261,9 +261,10 @@ Partial Public Class MostarTotPagosFec
 
         Me.ug1.DisplayLayout.PerformAutoResizeColumns(True, Infragistics.Win.UltraWinGrid.PerformAutoSizeType.VisibleRows)
 
-        valor7 = ""
-        valor8 = ""
-        valor9 = ""
+        ' The withheld field of each chosen code, joined into the withheld sum below.
+        valor7 = RetExtra(c1)
+        valor8 = RetExtra(c2)
+        valor9 = RetExtra(c3)
 
         FecPagoList.Clear()
 
@@ -345,8 +346,8 @@ Partial Public Class MostarTotPagosFec
 
                         Row1("Fecha Pago") = valor
                         Row1("Contr") = datareader1("Ct")
-                        ' Shown values are rounded to two decimals; pSPresCorp and the extra
-                        ' categories have no column of their own here but count in T.Pagos.
+                        ' Shown values are rounded to two decimals; pSPresCorp and the categories
+                        ' not chosen have no column of their own here but count in T.Pagos.
                         Row1("T.Serv Prs") = FormatNumber(datareader1("SumTotSPI"), 2)
                         Row1("T.Comisión") = FormatNumber(datareader1("SumTotCom"), 2)
                         Row1("T.Renta") = FormatNumber(datareader1("SumTotRen"), 2)
@@ -354,6 +355,12 @@ Partial Public Class MostarTotPagosFec
                         Row1("T.Distri Soc") = FormatNumber(datareader1("SumTotDist"), 2)
                         Row1("T.Otr Pagos") = FormatNumber(datareader1("SumTotOP"), 2)
                         Row1("T.Red Bruto") = FormatNumber(datareader1("SumTotRB"), 2)
+                        ' The extra columns follow T.Red Bruto in c1, c2, c3 order, each filled
+                        ' from its code's sum.
+                        Dim k As Integer = 9
+                        For Each c As Byte In {c1, c2, c3}
+                            If c > 0 Then Row1(k) = FormatNumber(datareader1(SumExtra(c)), 2) : k += 1
+                        Next
 
                         ' T.Pagos adds all twenty-five category sums; with services 100,
                         ' commission 50 and the rest 0, it is 150.
@@ -425,6 +432,10 @@ Partial Public Class MostarTotPagosFec
             filax("T.Distri Soc") = +TotalDiv
             filax("T.Otr Pagos") = +TotalDist
             filax("T.Red Bruto") = +TotalOP
+            ' Each extra column's total over the date rows.
+            For k As Integer = 9 To dataTable.Columns.Count - 4
+                filax(k) = dataTable.Compute("SUM([" & dataTable.Columns(k).ColumnName & "])", "")
+            Next
             filax("T.Pagos") = +TotalRB
             filax("T.Retenido") = +TotalPag
             filax("Total Neto") = +TotalRet
@@ -458,6 +469,15 @@ Partial Public Class MostarTotPagosFec
         Me.ug1.Focus()
 
     End Sub
+
+    ''' <summary>
+    ''' For each extra-category code, 1 to 17 (0 is none), the sum in ShowPagosFecha's query that fills
+    ''' its column and the field added to T.Retenido, as Informes' Totales por Fecha maps the codes.
+    ''' </summary>
+    Private ReadOnly SumExtra() As String = {"", "SumTotPI", "SumTotVP", "SumTotRe", "SumTotSJ", "SumTotEs", "SumTot15", "SumTot14", "SumTotDP",
+        "SumTotED", "SumPag102325", "SumPag106211", "SumPag106208", "SumTotPS", "SumTotTE", "SumTotAN", "SumPagOtrosInt", "SumPagHerram"}
+    Private ReadOnly RetExtra() As String = {"", "pPagIndemR", "pVentaPropiR", "pRegaliasR", "pSalarJornR", "pEspectaculosR", "pInt102305R", "pInt102304R",
+        "pDistPlnPenR", "pRemEqDepR", "pDiv102325R", "pDiv106211R", "pDiv106208R", "pPrimaSeg", "pTelecomu", "pAnuncios", "pOtrosInter", "pHerramient"}
 
     ''' <summary>
     ''' Adds the column for one extra-category code; the codes 1 to 17 each add one named Decimal

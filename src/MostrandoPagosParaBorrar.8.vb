@@ -52,6 +52,10 @@ Partial Public Class MostrandoPagosParaBorrar
 
                 ' Reached only when both updates ran without an exception.
                 dtr.Commit()
+                ' Pasados a otro mes, totales se vuelven a sumar de pagos con la rutina de Mantenimiento.
+                If Mid(Dfecha1, 1, 6) <> Mid(Dfecha2, 1, 6) Then
+                    Mantenimiento.ReconstruirTotales()
+                End If
                 'hubo exito
                 '----------
             Catch ex As Exception

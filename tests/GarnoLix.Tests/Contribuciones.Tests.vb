@@ -131,7 +131,7 @@ Public Class ContribucionesTests
 
     <Fact>
     Public Sub TotalesMensualesDelPeriodoEImprimir()
-        Datos("contr")
+        Dim db = Datos("contr")
         Dim f = Abrir("Contribuciones")
         Try
             ' "Normal (Sin Sorteo)": la agrupación escogida antes queda guardada en Compdata.CMTot.
@@ -155,6 +155,17 @@ Public Class ContribucionesTests
             ' Este informe (la variante Foxit) se mide en puntos de la página: "Página 1", en x 550, cae cerca del margen derecho.
             Dim w = Palabras(IO.Path.Combine(Variables.AppDir, "Impresos", pdf.Split(CChar(vbLf))(0)))
             Assert.InRange(w.First(Function(x) x.Texto = "Página").X0 / w(0).X1, 0.85, 0.95)
+            ' Un mes con pagos y sin filas de totales, tras uno con Regalías Ley 135: nada queda del anterior.
+            Ejecutar($"UPDATE `{db}`.totales SET tRegalias135=300, tRegalias135R=36 WHERE tAnoMes='202501'")
+            Ejecutar($"DELETE FROM `{db}`.totales WHERE tAnoMes='202502'")
+            For Each mes In {"1", "2"}
+                Clic(Campo(f, "ub5")) : Clic(Campo(f, "rbC" & mes)) : Clic(Campo(f, "rbT" & mes))
+                Using c As New Contestador()
+                    Clic(Campo(f, "ub4"))
+                End Using
+            Next
+            Assert.Contains("Regalías135=0.00", Filas(Campo(f, "ug1"), "RETENCION"))
+            Assert.DoesNotContain("36.00", ImprimirPdf(Campo(f, "ub6")))
         Finally
             f.Close()
         End Try

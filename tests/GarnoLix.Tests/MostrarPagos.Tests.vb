@@ -82,6 +82,35 @@ Public Class MostrarPagosTests
     End Sub
 
     <Fact>
+    Public Sub TotalesPorFechaConColumnasAdicionales()
+        Datos()
+        ' C002: 100 de servicios y Regalías 1000 al 10 % en la tercera línea, el 04/11/2025.
+        Dim p = PT.Abrir()
+        PT.Fecha(p, New Date(2025, 4, 11))
+        Clic(Campo(p, "ub4"))
+        PT.Escoger(p, "C002")
+        Campo(p, "tb01").Text = "100"
+        Campo(p, "cbo03").SelectedIndex = 9 : Campo(p, "tbP04").Text = "10" : Campo(p, "tb04").Text = "1000"
+        Clic(Campo(p, "ub7"))
+        Clic(Campo(p, "ub9"))
+        Dim f = PT.Abrir("MostrarTotPagosFecha", "MostarTotPagosFec")
+        Llamar(f, "Timer1_Tick", Campo(f, "Timer1"), EventArgs.Empty)
+        ' "Añadir Max 3 Col": Regalías y Salarios.
+        Campo(f, "ck3").Checked = True
+        Campo(f, "ck4").Checked = True
+        Dim g = Campo(f, "ug1")
+        Assert.Equal("Fecha Pago|Contr|T.Serv Prs|T.Comisión|T.Renta|T.Dividendos|T.Distri Soc|T.Otr Pagos|T.Red Bruto|T.Regalías|T.Sal/Jorn|T.Pagos|T.Retenido|Total Neto", Columnas(g))
+        ' T.Retenido del 04/11 suma la retención de Regalías (90) a la de servicios (50).
+        Assert.Equal("03/14/2025|2|1300.00|200.00|0.00|0.00|0.00|0.00|0.00|0.00|0.00|1500.00|50.00|1450.00;" &
+                     "04/11/2025|2|600.00|0.00|0.00|0.00|0.00|0.00|0.00|1000.00|0.00|1600.00|140.00|1460.00;" &
+                     "TOTAL|4.00|1900.00|200.00|0.00|0.00|0.00|0.00|0.00|1000.00|0.00|3100.00|190.00|2910.00", Tabla(g))
+        g.Selected.Rows.Add(g.Rows(1))
+        Llamar(f, "SelectActivo", g, EventArgs.Empty)
+        Assert.Equal("Resumen|2|600.00|0.00|0.00|0.00|0.00|0.00|0.00|1000.00|0.00|1600.00|140.00|1460.00", Tabla(Campo(f, "ug2")))
+        Campo(f, "ck3").Checked = False : Campo(f, "ck4").Checked = False : f.Close()
+    End Sub
+
+    <Fact>
     Public Sub BorrarMultiplesPagos()
         Dim db = Datos()
         ' Una segunda fecha en marzo: las dos restan de la misma fila de totales.
@@ -126,6 +155,15 @@ Public Class MostrarPagosTests
             Llamar(f, "CheckFecha")
             Clic(Campo(f, "ub06"))
             Assert.Equal("03142025/20250314;04182025/20250418", String.Join(";", Valores($"SELECT DISTINCT CONCAT(pFechaPag,'/',pFechaSer) FROM `{db}`.pagos ORDER BY 1")))
+            Assert.Equal("500.00/50.00/0.00/500.00", PT.Totales(db, "202504"))
+            ' A otro mes: los totales de cada mes quedan como las sumas de sus pagos.
+            r = lb.GetItemRectangle(lb.Items.IndexOf("04/18/2025"))
+            Llamar(f, "ListBox1_MouseDown", lb, New MouseEventArgs(MouseButtons.Right, 1, r.X + 2, r.Y + 2, 0))
+            m.Text = "03312025"
+            Llamar(f, "CheckFecha")
+            Clic(Campo(f, "ub06"))
+            Assert.Equal("1800.00/100.00/200.00/1800.00", PT.Totales(db, "202503"))
+            Assert.Null(PT.Totales(db, "202504"))
         End Using
     End Sub
 End Class
