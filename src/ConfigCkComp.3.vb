@@ -509,7 +509,7 @@ Partial Public Class ConfigCkComp
                 lbCom(i2).Visible = True
                 ' As in the database loaders, more than 139 records overruns the array and ends in
                 ' the Catch message.
-                i2 += 1
+                i2 += 1 : Ln += 1
             Loop
             FileClose(FileInUse)
         Catch ex As Exception

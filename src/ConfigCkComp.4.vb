@@ -129,7 +129,7 @@ Partial Public Class ConfigCkComp
                 lbCom(i2).Text = Trim(CkDatos.nCampo)
                 b = CkDatos.nCampo
                 lbCom(i2).Visible = True
-                i2 += 1
+                i2 += 1 : Ln += 1
             Loop
             FileClose(FileInUse)
         Catch ex As Exception

@@ -151,7 +151,8 @@ Partial Module PrintForms
                         If Trim(tPago.Item("pZip").ToString) <> "" Then dir1 = dir1 & " " & Trim(tPago.Item("pZip").ToString)
                         dataToPrint = Trim(dir1)
                     Case "Seg Soc Subcontratado"
-                        dataToPrint = "Seguro Social: " & Format(valor14, "###-##-####")
+                        b = tPago.Item("codigo").ToString : GetContratadoDir()
+                        dataToPrint = "Seguro Social: " & Format(Val(valor14), "###-##-####")
                     Case "Departamento"
                         dataToPrint = "Departamento: " & tPago.Item("PDepartamento")
                     Case "Proyecto"

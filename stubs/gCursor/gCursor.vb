@@ -1,5 +1,6 @@
 ' Stand-in for gCursorLib (gCursor, TextShadower): a component whose MakeCursor() draws gText in gFont and
-' gTextColor into a bitmap and turns it into the drag cursor that its gCursor property returns. The other
+' gTextColor into a bitmap (its width a multiple of 8: Mono's X11 cursor code reads each row in whole bytes and
+' fails on any other width) and turns it into the drag cursor that its gCursor property returns. The other
 ' g* settings are kept as set; of them only gTextAutoFit, gHotSpot, gShowTextBox and gTextShadow change the drawing.
 Imports System.ComponentModel
 Imports System.Drawing
@@ -102,6 +103,7 @@ Namespace gCursorLib
             Dim ancho = Math.Min(255, Math.Max(1, CInt(Math.Ceiling(medida.Width)) + 2))
             Dim alto = Math.Min(255, Math.Max(1, CInt(Math.Ceiling(medida.Height)) + 2))
             If gShowTextBox OrElse gTextAutoFit = eTextAutoFit.gBestFit Then ancho = Math.Min(255, Math.Max(ancho, gTextBox.Width)) : alto = Math.Min(255, Math.Max(alto, gTextBox.Height))
+            ancho = Math.Min(248, ((ancho + 7) \ 8) * 8)
             Using bmp As New Bitmap(ancho, alto, PixelFormat.Format32bppArgb)
                 Using g = Graphics.FromImage(bmp)
                     g.Clear(Color.Transparent)

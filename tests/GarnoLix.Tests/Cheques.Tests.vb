@@ -153,6 +153,9 @@ Public Class ChequesTests
         DisenoComprobante(db)
         ' Dos pagos más en la misma fecha: cuatro comprobantes, dos páginas.
         Ejecutar($"INSERT INTO `{db}`.pagos (codigo,pNombre,pApePat,pFechaPag,pFechaSer,pTServPres,pPagTotal,pCategoria) VALUES ('A001','ANA','RUIZ','03152024','20240315',100,100,'CAT-X'),('B002','BENITO','PEREZ','03152024','20240315',200,200,'CAT-Y')")
+        ' Cada comprobante lleva el seguro social de su contratado.
+        Ejecutar($"UPDATE `{db}`.contratados SET cSegSoc='582345678' WHERE codigo='B002'")
+        Ejecutar($"INSERT INTO `{db}`.comprobanteconf (comTPos,comLPos,comNomCampo) VALUES (110,20,'Seg Soc Subcontratado')")
         Dim f = Abrir()
         Pulsar(f, "ub3")
         Assert.True(Compdata.ImpCkOComp)
@@ -168,6 +171,8 @@ Public Class ChequesTests
         Assert.Contains("Pago Neto: 720.00", t)
         Assert.Contains("Porc Retenido: 10% --- 125.05", t)
         Assert.Contains("Categoría: CAT-Y", t)
+        Assert.Equal(2, Regex.Matches(t, "Seguro Social: 581-20-4377").Count)
+        Assert.Equal(2, Regex.Matches(t, "Seguro Social: 582-34-5678").Count)
         Assert.Equal(2, Regex.Matches(t, "\f").Count)
         Assert.Equal(4, Regex.Matches(t, "Nombre: ").Count)
         Assert.Equal("0", Valor($"SELECT COUNT(*) FROM `{db}`.pagos WHERE pNumeroCk<>''"))
@@ -277,6 +282,8 @@ Public Class ChequesTests
         Llamar(f, "ub8_Click", Campo(f, "ub8"), EventArgs.Empty)
         Assert.Equal("Configurar Cheques", Campo(f, "ub8").Text)
         Pulsar(f, "ub11")
+        ' Lo soltado tras el default se añade: Compañía queda.
+        Soltar(f, "PanelCompr", "Seg Soc Subcontratado", 300, 200)
         DirectCast(Campo(f, "cb2"), CheckBox).Checked = True
         Using c As New Contestador()
             Pulsar(f, "ub15")
@@ -284,12 +291,41 @@ Public Class ChequesTests
         End Using
         Assert.Equal(Etiquetas(f, "lbCom").Split("|"c).Length.ToString(), Valor($"SELECT COUNT(*) FROM `{db}`.comprobanteconf"))
         Assert.Equal("1", Valor($"SELECT COUNT(*) FROM `{db}`.comprobanteconf WHERE comNomCampo='Nombre'"))
+        Assert.Equal("1,1", Valor($"SELECT CONCAT(SUM(comNomCampo='Compañía'),',',SUM(comNomCampo='Seg Soc Subcontratado')) FROM `{db}`.comprobanteconf"))
         Assert.True(File.Exists(Path.Combine(Variables.AppDir, "ComproDefault.sppr")))
         desde = Now.AddSeconds(-1)
         Using c As New Contestador("Vista previa")
             Pulsar(f, "ub13")
         End Using
         Assert.Contains("Nombre: Juan Del Pueblo", Pdf("PrintPruebaCompro_*.pdf", desde))
+        ' Lo mismo tras "Configuración Default Usuario" de comprobantes.
+        Using c As New Contestador("Si")
+            Pulsar(f, "ub12")
+        End Using
+        Soltar(f, "PanelCompr", "Departamento", 300, 220)
+        Assert.Contains("Compañía@", Etiquetas(f, "lbCom"))
+        f.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Cada campo de las dos listas (cheques y comprobantes) se oprime y se arrastra con su cursor; cada
+    ''' arrastre termina con el botón soltado que la prueba deja antes en la cola.
+    ''' </summary>
+    <Fact>
+    Public Sub CadaCampoDeLasListasSeOprimeYSeArrastra()
+        Datos("cf")
+        Dim f = AbrirConfig()
+        Dim xplat = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
+        For Each caja In {"ListBox1", "ListBox2"}
+            If caja = "ListBox2" Then Llamar(f, "ub8_Click", Campo(f, "ub8"), EventArgs.Empty)
+            Dim lb As ListBox = Campo(f, caja)
+            Assert.True(lb.Items.Count > 40)
+            For i = 0 To lb.Items.Count - 1
+                lb.SelectedIndex = i
+                Llamar(xplat, "PostMessage", lb.Handle, &H202, IntPtr.Zero, IntPtr.Zero)
+                Llamar(f, caja.Replace("ListBox", "Listbox") & "_MouseDown", lb, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+            Next
+        Next
         f.Close()
     End Sub
 
