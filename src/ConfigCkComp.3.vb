@@ -269,6 +269,7 @@ Partial Public Class ConfigCkComp
     Private Sub LoadComprobanteCamposConf()
         Dim s As String
         ListBox2.Font = ComproFont
+        ListBox2.Items.Clear()
 
         FileInUse = FreeFile()
         FileTemp = AppDir & "DefComprobante.sppr"
@@ -288,6 +289,7 @@ Partial Public Class ConfigCkComp
     Private Sub LoadCKCamposConf()
         Dim s As String
         ListBox1.Font = CkFont
+        ListBox1.Items.Clear()
 
         FileInUse = FreeFile()
         FileTemp = AppDir & "DefCheques.sppr"

@@ -122,6 +122,7 @@ Partial Public Class MostarTotPagosFec
         ' branch runs, nothing is printed, and answer is reset.
         answer = 221    '111 Cerrar // 121 grilla // 131 dataset
 
+        FormToPrint = ""
         Imprimir.ShowDialog()
 
         If answer = 111 Then

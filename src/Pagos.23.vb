@@ -420,6 +420,7 @@ Partial Public Class Pagos
                 SaveBorrarNOCont(cn, trans)
                 trans.Commit()
                 CleanScr()
+                ub7.Enabled = False
                 FlagStart = False
             Catch ex As Exception
                 Try
@@ -462,6 +463,7 @@ Partial Public Class Pagos
 
                 trans.Commit()
                 CleanScr()
+                ub7.Enabled = False
                 FlagStart = False
 
             Catch ex As Exception

@@ -51,6 +51,8 @@ Partial Module PrintForms
         For i = 0 To nC - 1
             extraPositionMap(bodyExtrasDisp(i)) = colsExtrasConData(i)
         Next
+        ' A paired base column prints its extra column's name and values in its place.
+        Dim Col As Func(Of String, String) = Function(n) If(extraPositionMap.ContainsKey(n), extraPositionMap(n), n)
 
         ' The template file must exist before anything is drawn; if it is missing, the message
         ' id is set, the error dialog is shown and the method returns.
@@ -137,13 +139,13 @@ Partial Module PrintForms
                                              cuy += 18 : Dim fy = cuy
                                              cux = PDF_DOC_MARG_LEF : b = "Fecha Pago" : .PrintText()
                                              cux = PDF_DOC_A1 : b = "Contr" : .PrintText()
-                                             cux = PDF_DOC_A2 : b = "T.Serv Prs" : .PrintText()
-                                             cux = PDF_DOC_A3 : b = "T.Comisión" : .PrintText()
-                                             cux = PDF_DOC_A4 : b = "T.Renta" : .PrintText()
-                                             cux = PDF_DOC_A5 : b = "T.Dividendos" : .PrintText()
-                                             cux = PDF_DOC_A6 : b = "T.Distri Soc" : .PrintText()
-                                             cux = PDF_DOC_A7 : b = "T.Otr Pagos" : .PrintText()
-                                             cux = PDF_DOC_A8 : b = "T.Red Bruto" : .PrintText()
+                                             cux = PDF_DOC_A2 : b = Col("T.Serv Prs") : .PrintText()
+                                             cux = PDF_DOC_A3 : b = Col("T.Comisión") : .PrintText()
+                                             cux = PDF_DOC_A4 : b = Col("T.Renta") : .PrintText()
+                                             cux = PDF_DOC_A5 : b = Col("T.Dividendos") : .PrintText()
+                                             cux = PDF_DOC_A6 : b = Col("T.Distri Soc") : .PrintText()
+                                             cux = PDF_DOC_A7 : b = Col("T.Otr Pagos") : .PrintText()
+                                             cux = PDF_DOC_A8 : b = Col("T.Red Bruto") : .PrintText()
                                              cux = PDF_DOC_A9 : b = "T.Pagos" : .PrintText()
                                              cux = PDF_DOC_A10 : b = "T.Retenido" : .PrintText()
                                              cux = PDF_DOC_A11 : b = "Total Neto" : .PrintText()
@@ -180,13 +182,13 @@ Partial Module PrintForms
                     ' PrintAlignRight at the PDF_COL positions.
                     cux = PDF_COL_FEC : b = fr.Cells("Fecha Pago").Text : .PrintText()
                     cux = PDF_COL_COD : b = fr.Cells("Contr").Text : .PrintText()
-                    cux = PDF_COL_TSERV : b = fr.Cells("T.Serv Prs").Text : .PrintAlignRight()
-                    cux = PDF_COL_TCOM : b = fr.Cells("T.Comisión").Text : .PrintAlignRight()
-                    cux = PDF_COL_TREN : b = fr.Cells("T.Renta").Text : .PrintAlignRight()
-                    cux = PDF_COL_TDIV : b = fr.Cells("T.Dividendos").Text : .PrintAlignRight()
-                    cux = PDF_COL_TDIS : b = fr.Cells("T.Distri Soc").Text : .PrintAlignRight()
-                    cux = PDF_COL_TOTR : b = fr.Cells("T.Otr Pagos").Text : .PrintAlignRight()
-                    cux = PDF_COL_REDB : b = fr.Cells("T.Red Bruto").Text : .PrintAlignRight()
+                    cux = PDF_COL_TSERV : b = fr.Cells(Col("T.Serv Prs")).Text : .PrintAlignRight()
+                    cux = PDF_COL_TCOM : b = fr.Cells(Col("T.Comisión")).Text : .PrintAlignRight()
+                    cux = PDF_COL_TREN : b = fr.Cells(Col("T.Renta")).Text : .PrintAlignRight()
+                    cux = PDF_COL_TDIV : b = fr.Cells(Col("T.Dividendos")).Text : .PrintAlignRight()
+                    cux = PDF_COL_TDIS : b = fr.Cells(Col("T.Distri Soc")).Text : .PrintAlignRight()
+                    cux = PDF_COL_TOTR : b = fr.Cells(Col("T.Otr Pagos")).Text : .PrintAlignRight()
+                    cux = PDF_COL_REDB : b = fr.Cells(Col("T.Red Bruto")).Text : .PrintAlignRight()
                     cux = PDF_COL_PAGO : b = fr.Cells("T.Pagos").Text : .PrintAlignRight()
                     cux = PDF_COL_RETN : b = fr.Cells("T.Retenido").Text : .PrintAlignRight()
                     cux = PDF_COL_TNET : b = fr.Cells("Total Neto").Text : .PrintAlignRight()
@@ -214,13 +216,13 @@ Partial Module PrintForms
                     End With
 
                     ' Valores — mismas posiciones que las filas
-                    cux = PDF_COL_TSERV : b = drow.Cells("T.Serv Prs").Text : .PrintAlignRight()
-                    cux = PDF_COL_TCOM : b = drow.Cells("T.Comisión").Text : .PrintAlignRight()
-                    cux = PDF_COL_TREN : b = drow.Cells("T.Renta").Text : .PrintAlignRight()
-                    cux = PDF_COL_TDIV : b = drow.Cells("T.Dividendos").Text : .PrintAlignRight()
-                    cux = PDF_COL_TDIS : b = drow.Cells("T.Distri Soc").Text : .PrintAlignRight()
-                    cux = PDF_COL_TOTR : b = drow.Cells("T.Otr Pagos").Text : .PrintAlignRight()
-                    cux = PDF_COL_REDB : b = drow.Cells("T.Red Bruto").Text : .PrintAlignRight()
+                    cux = PDF_COL_TSERV : b = drow.Cells(Col("T.Serv Prs")).Text : .PrintAlignRight()
+                    cux = PDF_COL_TCOM : b = drow.Cells(Col("T.Comisión")).Text : .PrintAlignRight()
+                    cux = PDF_COL_TREN : b = drow.Cells(Col("T.Renta")).Text : .PrintAlignRight()
+                    cux = PDF_COL_TDIV : b = drow.Cells(Col("T.Dividendos")).Text : .PrintAlignRight()
+                    cux = PDF_COL_TDIS : b = drow.Cells(Col("T.Distri Soc")).Text : .PrintAlignRight()
+                    cux = PDF_COL_TOTR : b = drow.Cells(Col("T.Otr Pagos")).Text : .PrintAlignRight()
+                    cux = PDF_COL_REDB : b = drow.Cells(Col("T.Red Bruto")).Text : .PrintAlignRight()
                     cux = PDF_COL_PAGO : b = drow.Cells("T.Pagos").Text : .PrintAlignRight()
                     cux = PDF_COL_RETN : b = drow.Cells("T.Retenido").Text : .PrintAlignRight()
                     cux = PDF_COL_TNET : b = drow.Cells("Total Neto").Text : .PrintAlignRight()

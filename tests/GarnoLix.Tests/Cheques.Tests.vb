@@ -317,7 +317,11 @@ Public Class ChequesTests
         Dim f = AbrirConfig()
         Dim xplat = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
         For Each caja In {"ListBox1", "ListBox2"}
-            If caja = "ListBox2" Then Llamar(f, "ub8_Click", Campo(f, "ub8"), EventArgs.Empty)
+            If caja = "ListBox2" Then
+                ' Comprobantes, Cheques y Comprobantes otra vez: cada lista tiene cada campo una vez.
+                For k = 1 To 3 : Llamar(f, "ub8_Click", Campo(f, "ub8"), EventArgs.Empty) : Next
+                Assert.Equal("129,95", Lista(f, "ListBox1").Split("|"c).Length & "," & Lista(f, "ListBox2").Split("|"c).Length)
+            End If
             Dim lb As ListBox = Campo(f, caja)
             Assert.True(lb.Items.Count > 40)
             For i = 0 To lb.Items.Count - 1

@@ -107,6 +107,16 @@ Public Class MostrarPagosTests
         g.Selected.Rows.Add(g.Rows(1))
         Llamar(f, "SelectActivo", g, EventArgs.Empty)
         Assert.Equal("Resumen|2|600.00|0.00|0.00|0.00|0.00|0.00|0.00|1000.00|0.00|1600.00|140.00|1460.00", Tabla(Campo(f, "ug2")))
+        ' Tras otro informe (FormToPrint que dejó Pago Directo) sale un solo PDF, con T.Regalías en el lugar de T.Renta (en cero).
+        Variables.FormToPrint = "PrintEmpPreNotes"
+        Dim desde = Now
+        Using c As New Contestador("Imprimir")
+            Clic(Campo(f, "ub1"))
+        End Using
+        Assert.Single(IO.Directory.GetFiles(IO.Path.Combine(Variables.AppDir, "Impresos"), "*.pdf").Where(Function(x) IO.File.GetLastWriteTime(x) > desde))
+        Dim t = PT.PdfNuevos(desde)
+        Assert.Matches("T\.Comisión +T\.Regalías +T\.Dividendos", t)
+        Assert.Matches("TOTALES: +1900\.00 +200\.00 +1000\.00 +0\.00", t)
         Campo(f, "ck3").Checked = False : Campo(f, "ck4").Checked = False : f.Close()
     End Sub
 

@@ -76,6 +76,7 @@ Public Class PagosTests
         Escoger(f, "C002")
         Campo(f, "tb01").Text = "300"
         Clic(Campo(f, "ub7"))
+        Assert.False(Campo(f, "ub7").Enabled)
         Assert.Equal("C001:1000.00/50.00/200.00/1414.00;C002:300.00/0.00/0.00/300.00",
                      String.Join(";", Valores($"SELECT CONCAT(codigo,':',pTServPres,'/',pServPresR,'/',pComision,'/',pPagTotal) FROM `{db}`.pagos WHERE pFechaSer='20250314' ORDER BY codigo")))
         Assert.Equal("1300.00/50.00/200.00/1300.00", Fila(db, "SELECT CONCAT(tServPres,'/',tServPresR,'/',tComision,'/',tPagSujRet) FROM `{db}`.totales WHERE tAnoMes='202503' AND tTipo='&TOTAL'"))
@@ -127,6 +128,8 @@ Public Class PagosTests
             Assert.Equal("1500.00/1650.00/115.00/200.00/1000.00/100.00/215.00", Fila(db, p))
             ' Sólo un comentario: cada monto de 1,000 o más y la retención de Regalías quedan, y totales = SUM(pagos).
             Clic(Campo(f, "ub5")) : Escoger(f, "C001") : Campo(f, "tbCom").Text = "NOTA" : Clic(Campo(f, "ub7"))
+            ' La pantalla vaciada tras guardar no deja Registrar encendido.
+            Assert.False(Campo(f, "ub7").Enabled)
             Assert.Equal("1500.00/1650.00/115.00/200.00/1000.00/100.00/215.00", Fila(db, p))
             Assert.Equal(Fila(db, "SELECT CONCAT(SUM(pTServPres),'/',SUM(pServPresR),'/',SUM(pComision),'/',SUM(pRegalias),'/',SUM(pRegaliasR),'/',SUM(pCanPorApl)) FROM `{db}`.pagos"),
                          Fila(db, "SELECT CONCAT(tServPres,'/',tServPresR,'/',tComision,'/',tRegalias,'/',tRegaliasR,'/',tCanPorApl) FROM `{db}`.totales WHERE tAnoMes='202503' AND tTipo='&TOTAL'"))
