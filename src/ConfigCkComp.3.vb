@@ -515,6 +515,7 @@ Partial Public Class ConfigCkComp
             Loop
             FileClose(FileInUse)
         Catch ex As Exception
+            FileClose(FileInUse)
             MsgBox(ex.Message)
             Return
         End Try
