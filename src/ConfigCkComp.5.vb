@@ -110,12 +110,13 @@ Partial Public Class ConfigCkComp
                     i4 = i4 + 1
                 End If
             Next
-            ' Closing the file releases the exclusive lock taken by FileOpen.
-            FileClose(FileInUse)
         Catch ex As Exception
             ' Any error is shown to the user in a message box and is not rethrown, so the caller
             ' carries on as if the save had finished.
             MsgBox(ex.Message)
+        Finally
+            ' Closing the file releases the exclusive lock taken by FileOpen.
+            FileClose(FileInUse)
         End Try
     End Sub
 
@@ -568,14 +569,15 @@ Partial Public Class ConfigCkComp
     End Sub
     Private Sub PanelCk_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PanelCk.DragDrop
         If FlagStart = True Then Exit Sub
+        If Not e.Data.GetDataPresent(Windows.Forms.DataFormats.Text) Then Exit Sub
+        If e.Data.GetData(Windows.Forms.DataFormats.Text).ToString = "" Then Exit Sub
         ' If Flgg is True, the existing cheque label lo is moved. Otherwise the next free slot Ln
         ' is filled. For example, with Ln at 3, a field dropped from ListBox1 goes into lbNuev(3)
         ' and Ln becomes 4.
         If Not Flgg Then ps = Ln Else ps = lo
         lbNuev(ps).Left = LP
         lbNuev(ps).Top = TP
-        ' The label's text is whatever text payload the drag carried, including an empty string
-        ' from a drag started on the panel.
+        ' The label's text is whatever text payload the drag carried.
         b = e.Data.GetData(Windows.Forms.DataFormats.Text).ToString
         lbNuev(ps).Font = CkFont
         lbNuev(ps).Text = b
@@ -615,6 +617,8 @@ Partial Public Class ConfigCkComp
     End Sub
     Private Sub PanelTal1_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PanelTal1.DragDrop
         If FlagStart = True Then Exit Sub
+        If Not e.Data.GetDataPresent(Windows.Forms.DataFormats.Text) Then Exit Sub
+        If e.Data.GetData(Windows.Forms.DataFormats.Text).ToString = "" Then Exit Sub
         ' This is the first-stub version of the cheque drop: label lq is moved while Flgh is True,
         ' otherwise slot Lm is filled and Lm moves forward.
         If Not Flgh Then ps = Lm Else ps = lq
@@ -625,6 +629,7 @@ Partial Public Class ConfigCkComp
         b = e.Data.GetData(Windows.Forms.DataFormats.Text).ToString
         lbTal1(ps).Font = CkFont
         lbTal1(ps).Text = b
+        lbTal1(ps).Tag = ps
         lbTal1(ps).AllowDrop = True
         lbTal1(ps).Visible = True
         If Not Flgh Then Lm = Lm + 1
@@ -656,6 +661,8 @@ Partial Public Class ConfigCkComp
     End Sub
     Private Sub PanelTal2_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PanelTal2.DragDrop
         If FlagStart = True Then Exit Sub
+        If Not e.Data.GetDataPresent(Windows.Forms.DataFormats.Text) Then Exit Sub
+        If e.Data.GetData(Windows.Forms.DataFormats.Text).ToString = "" Then Exit Sub
         ' This is the second-stub version: label lr is moved while Flgi is True, otherwise slot Lz
         ' is filled and Lz moves forward.
         If Not Flgi Then ps = Lz Else ps = lr
@@ -664,6 +671,7 @@ Partial Public Class ConfigCkComp
         b = e.Data.GetData(Windows.Forms.DataFormats.Text).ToString
         lbTal2(ps).Font = CkFont
         lbTal2(ps).Text = b
+        lbTal2(ps).Tag = ps
         lbTal2(ps).AllowDrop = True
         lbTal2(ps).Visible = True
         If Not Flgi Then Lz = Lz + 1
@@ -700,6 +708,8 @@ Partial Public Class ConfigCkComp
     End Sub
     Private Sub PanelCompr_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PanelCompr.DragDrop, PanelB2.DragDrop
         If FlagStart = True Then Exit Sub
+        If Not e.Data.GetDataPresent(Windows.Forms.DataFormats.Text) Then Exit Sub
+        If e.Data.GetData(Windows.Forms.DataFormats.Text).ToString = "" Then Exit Sub
         ' Voucher drops use the same Flgg, lo and Ln as cheque drops.
         If Not Flgg Then ps = Ln Else ps = lo
         lbCom(ps).Left = LP
