@@ -93,9 +93,8 @@ Partial Public Class Contratados
                 End If
             Next
             If Variables.ProyList.Count - 1 > -1 Then
-                ' The height uses Variables.b plus one row, and b still holds the department count
-                ' set above, not the project count.
-                lbProy.Height = CInt((CDbl(Variables.b) + 1) * lh + 2)
+                ' The height uses the visible project rows plus one row.
+                lbProy.Height = CInt((lbProy.Items.Count + 1) * lh + 2)
             End If
             lbCat.Items.Clear()
             For Variables.i = 0 To Variables.CatList.Count - 1
@@ -105,7 +104,7 @@ Partial Public Class Contratados
                 End If
             Next
             If Variables.CatList.Count - 1 > -1 Then
-                lbCat.Height = CInt((CDbl(Variables.b) + 1) * lh + 2)
+                lbCat.Height = CInt((lbCat.Items.Count + 1) * lh + 2)
             End If
         End If
     End Sub
@@ -156,6 +155,7 @@ Partial Public Class Contratados
         lh = alto
         g.Dispose()
         bmp.Dispose()
+        fnt.Dispose()
         Return lh
     End Function
 
@@ -306,8 +306,8 @@ Partial Public Class Contratados
 
     ''' <summary>
     ''' Keeps the listed text boxes to uppercase A–Z, digits, space, comma, hyphen and '#', plus '.'
-    ''' in the two address lines. When a disallowed character is found, the last character of the
-    ''' text is dropped and the caret moves to the end.
+    ''' in the two address lines. When a disallowed character is found, that character is dropped
+    ''' and the caret is placed where it was.
     ''' </summary>
     Private Sub SetChars(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles tbInicial.TextChanged, tbApeMat.TextChanged, tbApePat.TextChanged, tbNombre.TextChanged _
@@ -332,11 +332,11 @@ Partial Public Class Contratados
             If valAsc >= 48 And valAsc <= 57 Then Continue For
             If valAsc < 65 Or valAsc > 90 Then
                 Variables.b = sender.text
-                ' Removes the final character, not the rejected one, so this works as a filter on
-                ' the key just typed. Changing Text raises this handler again, and the shorter
-                ' text is checked once more.
-                sender.text = Variables.b.Substring(0, largo - 1)
-                sender.SelectionStart = sender.MaxLength
+                ' Removes the rejected character. Changing Text raises this handler again, and the
+                ' shorter text is checked once more.
+                Dim pos As Integer = CInt(Variables.x) - 1
+                sender.text = Variables.b.Remove(pos, 1)
+                sender.SelectionStart = pos
                 Exit For
             End If
         Next
@@ -361,8 +361,9 @@ Partial Public Class Contratados
             If valAsc >= 44 And valAsc <= 57 Then Continue For
             If valAsc < 65 Or valAsc > 90 Then
                 Variables.b = sender.text
-                sender.text = Variables.b.Substring(0, largo - 1)
-                sender.SelectionStart = sender.MaxLength
+                Dim pos As Integer = CInt(Variables.x) - 1
+                sender.text = Variables.b.Remove(pos, 1)
+                sender.SelectionStart = pos
                 Exit For
             End If
         Next
