@@ -4,11 +4,10 @@ Partial Public Class Contratados
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Keeps uppercase A to Z and spaces. When any other character is found, it removes the last
-    ''' character rather than the offending one, and moves the caret to the end. Lowercase letters
-    ''' count as invalid. Setting Text raises TextChanged again, so the handler runs once more on
-    ''' the shorter text. For example, typing "AB1" leaves "AB". Nothing is filtered while FlagStart
-    ''' is True.
+    ''' Keeps uppercase A to Z and spaces. When any other character is found, it removes that
+    ''' character and puts the caret where it was. Lowercase letters count as invalid. Setting Text
+    ''' raises TextChanged again, so the handler runs once more on the shorter text. For example,
+    ''' typing "AB1" leaves "AB". Nothing is filtered while FlagStart is True.
     ''' </summary>
     Private Sub SetChars3(sender As Object, e As EventArgs) Handles tbNuevoCod.TextChanged, tbCodigo.TextChanged, tbMunP.TextChanged
         If FlagStart = True Then Exit Sub
@@ -21,8 +20,11 @@ Partial Public Class Contratados
             If Asc(c) = 32 Then GoTo Esp
             If Asc(c) < 65 Or Asc(c) > 90 Then
                 b = sender.text
-                sender.text = b.Substring(0, t1 - 1)
-                sender.selectionstart = sender.MaxLength
+                Dim pos As Integer = CInt(x) - 1
+                sender.text = b.Remove(pos, 1)
+                sender.selectionstart = pos
+                sender.SelectionLength = 0
+                Exit For
             End If
 Esp:
         Next x
@@ -40,8 +42,11 @@ Esp:
             c = Mid(sender.text, x, 1)
             If Asc(c) < 65 Or Asc(c) > 90 Then
                 b = sender.text
-                sender.text = b.Substring(0, t1 - 1)
-                sender.selectionstart = sender.MaxLength
+                Dim pos As Integer = CInt(x) - 1
+                sender.text = b.Remove(pos, 1)
+                sender.selectionstart = pos
+                sender.SelectionLength = 0
+                Exit For
             End If
         Next x
     End Sub
