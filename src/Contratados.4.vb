@@ -5,6 +5,8 @@ Imports System.Globalization
 Partial Public Class Contratados
     Inherits System.Windows.Forms.Form
 
+    Private EjecutarFallo As Boolean
+
     ''----------------------------------------------------------------------
     ''----------------------------------------------------------------------
     ''SQL, ReadTextBox, etc.
@@ -115,8 +117,8 @@ Partial Public Class Contratados
                 ' If this throws, control goes to the inner Catch before Commit. The transaction
                 ' is then rolled back and nothing is added to SSContList.
                 command.ExecuteNonQuery()
-                ' The commit comes first, then cleanup. Close and the Dispose calls run only on
-                ' this success path.
+                ' The commit comes first, then cleanup. Close runs only on this success path; the
+                ' Finally below also disposes on failure.
                 transaction.Commit()
                 connection.Close()
                 transaction.Dispose()
@@ -152,6 +154,10 @@ Partial Public Class Contratados
                     ' shown instead.
                     MsgBox(ex2.Message)
                 End Try
+            Finally
+                transaction.Dispose()
+                command.Dispose()
+                connection.Dispose()
             End Try
 
         Catch ex As Exception
@@ -283,6 +289,10 @@ Partial Public Class Contratados
                 Catch ex2 As Exception
                     MsgBox(ex2.Message)
                 End Try
+            Finally
+                transaction.Dispose()
+                command.Dispose()
+                connection.Dispose()
             End Try
 
         Catch ex As Exception
@@ -653,9 +663,10 @@ Partial Public Class Contratados
             Variables.answer = 0
         End If
         Database.sql = "DELETE FROM Contratados WHERE codigo=@codigo"
-        ' EjecutarPorCodigo reports its own errors and returns normally. The reload and list
-        ' cleanup below run even if the delete did not succeed.
+        ' EjecutarPorCodigo reports its own errors and returns normally. If the delete did not
+        ' succeed, the reload and list cleanup below are skipped.
         EjecutarPorCodigo(Database.sql, Variables.valor)
+        If EjecutarFallo Then Exit Sub
         Database.ReadContratado()
         FillActiveList()
         ' InStr is a substring test. The first SSContList entry containing the code text is
@@ -691,6 +702,7 @@ Partial Public Class Contratados
     End Sub
 
     Private Sub EjecutarPorCodigo(sql As String, codigo As Object)
+        EjecutarFallo = False
         Try
             Using connection As New MySqlConnection(Database.GetMariaConString())
                 connection.Open()
@@ -700,6 +712,7 @@ Partial Public Class Contratados
                 End Using
             End Using
         Catch ex As Exception
+            EjecutarFallo = True
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
