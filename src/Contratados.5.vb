@@ -364,7 +364,9 @@ Partial Public Class Contratados
             End If
             Exit Sub
         End If
-        ListBox1.SetSelected(0, False)
+        If ListBox1.Items.Count - 1 > -1 Then
+            ListBox1.SetSelected(0, False)
+        End If
         ' Matching compares prefixes by length, so typing "A1" selects "A100" because Mid("A100",
         ' 1, 2) is "A1". Earlier items are deselected on the way, and the first match ends the
         ' search.
