@@ -324,14 +324,14 @@ Partial Public Class Contratados
         e.DrawBackground()  'Disena proceso de pintado
         e.Graphics.DrawString(cb1.Items(e.Index).ToString(), Me.Font, Brushes.Black, e.Bounds.X, e.Bounds.Y)
         ' Items are offset by one against vD: item 0 clears the message, and item 3 shows vD(2).
-        ' The state is compared as a whole to Selected, so it matches only when no other state
-        ' flag is set.
+        ' Only the Selected flag of the state is tested, so other state flags such as focus do
+        ' not prevent the match.
         b = e.Index - 1
         c1 = b
         If b = -1 Then  'En primera vez
             lbMsg.Text = ""  'valor es -1
         Else
-            If e.State = DrawItemState.Selected Then
+            If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
                 lbMsg.Text = vD(b) 'Imprimer texto relacionado a Numero de Pagadora
             End If
         End If
@@ -383,16 +383,27 @@ Partial Public Class Contratados
         If tbNuevoCod.Text = "" Then Exit Sub
         valor = Trim(tbCodigo.Text)  'codigo del empleado
         ' Each table is updated through its own call, @p0 the new code and @p1 the old. Rows with
-        ' code A10 become B20 in all four tables. A failure in one call is only shown, and the
-        ' remaining updates still run.
-        sql = "UPDATE contratados SET codigo=@p0 WHERE codigo=@p1"
-        ExecuteMariaSQLParam(sql, tbNuevoCod.Text, valor) 'Actualiza el codigo en el archivo Contratados
-        sql = "UPDATE pagos SET codigo=@p0 WHERE codigo=@p1"
-        ExecuteMariaSQLParam(sql, tbNuevoCod.Text, valor)  'Actualiza el codigo en el archivo Pagos
-        sql = "UPDATE conotrosdetalles SET codigo=@p0 WHERE codigo=@p1"
-        ExecuteMariaSQLParam(sql, tbNuevoCod.Text, valor) 'Actualiza el codigo en el archivo ConOtrosDetalles
-        sql = "UPDATE inthipotecarios SET codigo=@p0 WHERE codigo=@p1"
-        ExecuteMariaSQLParam(sql, tbNuevoCod.Text, valor) 'Actualiza el codigo en el archivo InthipotecariosDetalles
+        ' code A10 become B20 in all four tables. The four updates share one transaction, so a
+        ' failure in one is shown, none of them is kept and the form keeps the old code.
+        Try
+            Using conexion As New MySqlConnection(GetMariaConString())
+                conexion.Open()
+                Using trans As MySqlTransaction = conexion.BeginTransaction()
+                    sql = "UPDATE contratados SET codigo=@p0 WHERE codigo=@p1"
+                    ExecuteMariaSQLTrans(conexion, trans, sql, tbNuevoCod.Text, valor) 'Actualiza el codigo en el archivo Contratados
+                    sql = "UPDATE pagos SET codigo=@p0 WHERE codigo=@p1"
+                    ExecuteMariaSQLTrans(conexion, trans, sql, tbNuevoCod.Text, valor)  'Actualiza el codigo en el archivo Pagos
+                    sql = "UPDATE conotrosdetalles SET codigo=@p0 WHERE codigo=@p1"
+                    ExecuteMariaSQLTrans(conexion, trans, sql, tbNuevoCod.Text, valor) 'Actualiza el codigo en el archivo ConOtrosDetalles
+                    sql = "UPDATE inthipotecarios SET codigo=@p0 WHERE codigo=@p1"
+                    ExecuteMariaSQLTrans(conexion, trans, sql, tbNuevoCod.Text, valor) 'Actualiza el codigo en el archivo InthipotecariosDetalles
+                    trans.Commit()
+                End Using
+            End Using
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         ReadContratado() 'Lee la tabla Contratados 
         FillActiveList() 'Contratados Activos
         ub02.Visible = False
@@ -418,6 +429,15 @@ Partial Public Class Contratados
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
+    End Sub
+
+    Private Sub ExecuteMariaSQLTrans(ByVal conexion As MySqlConnection, ByVal trans As MySqlTransaction, ByVal sqlCmd As String, ByVal ParamArray valores() As String) 'Ejecuta comando dentro de una transacción
+        Using cmd As New MySqlCommand(sqlCmd, conexion, trans)
+            For k As Integer = 0 To valores.Length - 1
+                cmd.Parameters.AddWithValue("@p" & k, valores(k))
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
     End Sub
 
     Private Sub ub11_Click(sender As Object, e As EventArgs) Handles ub11.Click
