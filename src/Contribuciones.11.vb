@@ -23,7 +23,7 @@ Partial Public Class Contribuciones
         ' Indexes 1 to 12 hold January to December; index 0 and 13 are left unused.
         ReDim vt(13)
         '-------------------------------
-        On Error Resume Next
+        Try
         ' The label names the month being queried, and the Refresh after each month repaints it
         ' while the queries run on the UI thread.
         Me.lbProcTMN.Text = "ENERO"
@@ -113,6 +113,15 @@ Partial Public Class Contribuciones
         GetRetencionDelMes()
         vt(12) = valcal
         Me.Refresh()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Me.lbProcTM.Visible = False
+            Me.lbProcTMN.Visible = False
+            Me.Label93.Visible = True
+            Me.lbPeriodo.Visible = True
+            Me.ComboBox1.Enabled = True
+            Exit Sub
+        End Try
         '-------------------------------
         ug1.Selected.Rows.AddRange(DirectCast((ug1.Rows.All), UltraWinGrid.UltraGridRow()))
         ug1.DeleteSelectedRows(False)
@@ -236,7 +245,7 @@ Partial Public Class Contribuciones
         ' strings built by the caller.
         Database.sql = "SELECT SUM(pServPresR + pSPresCorpR + pComisionR + pRentaR + pDividendosR + pDistSocieR + pOtrosPagosR + pReditoBrutoR + pPagIndemR + pVentaPropiR + pRegaliasR + pSalarJornR + pEspectaculosR + pRegalias135R + pInt102305R + pDivFoLey8R + pDistPlnPenR + pInt102304R + pRemEqDepR + pDiv102325R + pDiv106211R + pDiv106208R) AS TSPrestR FROM pagos" _
             + " WHERE pFechaSer >= @desde" _
-            + " AND pFechaSer < @hasta;"
+            + " AND pFechaSer <= @hasta;"
 
         Dim scon1 As String = Database.GetMariaConString()
         Using con As MySqlConnection = New MySqlConnection(scon1)
@@ -247,10 +256,10 @@ Partial Public Class Contribuciones
                 cm.Parameters.AddWithValue("@desde", valor8)
                 cm.Parameters.AddWithValue("@hasta", valor9)
                 reader = cm.ExecuteReader()
-                If reader.Read() Then
+                If reader.Read() AndAlso Not IsDBNull(reader("TSPrestR")) Then
                     valcal = Val(reader("TSPrestR"))
-                    ' The year total grows only when a row is read, so a month with no result adds
-                    ' nothing.
+                    ' The year total grows only when the month has payments, so a month with no
+                    ' result (a NULL sum) adds nothing and shows 0.
                     valCal1 = valCal1 + valcal
                 End If
                 ' Closing the reader before the Using blocks end frees the connection for the next
