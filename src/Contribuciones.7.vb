@@ -80,50 +80,49 @@ Partial Public Class Contribuciones
                 ' reader is a form-level field, not a local, which is why it is closed explicitly
                 ' before the Using blocks end.
                 reader = cmd.ExecuteReader
-                ' Read returns True for the single aggregate row; if it returned False, every
-                ' total would keep its value from before the query.
-                If reader.Read Then
+                ' Read returns True for the single aggregate row. When no totales row matches,
+                ' its sums are NULL and every total keeps the zero the clear calls above left.
+                If reader.Read AndAlso Not IsDBNull(reader.Item("TSPrest")) Then
 
-                    ' Payment sums without the R suffix in this first group are assigned straight
-                    ' from reader.Item. The withholding sums (suffix R) and the later categories
-                    ' go through Val, which yields a Double.
-                    TSPrest = reader.Item("TSPrest")
+                    ' Every sum, with or without the R suffix, goes through Val, which yields a
+                    ' Double.
+                    TSPrest = Val(reader.Item("TSPrest"))
                     TSPrestR = Val(reader.Item("TSPrestR"))
-                    TSPrestC = reader.Item("TSPrestC")
+                    TSPrestC = Val(reader.Item("TSPrestC"))
                     TSPrestCR = Val(reader.Item("TSPrestCR"))
-                    TComision = reader.Item("TComision")
+                    TComision = Val(reader.Item("TComision"))
                     TComisionR = Val(reader.Item("TComisionR"))
-                    TRenta = reader.Item("TRenta")
+                    TRenta = Val(reader.Item("TRenta"))
                     TRentaR = Val(reader.Item("TRentaR"))
-                    TDiv = reader.Item("TDivi")
+                    TDiv = Val(reader.Item("TDivi"))
                     TDivR = Val(reader.Item("TDiviR"))
-                    TDistSoci = reader.Item("TDistSoci")
+                    TDistSoci = Val(reader.Item("TDistSoci"))
                     TDistSociR = Val(reader.Item("TDistSociR"))
-                    TOtrPag = reader.Item("TOtrPag")
+                    TOtrPag = Val(reader.Item("TOtrPag"))
                     TOtrPagR = Val(reader.Item("TOtrPagR"))
-                    TRedBruto = reader.Item("TRedBruto")
+                    TRedBruto = Val(reader.Item("TRedBruto"))
                     TRedBrutoR = Val(reader.Item("TRedBrutoR"))
-                    TPagInd = reader.Item("TPagInd")
+                    TPagInd = Val(reader.Item("TPagInd"))
                     TPagIndR = Val(reader.Item("TPagIndR"))
-                    TVenProp = reader.Item("TVenProp")
+                    TVenProp = Val(reader.Item("TVenProp"))
                     TVenPropR = Val(reader.Item("TVenPropR"))
-                    TRegal = reader.Item("TRegal")
+                    TRegal = Val(reader.Item("TRegal"))
                     TRegalR = Val(reader.Item("TRegalR"))
-                    TSalJor = reader.Item("TSalJor")
+                    TSalJor = Val(reader.Item("TSalJor"))
                     TSalJorR = Val(reader.Item("TSalJorR"))
-                    TEspec = reader.Item("TEspec")
+                    TEspec = Val(reader.Item("TEspec"))
                     TEspecR = Val(reader.Item("TEspecR"))
-                    TRegal135 = reader.Item("TRegal135")
+                    TRegal135 = Val(reader.Item("TRegal135"))
                     TRegal135R = Val(reader.Item("TRegal135R"))
-                    TInt102305 = reader.Item("TInt102305")
+                    TInt102305 = Val(reader.Item("TInt102305"))
                     TInt102305R = Val(reader.Item("TInt102305R"))
-                    TInt102304 = reader.Item("TInt102304")
+                    TInt102304 = Val(reader.Item("TInt102304"))
                     TInt102304R = Val(reader.Item("TInt102304R"))
-                    TDivL8 = reader.Item("TDivL8")
+                    TDivL8 = Val(reader.Item("TDivL8"))
                     TDivL8R = Val(reader.Item("TDivL8R"))
-                    TDPlanPen = reader.Item("TDPlanPe")
+                    TDPlanPen = Val(reader.Item("TDPlanPe"))
                     TDPlanPenR = Val(reader.Item("TDPlanPeR"))
-                    TRemEqDep = reader.Item("TRemEqDep")
+                    TRemEqDep = Val(reader.Item("TRemEqDep"))
                     TRemEqDepR = Val(reader.Item("TRemEqDepR"))
                     ' The four additional-payment sums feed valCal2 and rows 41 to 44; the four
                     ' TDF sums below feed valCal3 and rows 47 to 50.
@@ -181,7 +180,7 @@ Partial Public Class Contribuciones
         ' valcal is the category total shown in row 40 of the value column.
         valcal = TSPrest + TSPrestC + TComision + TRenta + TDiv +
                  TDistSoci + TOtrPag + TRedBruto + TPagInd + TVenProp + TRegal + TSalJor + TEspec + TRegal135 + TInt102305 +
-                 TInt102304 + TDivL8 + TDPlanPen + TRemEqDep + TPrimaSeg + TTelecomu + TAnuncios +
+                 TInt102304 + TDivL8 + TDPlanPen + TRemEqDep + TDiv102325 + TDiv106211 + TDiv106208 + TPrimaSeg + TTelecomu + TAnuncios +
                  TEnergiaEle + TAguaAlcant + TCuotasCole + TEducProfOf + TMantAsocCo + TDivPrefe6B + TDivPrefe6C + TDivLey1417 + TDiviSuj15p +
                  TContrIndep + TNoSujaReta + TNoSujaRetb + TOtrosInter + THerramient
 
@@ -384,7 +383,7 @@ Partial Public Class Contribuciones
             ug1.Rows(37).Cells("7% de " & valor12).Value = "0.00"
             ug1.Rows(38).Cells("7% de " & valor12).Value = "0.00"
             ug1.Rows(39).Cells("7% de " & valor12).Value = "0.00"
-            ug1.Rows(38).Cells("7% de " & valor12).Value = FormatNumber(valCal1, 2, TriState.True)
+            ug1.Rows(40).Cells("7% de " & valor12).Value = FormatNumber(valCal1, 2, TriState.True)
             ' valCal8 is the final net minus the total withholding: with valCal5 10,200 and
             ' valCal1 700, row 40 of this column shows 9,500.00.
             valCal8 = valCal5 - valCal1
