@@ -305,13 +305,13 @@ Partial Public Class Contribuciones
         Me.Refresh()
     End Sub
     ''' <summary>
-    ''' Appends one new row to dataTable for the title in Ds instead of updating one of the existing
-    ''' 53 rows.
+    ''' Writes the value for the title in Ds into the matching one of the existing 53 rows, or
+    ''' appends a new row when no row has that title.
     ''' </summary>
     Private Sub SetRowTodos()
         'DO NOT OBVIATE THESE HARD FEED TEXTS, THEY ARE ALSO TITLES FOR THE ROWS: 
-        row = dataTable.NewRow()
-        row("DESCRIPCION") = Ds
+        row = FindRowTodos(Ds)
+        If row Is Nothing Then row = dataTable.NewRow() : row("DESCRIPCION") = Ds
         ' rv picks the target column by name; for example, Ds = "Renta", rv = "b" and Tot = 500
         ' put 500 in column "B".
         row(UCase(rv)) = Tot
@@ -341,10 +341,16 @@ Partial Public Class Contribuciones
             GoTo L0
         Else
             ' Only titles matched by none of the branches above reach this line, so every other
-            ' payment type gets Dt in "DESC".
-            row("DESC") = Dt
+            ' payment type gets Dt in "DESC" when the table has that column.
+            If dataTable.Columns.Contains("DESC") Then row("DESC") = Dt
         End If
-' Every branch ends here, so each call adds exactly one row whether or not Dt was written.
-L0:     dataTable.Rows.Add(row)
+' Every branch ends here; a row is added only when no existing row had the title.
+L0:     If row.RowState = DataRowState.Detached Then dataTable.Rows.Add(row)
     End Sub
+    Private Function FindRowTodos(ByVal title As String) As DataRow
+        For Each r As DataRow In dataTable.Rows
+            If r("DESCRIPCION").ToString() = title Then Return r
+        Next
+        Return Nothing
+    End Function
 End Class
