@@ -75,7 +75,7 @@ Public Class ConvertUtility
 
     Private Sub bgConv_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles bgConv.RunWorkerCompleted
         Cursor = Cursors.Default
-        Panel2.Enabled = True
+        Panel1.Enabled = True
         Refresh()
 
         ' An exception thrown inside ProcessConversion arrives here as e.Error instead of crashing
@@ -209,7 +209,7 @@ Public Class ConvertUtility
             Return
         End Try
 
-        Panel2.Enabled = False
+        Panel1.Enabled = False
         lbProcesando.Text = "Procesando conversión, por favor espere..."
         ProgressBar1.Style = ProgressBarStyle.Marquee
         Cursor = Cursors.WaitCursor
