@@ -34,6 +34,7 @@ Public Class CrearEditarComp
         If CompOn Then
             ReadAndFill()
         End If
+        FlagStart = False
         ' The caption "Actualizar Datos" must match the text ub1_Click compares against exactly;
         ' changing one without the other sends updates down the create path.
         If TDat Then
@@ -721,15 +722,21 @@ Public Class CrearEditarComp
             ErrMsgDialog.ShowDialog()
         Else
             ' CREAR COMPAÑÍA NUEVA
-            If Not CreateCompanyFromDratavioDefaultTables() Then Exit Sub
+            Dim prevComp As String = CompanyInUse
+            If Not CreateCompanyFromDratavioDefaultTables() Then
+                CompanyInUse = prevComp
+                Exit Sub
+            End If
             ' Each step runs only if the one before it succeeded. Earlier steps are not undone, so
             ' a failed registration leaves the new database and its sysdat row in place.
             If Not InsertSysDatMMDB() Then Exit Sub
             If Not RegisterCompanyInDratavioCompanies() Then Exit Sub
 
             UpdatePreviaComp(CompanyInUse)
-            ' The caption is not changed, so ub1 stays in create mode after a successful creation.
+            ' The caption switches to update mode, so later clicks save changes to this company.
             CompOn = True
+            TDat = True
+            ub1.Text = "Actualizar Datos"
 
             MsgId = "CompCreadaExito"
             ErrMsgDialog.ShowDialog()
@@ -775,6 +782,11 @@ Public Class CrearEditarComp
         End If
     End Sub
     Private Sub ub5_Click(sender As Object, e As EventArgs) Handles ub5.Click
+        If String.IsNullOrWhiteSpace(CompanyInUse) Then
+            MsgId = "AbrirOCrearCom"
+            ErrMsgDialog.ShowDialog()
+            Exit Sub
+        End If
         Call CloneCompanyDatabase()
     End Sub
     Private Sub ub6_Click(sender As Object, e As EventArgs) Handles ub6.Click
