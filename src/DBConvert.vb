@@ -366,8 +366,8 @@ Public Class DBConvert
 
                                     Dim val As Object
                                     ' NULL becomes "" for strings and 0 for booleans, and stays
-                                    ' NULL for dates. Every other type, including binary and GUID
-                                    ' columns, gets 0.
+                                    ' NULL for dates, binary and GUID columns. Every other type
+                                    ' gets 0.
                                     If reader.IsDBNull(j) Then
                                         ' si el valor en SDF es NULL, asignar un valor adecuado para MariaDB
                                         Dim t As Type = colTypes(j)
@@ -375,7 +375,7 @@ Public Class DBConvert
                                             val = ""   ' OK para varchar/text/char
                                         ElseIf t Is GetType(Boolean) Then
                                             val = 0    ' mapea bit -> tinyint(1)
-                                        ElseIf t Is GetType(Date) Then
+                                        ElseIf t Is GetType(Date) OrElse t Is GetType(Byte()) OrElse t Is GetType(Guid) Then
                                             val = DBNull.Value
                                         Else
                                             val = 0    ' numericos
