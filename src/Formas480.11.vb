@@ -147,6 +147,7 @@ Partial Public Class Formas480
                         If Not IsDBNull(reader("TDiv102325R")) Then TDiv102325R = TDiv102325R + Convert.ToDecimal(reader("TDiv102325R"))
                         If Not IsDBNull(reader("TDiv106211R")) Then TDiv106211R = TDiv106211R + Convert.ToDecimal(reader("TDiv106211R"))
                         If Not IsDBNull(reader("TDiv106208R")) Then TDiv106208R = TDiv106208R + Convert.ToDecimal(reader("TDiv106208R"))
+                        If Not IsDBNull(reader("TPagTot")) Then TPagTot = TPagTot + Convert.ToDecimal(reader("TPagTot"))
                         If Not IsDBNull(reader("TDiv1112")) Then TDiv1112 = TDiv1112 + Convert.ToDecimal(reader("TDiv1112"))
                         ' TConDeud feeds TConDeuda, another alias that differs from its field
                         ' name.
