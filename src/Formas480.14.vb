@@ -195,8 +195,8 @@ Partial Public Class Formas480
 
     ''' <summary>
     ''' Reads the serial for the current code, year and type into NumControlLeido. It stays empty
-    ''' when no row matches, the column is null or any error occurs, so callers cannot tell a
-    ''' failure from a missing row.
+    ''' when no row matches or the column is null; any error is cleared and passed on to the
+    ''' caller.
     ''' </summary>
     Private Sub GetNumeroDeControl()
         ' When Flag is outside 1 to 4, none of these branches runs and valor12 keeps whatever type
@@ -238,6 +238,7 @@ Partial Public Class Formas480
             End Using
         Catch ex As Exception
             NumControlLeido = ""
+            Throw
         End Try
 
     End Sub
@@ -276,8 +277,8 @@ Partial Public Class Formas480
 
     ''' <summary>
     ''' Clears the four lookup fields and then fills them from the matching row. Each field stays
-    ''' empty when its column is null, when no row matches or when any error occurs, since the Catch
-    ''' discards exceptions.
+    ''' empty when its column is null or when no row matches; any error is passed on to the
+    ''' caller.
     ''' </summary>
     Private Sub NumSerieYaExiste()
         NumSerieActual = ""
@@ -333,15 +334,15 @@ Partial Public Class Formas480
                 End Using
             End Using
         Catch
-
+            Throw
         End Try
 
     End Sub
 
     ''' <summary>
     ''' Finds any non-empty confirmation number for the year and type, whatever the code, because
-    ''' the query ignores CodigoEnUso. SNumCRE and NumSerieActual are cleared first and end equal,
-    ''' and any error leaves both empty.
+    ''' the query ignores CodigoEnUso. SNumCRE and NumSerieActual are cleared first and end equal;
+    ''' any error leaves both empty and is shown to the user.
     ''' </summary>
     Private Sub NumConfRadElectronicaExiste22()
         NumSerieActual = ""
@@ -380,8 +381,8 @@ Partial Public Class Formas480
                     End Using
                 End Using
             End Using
-        Catch
-
+        Catch ex As Exception
+            MsgBox("ERROR AL LEER NUMERO DE CONFIRMACION:" & vbCrLf & ex.Message, vbCritical)
         End Try
 
     End Sub
