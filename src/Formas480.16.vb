@@ -87,8 +87,8 @@ Partial Public Class Formas480
         oSheet.Range("AT" & i3).Value = FormatNumber(TEspecR, 2)
         oSheet.Range("AU" & i3).Value = FormatNumber(TOtrPag, 2)
         oSheet.Range("AV" & i3).Value = FormatNumber(TOtrPagR, 2)
-        oSheet.Range("AU" & i3).Value = FormatNumber(TNoSujaReta, 2)
         oSheet.Range("AW" & i3).Value = ""
+        oSheet.Range("AW" & i3).Value = FormatNumber(TNoSujaReta, 2)
         oSheet.Range("AX" & i3).Value = FormatNumber(TNoSujaRetb, 2)
 
         ' The flag defaults to "N" and turns to "Y" only when TNoSujaRetb is positive. Zero or
@@ -98,8 +98,8 @@ Partial Public Class Formas480
             c = "Y"
         End If
 
-        oSheet.Range("AX" & i3).Value = c
         oSheet.Range("AY" & i3).Value = ""
+        oSheet.Range("AY" & i3).Value = c
         oSheet.Range("AZ" & i3).Value = ""
         oSheet.Range("BA" & i3).Value = ""
 
