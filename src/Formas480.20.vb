@@ -86,14 +86,14 @@ Partial Public Class Formas480
         oSheet.Range("AT" & i3).Value = FormatNumber(TEspecR, 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
         oSheet.Range("AU" & i3).Value = FormatNumber(TOtrPag, 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
         oSheet.Range("AV" & i3).Value = FormatNumber(TOtrPagR, 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
-        oSheet.Range("AU" & i3).Value = FormatNumber(TNoSujaReta, 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
         oSheet.Range("AW" & i3).Value = ""
+        oSheet.Range("AW" & i3).Value = FormatNumber(TNoSujaReta, 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
         oSheet.Range("AX" & i3).Value = FormatNumber(TNoSujaRetb, 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
         ' The flag is "Y" only when TNoSujaRetb is strictly positive; zero or a negative value
         ' leaves "N".
         c = "N"
         If TNoSujaRetb > 0 Then c = "Y"
-        oSheet.Range("AX" & i3).Value = c
+        oSheet.Range("AY" & i3).Value = c
 
         ' Moving the shared row index is what keeps the next call from writing over this row.
         i3 = i3 + 1
