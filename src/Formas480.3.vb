@@ -70,6 +70,10 @@ Partial Public Class Formas480
             For i As Integer = valor1 To valor2 Step -1
                 If i >= 2021 Then ComboBox1.Items.Add(i)
             Next
+            If ComboBox1.Items.Count = 0 Then
+                AnoInUse = Year(Today)
+                ComboBox1.Items.Add(AnoInUse)
+            End If
             ComboBox1.SelectedIndex = 0
             FontDef = New Font(Compdata.CkFuentes, Compdata.CkPitchs)
         End If
@@ -113,8 +117,8 @@ Partial Public Class Formas480
                     command.Parameters.AddWithValue("@Tipo", valor12)
                     Using reader As MySqlDataReader = command.ExecuteReader()
                         ' With no row or a null value, SNumSer and b keep their earlier values.
-                        ' Any failure, such as a connection error, is swallowed by the empty Catch
-                        ' with the same result.
+                        ' Any failure, such as a connection error, is reported to the user by the
+                        ' Catch.
                         If reader.Read() Then
                             If Not IsDBNull(reader("dNumeroSerie")) Then
                                 SNumSer = CInt(reader("dNumeroSerie")) + 1
@@ -126,7 +130,8 @@ Partial Public Class Formas480
                     End Using
                 End Using
             End Using
-        Catch
+        Catch ex As Exception
+            MsgBox("ERROR AL LEER NUMERO DE SERIE:" & vbCrLf & ex.Message, vbCritical)
         End Try
     End Sub
     Private Sub ProcesarListadoDesde2022()
@@ -246,6 +251,7 @@ Partial Public Class Formas480
         ClearGTotal()
         ClearGRetencion()
 
+        Try
         For i7 = 0 To ug9.Rows.Count - 1
             Application.DoEvents()
             If flagi = True Then GoTo Err1
@@ -313,6 +319,10 @@ Partial Public Class Formas480
 
         MsgId = "F480ArcSalvadoA"
         ErrMsgDialog.ShowDialog()
+        Catch ex As Exception
+            MsgBox("ERROR AL EXPORTAR A EXCEL:" & vbCrLf & ex.Message, vbCritical)
+            GoTo Err1
+        End Try
 
 ' Reached on success and on every abort after the template check. Close(False) discards unsaved
 ' changes, and dropping the references before GC.Collect and WaitForPendingFinalizers lets the COM
