@@ -131,6 +131,7 @@ Partial Public Class Formas480
         Variables.ClearGTotal()
         Variables.ClearGRetencion()
 
+        Try
         For i7 = 0 To ug9.Rows.Count - 1
             Application.DoEvents()
             If Variables.flagi Then GoTo CerrarExcel
@@ -205,6 +206,10 @@ Partial Public Class Formas480
         Panel19.Visible = False
         Variables.MsgId = "F480ArcSalvadoA"
         ErrMsgDialog.ShowDialog()
+        Catch ex As Exception
+            MsgBox("ERROR AL EXPORTAR A EXCEL:" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+            GoTo CerrarExcel
+        End Try
 
 
 ' This label is reached after success and also when the file is open elsewhere, the overwrite is
