@@ -236,8 +236,8 @@ Partial Public Class Formas480
             ' This column goes back to cy2, so the totals on the withholding side line up with the
             ' withholding captions.
             Variables.cuy = cy2 : Variables.cux = Variables.cu6 : Variables.b = Variables.TTPagIndR : .PrintAlignRight()
-            Variables.cuy = Variables.cuy + cy1 : Variables.cux = Variables.cu6 : Variables.b = Variables.TTDiviSuj15p : .PrintAlignRight()
-            Variables.cuy = Variables.cuy + cy1 : Variables.cux = Variables.cu6 : Variables.b = Variables.TTDivPrefe6B : .PrintAlignRight()
+            Variables.cuy = Variables.cuy + cy1 : Variables.cux = Variables.cu6 : Variables.b = Variables.TTDiviSuj15pR : .PrintAlignRight()
+            Variables.cuy = Variables.cuy + cy1 : Variables.cux = Variables.cu6 : Variables.b = Variables.TTDivPrefe6BR : .PrintAlignRight()
             Variables.cuy = Variables.cuy + cy1 : Variables.cux = Variables.cu6 : Variables.b = Variables.TTRemEqDepR : .PrintAlignRight()
             Variables.cuy = Variables.cuy + cy1 : Variables.cux = Variables.cu6 : Variables.b = Variables.TTInt102304R : .PrintAlignRight()
             Variables.cuy = Variables.cuy + cy1 : Variables.cux = Variables.cu6 : Variables.b = Variables.TTInt102305R : .PrintAlignRight()
