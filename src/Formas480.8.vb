@@ -439,13 +439,6 @@ Partial Public Class Formas480
 
             cuy = cuy + cy1
             cux = cu4
-            ' TTDistSoci adds a row that the per-payee amounts do not have, so from here down the
-            ' totals sit one row lower than the matching rows in F480Ano2022PrintCantidades4806C.
-            b = TTDistSoci
-            .PrintAlignRight()
-
-            cuy = cuy + cy1
-            cux = cu4
             b = TTOtrPag
             .PrintAlignRight()
 
@@ -518,11 +511,6 @@ Partial Public Class Formas480
             cuy = cuy + cy1
             cux = cu6
             b = TTEspecR
-            .PrintAlignRight()
-
-            cuy = cuy + cy1
-            cux = cu6
-            b = TTDistSociR
             .PrintAlignRight()
 
             cuy = cuy + cy1
