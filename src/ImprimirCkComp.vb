@@ -102,9 +102,11 @@ Public Class ImprimirCkComp
         ' ShowFechas sorts descending, so item 0 is the greatest stored date. That first date
         ' becomes both the print date and the valor8 key used by CreateSQL and the code search.
         ShowFechas()
-        ' Relies on ShowFechas having found at least one date.
-        mbFecha.Text = ListBox1.Items(0)
-        valor8 = ParseChar(ListBox1.Items(0), "/")
+        ' Only done when ShowFechas found at least one date.
+        If ListBox1.Items.Count > 0 Then
+            mbFecha.Text = ListBox1.Items(0)
+            valor8 = ParseChar(ListBox1.Items(0), "/")
+        End If
         CreateSQL()
         GetContratados()
         ' From here on the radio Click handlers act; Load raised FlagStart so none of them ran
@@ -115,15 +117,15 @@ Public Class ImprimirCkComp
 
     ''' <summary>
     ''' Load runs before Activated maximizes the form, so Panel5 is centered on the pre-maximized
-    ''' bounds. For example, Width 1000 and Left 0 give Panel5.Left = 500 + 0 - 580/2 = 210.
+    ''' bounds. For example, Width 1000 gives Panel5.Left = 500 - 580/2 = 210.
     ''' </summary>
     Private Sub ImprimirCkComp_Load(sender As Object, e As EventArgs) Handles Me.Load
         FlagStart = True
         Panel1.Left = 3
         Panel1.Top = 53
         ListBox1.ColumnWidth = 90
-        Panel5.Left = Me.Width / 2 + Me.Left - Panel5.Width / 2
-        Panel5.Top = Me.Height / 2 + Me.Top - Panel5.Height / 2
+        Panel5.Left = Me.Width / 2 - Panel5.Width / 2
+        Panel5.Top = Me.Height / 2 - Panel5.Height / 2
         ResetTabStop()
     End Sub
 
@@ -626,9 +628,9 @@ Public Class ImprimirCkComp
     End Sub
 
     Private Sub ub4_Click(sender As Object, e As EventArgs) Handles ub4.Click
-        ' Selects every loaded row, from index 0 to i4 - 1. This expects at least one worker to be
+        ' Selects every loaded row, from index 0 to i4 - 1. Does nothing when no worker is
         ' loaded.
-        ListBox2.SelectedIndex = 0 : ListBox3.SelectedIndex = i4 - 1 : setCkCompList()
+        If ListBox2.Items.Count > 0 Then ListBox2.SelectedIndex = 0 : ListBox3.SelectedIndex = i4 - 1 : setCkCompList()
     End Sub
 
     Private Sub ub5_Click(sender As Object, e As EventArgs) Handles ub5.Click
