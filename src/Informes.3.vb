@@ -181,14 +181,14 @@ Partial Public Class Informes
 
                             ' The literal marker "&SNP" is shown as "Ninguno"; any other project
                             ' value is copied as is.
-                            If reader("pProyecto") = "&SNP" Then
+                            If reader("pProyecto").ToString() = "&SNP" Then
                                 row("Proyecto") = "Ninguno"
                             Else
                                 row("Proyecto") = reader("pProyecto")
                             End If
 
                             ' Same handling for category, using the marker "&SNC".
-                            If reader("pCategoria") = "&SNC" Then
+                            If reader("pCategoria").ToString() = "&SNC" Then
                                 row("Categoria") = "Ninguno"
                             Else
                                 row("Categoria") = reader("pCategoria")
@@ -197,7 +197,7 @@ Partial Public Class Informes
                             row("Ck Número") = reader("pNumeroCk")
                             ' FormatNumber rounds the net amount to two decimals as text, which
                             ' the Decimal column then holds as a number.
-                            row("Cant Neta") = FormatNumber(reader("pPagTotal"), 2, TriState.True)
+                            row("Cant Neta") = FormatNumber(If(reader.IsDBNull(reader.GetOrdinal("pPagTotal")), 0, reader("pPagTotal")), 2, TriState.True)
 
                             ' The withholding for a cheque is the sum of 22 withholding columns,
                             ' each read with Val, so non-numeric text counts as 0. For example,
@@ -212,7 +212,7 @@ Partial Public Class Informes
 
                             ' Totals are accumulated only for rows that were added, so skipped
                             ' cheques do not count.
-                            TSPrest = CDec(TSPrest) + Val(reader("pPagTotal"))
+                            TSPrest = CDec(TSPrest) + If(reader.IsDBNull(reader.GetOrdinal("pPagTotal")), 0, Val(reader("pPagTotal")))
                             TSPrestC = (TSPrestC) + valcal
 
                         End If
