@@ -502,7 +502,7 @@ Partial Public Class Informes
         Dim band1SummarySettings3 As SummarySettings = band1.Summaries.Add(SummaryType.Sum, band1.Columns("T.Distri Soc"))
         Dim band1SummarySettings4 As SummarySettings = band1.Summaries.Add(SummaryType.Sum, band1.Columns("T.Otr Pagos"))
         Dim band1SummarySettings5 As SummarySettings = band1.Summaries.Add(SummaryType.Sum, band1.Columns("T.Red Bruto"))
-        ' Footer sums for the extra column, covering codes 1 to 15. Each branch sets its format
+        ' Footer sums for the extra column, covering codes 1 to 17. Each branch sets its format
         ' and alignment straight away because its local variable exists only inside that If block.
         If c1 > 0 Then
             If c1 = 1 Then 'BOARD INDEXPAG
@@ -584,6 +584,16 @@ Partial Public Class Informes
             If c1 = 15 Then 'BOARD ANUNCIOS
                 Dim band1SummarySettings6 As SummarySettings = band1.Summaries.Add(SummaryType.Sum, band1.Columns("T.Anuncios"))
                 band1SummarySettings6.DisplayFormat = "{0:n}"
+                band1SummarySettings6.DisplayFormat = "{0:n}"
+                band1SummarySettings6.Appearance.TextHAlign = 3
+            End If
+            If c1 = 16 Then 'BOARD OTROSINT
+                Dim band1SummarySettings6 As SummarySettings = band1.Summaries.Add(SummaryType.Sum, band1.Columns("T.Otr Inter"))
+                band1SummarySettings6.DisplayFormat = "{0:n}"
+                band1SummarySettings6.Appearance.TextHAlign = 3
+            End If
+            If c1 = 17 Then 'BOARD HERRAMIEN
+                Dim band1SummarySettings6 As SummarySettings = band1.Summaries.Add(SummaryType.Sum, band1.Columns("T.Herramien"))
                 band1SummarySettings6.DisplayFormat = "{0:n}"
                 band1SummarySettings6.Appearance.TextHAlign = 3
             End If
@@ -671,6 +681,16 @@ Partial Public Class Informes
                 band1SummarySettings6.DisplayFormat = "{0:n}"
                 band1SummarySettings6.Appearance.TextHAlign = 3
             End If
+            If c2 = 16 Then 'BOARD OTROSINT
+                Dim band1SummarySettings6 As SummarySettings = band1.Summaries.Add(SummaryType.Sum, band1.Columns("T.Otr Inter"))
+                band1SummarySettings6.DisplayFormat = "{0:n}"
+                band1SummarySettings6.Appearance.TextHAlign = 3
+            End If
+            If c2 = 17 Then 'BOARD HERRAMIEN
+                Dim band1SummarySettings6 As SummarySettings = band1.Summaries.Add(SummaryType.Sum, band1.Columns("T.Herramien"))
+                band1SummarySettings6.DisplayFormat = "{0:n}"
+                band1SummarySettings6.Appearance.TextHAlign = 3
+            End If
         End If
         ' Same footer-sum branches for the column that c3 created.
         If c3 > 0 Then
@@ -755,6 +775,16 @@ Partial Public Class Informes
                 band1SummarySettings6.DisplayFormat = "{0:n}"
                 band1SummarySettings6.Appearance.TextHAlign = 3
 
+            End If
+            If c3 = 16 Then 'BOARD OTROSINT
+                Dim band1SummarySettings6 As SummarySettings = band1.Summaries.Add(SummaryType.Sum, band1.Columns("T.Otr Inter"))
+                band1SummarySettings6.DisplayFormat = "{0:n}"
+                band1SummarySettings6.Appearance.TextHAlign = 3
+            End If
+            If c3 = 17 Then 'BOARD HERRAMIEN
+                Dim band1SummarySettings6 As SummarySettings = band1.Summaries.Add(SummaryType.Sum, band1.Columns("T.Herramien"))
+                band1SummarySettings6.DisplayFormat = "{0:n}"
+                band1SummarySettings6.Appearance.TextHAlign = 3
             End If
         End If
 
