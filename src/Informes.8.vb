@@ -45,11 +45,10 @@ Partial Public Class Informes
             ' row up again in ug1.Rows.
             i2 = selRow.Index
             Try
-                ' If the first cell is DBNull or empty, the whole handler stops, not just this
-                ' row. No summary row is built, and amounts already added from earlier rows stay
-                ' in the valCal fields.
-                If IsDBNull(ug1.Rows(i2).Cells(0).Value) Then Exit Sub
-                If ug1.Rows(i2).Cells(0).Value = "" Then Exit Sub
+                ' If the first cell is DBNull or empty, only this row is skipped. It adds nothing
+                ' to the totals, and the other selected rows are still summed.
+                If IsDBNull(ug1.Rows(i2).Cells(0).Value) Then Continue For
+                If ug1.Rows(i2).Cells(0).Value = "" Then Continue For
                 ' Cells 1 to 8 always sit at fixed positions. DBNull is replaced with 0 before
                 ' Val, and Val turns text into its leading number, so non-numeric text adds
                 ' nothing.
@@ -284,7 +283,7 @@ Partial Public Class Informes
             ' is always the single row of the table.
             DataTable2.Rows.Add(newRow)
         End With
-        ' FlagStart is lowered only here. Both early exits above leave it as True.
+        ' FlagStart is lowered only here. The early exit in the Catch above leaves it as True.
         FlagStart = False
     End Sub
 End Class
