@@ -90,7 +90,7 @@ Partial Public Class MdiMain
         If tb02.Text = String.Empty Then
             MsgId = "FaltaInfEnviarEscenario"
             ErrMsgDialog.ShowDialog()
-            tb01.Focus()
+            tb02.Focus()
             Exit Sub
         End If
 
@@ -98,7 +98,7 @@ Partial Public Class MdiMain
         If rich01.Text = String.Empty Then
             MsgId = "FaltaInfEnviarEscenario"
             ErrMsgDialog.ShowDialog()
-            tb01.Focus()
+            rich01.Focus()
             Exit Sub
         End If
 
