@@ -310,7 +310,7 @@ SinCompania:
     ''' showing the default CrearEditarComp instance.
     ''' </summary>
     Private Sub Tool2CEdDatComp_Click(sender As Object, e As EventArgs)
-        If ActiveMdiChild.Name = "CrearEditarComp" Then Exit Sub
+        If ActiveMdiChild IsNot Nothing AndAlso ActiveMdiChild.Name = "CrearEditarComp" Then Exit Sub
         Call CloseFormsALL()
 
         CrearEditarComp.MdiParent = Me
@@ -326,7 +326,7 @@ SinCompania:
     ''' </summary>
     Private Sub Tool2CECont_Click(sender As Object, e As EventArgs)
         If Variables.CompOn = False Then Exit Sub
-        If ActiveMdiChild.Name = "Contratados" Then Exit Sub
+        If ActiveMdiChild IsNot Nothing AndAlso ActiveMdiChild.Name = "Contratados" Then Exit Sub
         If Not MdiChildren Is Nothing Then
             For Each frm As Form In MdiChildren
                 If frm.Name = "Contratados" Then
@@ -343,7 +343,7 @@ SinCompania:
 
     Private Sub Tool2EditPagos_Click(sender As Object, e As EventArgs)
         If Variables.CompOn = False Then Exit Sub
-        If ActiveMdiChild.Name = "Pagos" Then Exit Sub
+        If ActiveMdiChild IsNot Nothing AndAlso ActiveMdiChild.Name = "Pagos" Then Exit Sub
         ' Pagos requires at least one contractor, active or inactive. With none, ErrMsgDialog
         ' shows the NoHayContratadosAun message instead.
         If Variables.TotEmpActive + Variables.TotEmpInactive < 1 Then
@@ -370,7 +370,7 @@ SinCompania:
     Private Sub Tool2ImpCkComp_Click(sender As Object, e As EventArgs)
 
         If Variables.CompOn = False Then Exit Sub
-        If ActiveMdiChild.Name = "ImprimirCkComp" Then Exit Sub
+        If ActiveMdiChild IsNot Nothing AndAlso ActiveMdiChild.Name = "ImprimirCkComp" Then Exit Sub
         ' The check-printing screen also requires HayNom, which is set when the company is opened.
         ' Without it the click does nothing and shows no message.
         If Variables.HayNom = False Then Exit Sub
@@ -396,7 +396,7 @@ SinCompania:
 
     Private Sub Tool2Contr_Click(sender As Object, e As EventArgs)
         If Variables.CompOn = False Then Exit Sub
-        If ActiveMdiChild.Name = "Contribuciones" Then Exit Sub
+        If ActiveMdiChild IsNot Nothing AndAlso ActiveMdiChild.Name = "Contribuciones" Then Exit Sub
         If Variables.HayNom = False Then Exit Sub
         If Variables.TotEmpActive + Variables.TotEmpInactive < 1 Then
             Variables.MsgId = "NoHayContratadosAun"
@@ -426,7 +426,7 @@ SinCompania:
             Exit Sub
         End If
         If Variables.CompOn = False Then Exit Sub
-        If ActiveMdiChild.Name = "Formas480" Then Exit Sub
+        If ActiveMdiChild IsNot Nothing AndAlso ActiveMdiChild.Name = "Formas480" Then Exit Sub
         If Variables.HayNom = False Then Exit Sub
 
         If Variables.TotEmpActive + Variables.TotEmpInactive < 1 Then
@@ -452,7 +452,7 @@ SinCompania:
 
     Private Sub Tool2Inf_Click(sender As Object, e As EventArgs)
         If Variables.CompOn = False Then Exit Sub
-        If ActiveMdiChild.Name = "Informes" Then Exit Sub
+        If ActiveMdiChild IsNot Nothing AndAlso ActiveMdiChild.Name = "Informes" Then Exit Sub
         If Variables.HayNom = False Then Exit Sub
         If Variables.TotEmpActive + Variables.TotEmpInactive < 1 Then
             Variables.MsgId = "NoHayContratadosAun"
@@ -478,7 +478,7 @@ SinCompania:
     Private Sub Tool2Export_Click(sender As Object, e As EventArgs)
 
         If Variables.CompOn = False Then Exit Sub
-        If ActiveMdiChild.Name = "ExportQBWPT" Then Exit Sub
+        If ActiveMdiChild IsNot Nothing AndAlso ActiveMdiChild.Name = "ExportQBWPT" Then Exit Sub
         If Variables.HayNom = False Then Exit Sub
         If Variables.TotEmpActive + Variables.TotEmpInactive < 1 Then
             Variables.MsgId = "NoHayContratadosAun"
@@ -509,7 +509,7 @@ SinCompania:
             Exit Sub
         End If
         If Variables.CompOn = False Then Exit Sub
-        If ActiveMdiChild.Name = "Otras480x" Then Exit Sub
+        If ActiveMdiChild IsNot Nothing AndAlso ActiveMdiChild.Name = "Otras480x" Then Exit Sub
 
         ' Unlike Formas480, this screen needs contractors but does not require HayNom.
         If Variables.TotEmpActive + Variables.TotEmpInactive < 1 Then
@@ -540,7 +540,7 @@ SinCompania:
             Exit Sub
         End If
         If Variables.CompOn = False Then Exit Sub
-        If ActiveMdiChild.Name = "PagoDirecto" Then Exit Sub
+        If ActiveMdiChild IsNot Nothing AndAlso ActiveMdiChild.Name = "PagoDirecto" Then Exit Sub
 
         ' PagoDirecto follows the same demo and contractor rules as Otras480x and does not check
         ' HayNom.
@@ -879,6 +879,7 @@ SinCompania:
 #End Region
 
     Private Sub Timer6_Tick(sender As Object, e As EventArgs) Handles Timer6.Tick
+        Timer6.Enabled = False
         SplashScreen.Show()
         Threading.Thread.Sleep(8000)
     End Sub
