@@ -91,7 +91,11 @@ Partial Public Class MostrandoPagos
                         Using dr As MySqlDataReader = cmd.ExecuteReader()
                             ' Only the first matching row is read, and every dr(...) below reads
                             ' from it. Any further rows with the same Codigo and pID are ignored.
-                            dr.Read()
+                            If Not dr.Read() Then
+                                Me.Cursor = Cursors.Default
+                                UltraGrid1.Focus()
+                                Exit Sub
+                            End If
                             ' From here on i2 counts detail rows. It starts at 0 for the first
                             ' header row, and the list index stored in it during the loop above is
                             ' no longer needed.
@@ -1082,7 +1086,7 @@ Partial Public Class MostrandoPagos
                                     AlignDetailGrid2()
                                     .Rows(i2).Cells(0).Value = ""
                                     .Rows(i2).Cells(1).Value = ""
-                                    .Rows(i2).Cells(2).Value = "Div Suj Ley 14-2017"
+                                    .Rows(i2).Cells(2).Value = "Contratista Independiente"
                                     .Rows(i2).Cells(3).Value = FormatNumber(dr("pContrIndep"), 2)
                                     .Rows(i2).Cells(4).Value = "Retención Contratista Independiente"
                                     .Rows(i2).Cells(5).Value = FormatNumber(dr("pContrIndepR"), 2)
@@ -1236,6 +1240,8 @@ Partial Public Class MostrandoPagos
             UltraGrid2.Focus()
 
 
+        Else
+            Me.Cursor = Cursors.Default
         End If
     End Sub
 End Class
