@@ -12,6 +12,10 @@ Partial Public Class MostrandoPagosParaBorrar
         ' The subtraction below reads both arrays only after this call returns. Any exception
         ' raised here occurs outside the Try block, so it is not logged or shown by this method.
         GetTotalesEnTabla(conn, tran)
+        ' The differences are kept as text and then joined into the SQL, both with '.' as the
+        ' decimal separator whatever the user's culture.
+        Dim culturaAnterior As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
         ' Val parses each element as a number with a period as the decimal separator and returns 0
         ' for text that does not start with a number. For example, with TotBal(3) = "150.25" and
         ' TotTmp(3) = "50", TotBal(3) becomes 100.25. A value such as "1,500" is read as 1, and an
@@ -158,6 +162,7 @@ Partial Public Class MostrandoPagosParaBorrar
                 & "', tDivPrefe6BR='" & Val(TotBal(80)) & "', tDivPrefe6CR='" & Val(TotBal(81)) _
                 & "', tOtrosInter='" & Val(TotBal(82)) & "', tHerramient='" & Val(TotBal(83)) _
                 & "' WHERE tAnoMes=@tAnoMes AND tTipo=@tTipo"
+                Threading.Thread.CurrentThread.CurrentCulture = culturaAnterior
 
                 cmd.CommandText = sql
                 ' FB and rv select the row through tAnoMes and tTipo. Only a row matching both
