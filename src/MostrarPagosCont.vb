@@ -169,10 +169,12 @@ Public Class MostrarPagosCont
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If Not ListBox1.SelectedIndex = -1 Then
                 ' Called directly with an empty-string sender. MakeReport reads
-                ' ListBox1.SelectedItem, so the text has to be cleared after this call: clearing
-                ' it runs SetChars2, which deselects the list.
+                ' ListBox1.SelectedItem, so the text is cleared after this call, with FlagStart
+                ' set so that SetChars2 keeps the selection for later range changes.
                 ListBox1_Click("", e)
+                FlagStart = True
                 tbCodigoS.Text = ""
+                FlagStart = False
             End If
         End If
     End Sub
@@ -210,6 +212,7 @@ Public Class MostrarPagosCont
                         sender.text = b.Substring(0, StrLength - 1)
                         ' Moves the caret to the end of the text after the cut.
                         sender.SelectionStart = sender.MaxLength
+                        Exit For
                 End Select
             Next
         End If
@@ -758,7 +761,7 @@ Public Class MostrarPagosCont
             dataTable.Columns.Add(column)
         End If
 
-        column = New DataColumn("TotNeto", GetType(System.String))
+        column = New DataColumn("TotNeto", GetType(System.Decimal))
         dataTable.Columns.Add(column)
 
         column = Nothing
@@ -1566,6 +1569,7 @@ Public Class MostrarPagosCont
         ' Val turns the year text into a number. When the end year is smaller than the start year,
         ' cb2 takes cb1's index.
         If Val(cb2.SelectedItem) < Val(cb1.SelectedItem) Then
+            FilesDef.Compdata.AnoComienza = cb1.SelectedIndex
             cb2.SelectedIndex = cb1.SelectedIndex
         End If
         ' Stores the combo position, not the year. MakeReport applies it back to the rebuilt
