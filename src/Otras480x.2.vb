@@ -109,6 +109,10 @@ Partial Public Class Otras480x
                         cmd.Parameters.AddWithValue("@hRazonCambio", tbRazon.Text)
                         cmd.ExecuteNonQuery()
                         tr.Commit()
+                        ' Reached only after the row is committed, so a failed insert keeps the
+                        ' entry on screen.
+                        CleanScr()
+                        SetEnabledUpButtons()
                     Catch ex As Exception
                         Try
                             answer = 97
@@ -120,10 +124,6 @@ Partial Public Class Otras480x
                     End Try
                 End Using
             End Using
-            ' Reached after the inner Try whether the row was committed or rolled back, because
-            ' that Catch swallows the error.
-            CleanScr()
-            SetEnabledUpButtons()
         Catch ex As Exception
             valor = ex.Message
             WriteErrorLog()
@@ -285,8 +285,8 @@ Partial Public Class Otras480x
     End Sub
     ''' <summary>
     ''' Allows only spaces, "#", digits and uppercase A to Z in the account-number and name boxes.
-    ''' Lowercase letters and punctuation are rejected. When a character fails, the last character
-    ''' of the text is removed and the caret moves to the end.
+    ''' Lowercase letters and punctuation are rejected. When a character fails, that character is
+    ''' removed and the caret moves to the end.
     ''' </summary>
     Private Sub CharEntry(sender As Object, e As EventArgs) Handles tbA07.TextChanged, tbA10.TextChanged
         If FlagStart = True Then
@@ -312,8 +312,9 @@ Partial Public Class Otras480x
                 Continue For
             End If
             b = sender.text
-            sender.text = b.Substring(0, ctrl - 1)
+            sender.text = b.Remove(x - 1, 1)
             sender.SelectionStart = sender.MaxLength
+            Exit Sub
         Next x
     End Sub
     ''' <summary>
