@@ -66,10 +66,15 @@ Partial Public Class Otras480x
         CompdataXmlSaveNormal()
         WindowState = FormWindowState.Maximized
 
-        ' Fills the year combo box first. ub1 is then turned off and is switched back on in
-        ' ReadIntHipotecarios after a record is loaded.
-        GetAnoMasrecienteHP()
-        ub1.Enabled = False
+        ' Fills the year combo box on the first activation only. ub1 is then turned off and is
+        ' switched back on in ReadIntHipotecarios after a record is loaded. On a later activation
+        ' the year in use is taken back from the combo box, as another screen may have changed it.
+        If ComboBox1.Items.Count = 0 Then
+            GetAnoMasrecienteHP()
+            ub1.Enabled = False
+        Else
+            Variables.AnoInUse = ComboBox1.Text
+        End If
 
         ' When Compdata.Ult4807 is 0 or 1, the first button of each of the two radio groups is
         ' selected and Panel1 is shown on top with focus. Other values leave the panels as they
@@ -182,6 +187,7 @@ Partial Public Class Otras480x
             ' The fallback list runs upward, from 2013 to the current year, so the last item is
             ' selected to pick the current year.
             Variables.AnoInUse = 2013
+            ComboBox1.Items.Clear()
             For n As Integer = Variables.AnoInUse To Variables.valor2
                 ComboBox1.Items.Add(n)
             Next
@@ -279,6 +285,7 @@ Partial Public Class Otras480x
         lh = HeightSz
         graphics__1.Dispose()
         bmp.Dispose()
+        drawFont.Dispose()
 
         Return lh
 
@@ -397,6 +404,7 @@ Partial Public Class Otras480x
 
         ' The hID comes from LbWorking at the code list's selected index, which depends on
         ' GetDoneForms filling both lists row by row.
+        If lbCodigos7A.SelectedIndex < 0 Then Exit Sub
         Dim hId As Object = LbWorking.Items(lbCodigos7A.SelectedIndex)
         sql = "DELETE FROM inthipotecarios WHERE hID=@hID"
 
@@ -409,7 +417,7 @@ Partial Public Class Otras480x
                 End Using
             End Using
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
         ' Reads the year's rows from the table again, so the list matches the table after the
@@ -567,7 +575,7 @@ Partial Public Class Otras480x
             If Variables.i > 0 Then SetLbCodigos7A()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -653,6 +661,8 @@ Partial Public Class Otras480x
         Catch ex As Exception
 
             ' Any failure while reading calls CreateIntHipotecarioTable.
+            Variables.FlagStart = False
+            MsgBox(ex.Message)
             CreateIntHipotecarioTable()
 
         End Try
