@@ -67,9 +67,13 @@ Partial Public Class Pagos
                 End Using
             End Using
         End Using
-        ' Because the query sorts in descending order, item 0 is the latest date. This line
-        ' expects at least one row in pagos.
-        lbFechaR.Text = ListBox1.Items(0)
+        ' Because the query sorts in descending order, item 0 is the latest date. With no rows
+        ' in pagos the label is left blank.
+        If ListBox1.Items.Count > 0 Then
+            lbFechaR.Text = ListBox1.Items(0)
+        Else
+            lbFechaR.Text = ""
+        End If
         up3.BringToFront()
         up3.Visible = True
     End Sub
