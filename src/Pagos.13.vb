@@ -51,7 +51,13 @@ Partial Public Class Pagos
             ' pHrsSencC is always given the literal "0". Adding a column means inserting its value
             ' at the same position in the value list, because the numeric values are matched to
             ' columns only by order.
-            Dim queryString As String = "INSERT INTO pagos (codigo, pNombre, pInicial, pApePat, pApeMat, pFechaPag, pTipoPorc, pHrsSencA, pHrsSencB, " _
+            ' The numeric literals are formatted with the invariant culture, so '.' is always the
+            ' decimal separator in the SQL text.
+            Dim queryString As String
+            Dim prevCulture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
+            System.Threading.Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture
+            Try
+            queryString = "INSERT INTO pagos (codigo, pNombre, pInicial, pApePat, pApeMat, pFechaPag, pTipoPorc, pHrsSencA, pHrsSencB, " _
             + "pHrsSencC, pHrsDoblA, pHrsDoblB, pHrsTMeA, pHrsTMeB, pTipoHra1, pTipoHra2, pTipoHra3, pTipoHra4, pTipoHra5, pTipoHra6, " _
             + "pTotSenA, pTotSenB, pTotDobA, pTotDobB, pTotTMeA, pTotTMeB, pTotPHora, pServPres, pTServPres, pSPresCorp, pComision, " _
             + "pRenta, pDividendos, pDistSocie, pOtrosPagos, pReditoBruto, pPagIndem, pVentaPropi, pRegalias, pRegalias135, pSalarJorn, " _
@@ -83,6 +89,9 @@ Partial Public Class Pagos
             + CStr(Val(vlc(28))) + "','" + CStr(Val(vlc(29))) + "','" + CStr(Val(vlc(30))) + "','" + CStr(Val(vlc(31))) + "','" + CStr(Val(vlc(32))) + "','" + CStr(Val(vlc(33))) + "','" + CStr(Val(vlc(34))) + "','" + CStr(Val(vlc(35))) + "','" _
             + CStr(Val(vlc(36))) + "','" + CStr(Val(vlc(37))) + "','" + CStr(Val(vlc(38))) + "','" + CStr(Val(vlr(22))) + "','" + CStr(Val(vlr(23))) + "','" + CStr(Val(vlr(24))) + "','" + CStr(Val(vlr(25))) + "','" + CStr(Val(vlr(26))) + "','" + CStr(Val(vlp(1))) + "','" _
             + CStr(Val(vlp(2))) + "','" + CStr(Val(vlp(3))) + "','" + CStr(Val(vlc(39))) + "','" + CStr(Val(vlc(40))) + "', @exenCode)"
+            Finally
+                System.Threading.Thread.CurrentThread.CurrentCulture = prevCulture
+            End Try
 
             ' The command is enlisted in the caller's transaction and is not committed here, so
             ' the row only persists if the caller commits. The Using block disposes the command
