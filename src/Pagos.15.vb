@@ -16,7 +16,11 @@ Partial Public Class Pagos
             ' Values map to columns by position only: TotTmp 26–55 fill the 30 columns tServPres
             ' through tTotDFija4, 71–89 fill the 19 columns ending in R, and 113–146 fill the
             ' remaining 34 columns. Val turns non-numeric text into 0, so blank slots are stored
-            ' as zero.
+            ' as zero. The amounts are written with the invariant culture, so '.' is always the
+            ' decimal separator in the SQL text.
+            Dim prevCulture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
+            Try
+            System.Threading.Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture
             sql = "INSERT INTO totales (" &
                 "tAnoMes, tTipo, tServPres, tSPreCorp, tComision, tRenta, tDividendos, tDistrSoc, tOtrosPagos, tRedBruto, tPagosIndem, tVentProp, tRegalias, " &
                     "tSalarJorn, tEspectaculos, tRegalias135, tInt102305, tDivFoLey8, tDPlanPen, tRemEqDep, tInt102304, tCanPorApl, tPagSujRet, tPagNSujRet, " &
@@ -45,6 +49,9 @@ Partial Public Class Pagos
                      CStr(Val(TotTmp(132))) & "','" & CStr(Val(TotTmp(133))) & "','" & CStr(Val(TotTmp(134))) & "','" & CStr(Val(TotTmp(135))) & "','" & CStr(Val(TotTmp(136))) & "','" & CStr(Val(TotTmp(137))) & "','" &
                      CStr(Val(TotTmp(138))) & "','" & CStr(Val(TotTmp(139))) & "','" & CStr(Val(TotTmp(140))) & "','" & CStr(Val(TotTmp(141))) & "','" & CStr(Val(TotTmp(142))) & "','" & CStr(Val(TotTmp(143))) & "','" &
                      CStr(Val(TotTmp(144))) & "','" & CStr(Val(TotTmp(148))) & "','" & CStr(Val(TotTmp(149))) & "')"
+            Finally
+                System.Threading.Thread.CurrentThread.CurrentCulture = prevCulture
+            End Try
             Using cmd = New MySqlCommand(sql, conn, tran)
                 ' The category goes in as a parameter, unlike the month and amounts.
                 cmd.Parameters.AddWithValue("@tipo", rv)
@@ -87,7 +94,9 @@ Partial Public Class Pagos
         rv = "&TOTAL" : SavePagoATotales(conn, tran) : If answer = 97 Then Exit Sub
         rv = Trim(valor1) : If rv <> "" Then SavePagoATotales(conn, tran) : If answer = 97 Then Exit Sub
         rv = Trim(valor2) : If rv <> "" Then SavePagoATotales(conn, tran) : If answer = 97 Then Exit Sub
+        If valor2 = "" Then rv = "&SNP" : SavePagoATotales(conn, tran) : If answer = 97 Then Exit Sub
         rv = Trim(valor3) : If rv <> "" Then SavePagoATotales(conn, tran) : If answer = 97 Then Exit Sub
+        If valor3 = "" Then rv = "&SNC" : SavePagoATotales(conn, tran) : If answer = 97 Then Exit Sub
     End Sub
     ''' <summary>
     ''' Adds the payment to the row for category rv and the current month, creating the row if it
