@@ -18,6 +18,9 @@ Partial Public Class Pagos
             ' TotBal(1)="100.5" and tbTSp.Text="20" give tServPres='120.5'. Columns ending in R
             ' take vlr or tbR01, and the others take vlc or text boxes. tb13 is added to both
             ' tAportL48 and tResProvS.
+            Dim prevCulture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
+            Try
+            System.Threading.Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture
             Database.sql = "UPDATE totales " &
                   "SET tServPres='" & Val(TotBal(1)) + Val(tbTSp.Text) & "'" & ", tSPreCorp='" & Val(TotBal(2)) + Val(vlc(1)) & "'" & ", tComision='" & Val(TotBal(3)) + Val(vlc(2)) & "'" & ", tRenta='" & Val(TotBal(4)) + Val(vlc(3)) & "'" & ", tDividendos='" & Val(TotBal(5)) + Val(vlc(4)) & "'" & ", tDistrSoc='" & Val(TotBal(6)) + Val(vlc(5)) & "'" &
                   ", tOtrosPagos='" & Val(TotBal(7)) + Val(vlc(6)) & "'" & ", tRedBruto='" & Val(TotBal(8)) + Val(vlc(7)) & "'" & ", tPagosIndem='" & Val(TotBal(9)) + Val(vlc(8)) & "'" & ", tVentProp='" & Val(TotBal(10)) + Val(vlc(9)) & "'" & ", tRegalias='" & Val(TotBal(11)) + Val(vlc(10)) & "'" & ", tRegalias135='" & Val(TotBal(14)) + Val(vlc(11)) & "'" &
@@ -43,6 +46,9 @@ Partial Public Class Pagos
                   ", tDivLey1417R='" & Val(TotBal(77)) + Val(vlr(22)) & "'" & ", tDiviSuj15pR='" & Val(TotBal(78)) + Val(vlr(23)) & "'" & ", tContrIndepR='" & Val(TotBal(79)) + Val(vlr(24)) & "'" & ", tDivPrefe6BR='" & Val(TotBal(80)) + Val(vlr(25)) & "'" & ", tDivPrefe6CR='" & Val(TotBal(81)) + Val(vlr(26)) & "'" &
                   ", tOtrosInter='" & Val(TotBal(82)) + Val(vlc(39)) & "'" & ", tHerramient='" & Val(TotBal(83)) + Val(vlc(40)) & "'" &
                   " WHERE tAnoMes=@tAnoMes AND tTipo=@tTipo"
+            Finally
+                System.Threading.Thread.CurrentThread.CurrentCulture = prevCulture
+            End Try
             ' Using disposes only the command. The connection and transaction stay open for the
             ' caller.
             Using cmdSave As New MySqlCommand(Database.sql, conn, tran)
