@@ -364,39 +364,39 @@ Partial Public Class Pagos
     End Sub
 
     ''' <summary>
-    ''' On leaving the box, a positive value is rewritten with five decimals. Example: "0.1" becomes
-    ''' "0.10000", and under a culture with comma grouping "1234.5" becomes "1,234.50000". Zero,
+    ''' On leaving the box, a positive value is rewritten with five decimals and no grouping, so Val
+    ''' reads it back whole. Example: "0.1" becomes "0.10000" and "1234.5" becomes "1234.50000". Zero,
     ''' negative or non-numeric text is left exactly as typed. The five handlers below repeat this
     ''' for their own boxes.
     ''' </summary>
     Private Sub tbHSR1_Leave(sender As System.Object, e As System.EventArgs) Handles tbHSR1.Leave
         b = Val(tbHSR1.Text)
-        If Val(b) > 0 Then tbHSR1.Text = FormatNumber(b, 5)
+        If Val(b) > 0 Then tbHSR1.Text = FormatNumber(b, 5, , , TriState.False)
     End Sub
 
     Private Sub tbHSR2_Leave(sender As System.Object, e As System.EventArgs) Handles tbHSR2.Leave
         b = Val(tbHSR2.Text)
-        If Val(b) > 0 Then tbHSR2.Text = FormatNumber(b, 5)
+        If Val(b) > 0 Then tbHSR2.Text = FormatNumber(b, 5, , , TriState.False)
     End Sub
 
     Private Sub tbHDR1_Leave(sender As System.Object, e As System.EventArgs) Handles tbHDR1.Leave
         b = Val(tbHDR1.Text)
-        If Val(b) > 0 Then tbHDR1.Text = FormatNumber(b, 5)
+        If Val(b) > 0 Then tbHDR1.Text = FormatNumber(b, 5, , , TriState.False)
     End Sub
 
     Private Sub tbHDR2_Leave(sender As System.Object, e As System.EventArgs) Handles tbHDR2.Leave
         b = Val(tbHDR2.Text)
-        If Val(b) > 0 Then tbHDR2.Text = FormatNumber(b, 5)
+        If Val(b) > 0 Then tbHDR2.Text = FormatNumber(b, 5, , , TriState.False)
     End Sub
 
     Private Sub tbHMR1_Leave(sender As System.Object, e As System.EventArgs) Handles tbHMR1.Leave
         b = Val(tbHMR1.Text)
-        If Val(b) > 0 Then tbHMR1.Text = FormatNumber(b, 5)
+        If Val(b) > 0 Then tbHMR1.Text = FormatNumber(b, 5, , , TriState.False)
     End Sub
 
     Private Sub tbHMR2_Leave(sender As System.Object, e As System.EventArgs) Handles tbHMR2.Leave
         b = Val(tbHMR2.Text)
-        If Val(b) > 0 Then tbHMR2.Text = FormatNumber(b, 5)
+        If Val(b) > 0 Then tbHMR2.Text = FormatNumber(b, 5, , , TriState.False)
     End Sub
 
     ''' <summary>
