@@ -16,7 +16,10 @@ Partial Public Class Pagos
         End If
         CheckCbox()
         ' An answer of 127 after CheckCbox stops the handler before any screen state changes.
-        If answer = 127 Then Exit Sub
+        If answer = 127 Then
+            FlagStart = False
+            Exit Sub
+        End If
         ResetPorcPrefEsp()
         ModoEntry = 1
         i2 = 0
@@ -37,6 +40,7 @@ Partial Public Class Pagos
 
         If TotEmpActive = 0 Then
             TotEmpActive = 0
+            FlagStart = False
         Else
             ' The list is sized to its contents: one item gives a height of lh plus Loc, otherwise
             ' count times lh plus Loc. For example, if lh were 20, 5 items would give 110. The result is
@@ -283,6 +287,8 @@ Partial Public Class Pagos
     ''' </summary>
     Private Sub ub18_Click(sender As Object, e As EventArgs) Handles ub18.Click, UltraButton3.Click, UltraButton1.Click
         valor = lbFechaR.Text
+        ' With no payments the dialog has no date to apply; Salir closes it.
+        If valor = "" Then Exit Sub
         tbFechaP.Text = valor
         ' FechaCorrec is expected to give MMddyyyy. For example, "03152019" becomes FechaEnUso
         ' "20190315" and the text "03/15/2019".
