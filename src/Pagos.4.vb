@@ -218,6 +218,7 @@ Partial Public Class Pagos
         lh = CInt(siz.Height)
         gf.Dispose()
         z.Dispose()
+        fnt.Dispose()
         Return lh
     End Function
     ''' <summary>
@@ -286,6 +287,7 @@ Partial Public Class Pagos
                     ' MaxLength is larger than the text length, so this puts the caret at the end
                     ' of the text.
                     sender.SelectionStart = sender.MaxLength
+                    Exit For
             End Select
         Next
         ' ub7 is enabled only when the net amount starts with a positive number. Val("125.50")
