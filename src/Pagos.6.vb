@@ -168,6 +168,7 @@ Partial Public Class Pagos
                     ' leaves tbR02 untouched.
                     If Variables.valz = -1 Then GoTo L2
                 End If
+                tbR02.Text = ""
                 ' Same threshold rule as the first line. Continuing the example, a 200 amount with
                 ' Max at 1300 is taxed in full, giving 20.00.
                 If Max > Val(FilesDef.UC(8)) Then
@@ -194,6 +195,7 @@ L2:
                     VerifySiLlevaRetencion()
                     If Variables.valz = -1 Then GoTo L3
                 End If
+                tbR03.Text = ""
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
                     tbR03.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
@@ -216,6 +218,7 @@ L3:
                     VerifySiLlevaRetencion()
                     If Variables.valz = -1 Then GoTo L4
                 End If
+                tbR04.Text = ""
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
                     tbR04.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
@@ -240,6 +243,7 @@ L4:
                     VerifySiLlevaRetencion()
                     If Variables.valz = -1 Then GoTo L5
                 End If
+                tbR05.Text = ""
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
                     tbR05.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
@@ -262,6 +266,7 @@ L5:
                     VerifySiLlevaRetencion()
                     If Variables.valz = -1 Then GoTo L6
                 End If
+                tbR06.Text = ""
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
                     tbR06.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
@@ -284,6 +289,7 @@ L6:
                     VerifySiLlevaRetencion()
                     If Variables.valz = -1 Then GoTo L7
                 End If
+                tbR07.Text = ""
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
                     tbR07.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
@@ -306,6 +312,7 @@ L7:
                     VerifySiLlevaRetencion()
                     If Variables.valz = -1 Then GoTo L8
                 End If
+                tbR08.Text = ""
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
                     tbR08.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
@@ -329,6 +336,7 @@ L8:
                     VerifySiLlevaRetencion()
                     If Variables.valz = -1 Then Exit Sub
                 End If
+                tbR09.Text = ""
                 If Max > Val(FilesDef.UC(8)) Then
                     Variables.valCal8 = (Variables.b) * y1 / 100
                     tbR09.Text = FormatNumber(Variables.valCal8, 2, , , TriState.False)
