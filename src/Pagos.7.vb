@@ -143,7 +143,7 @@ Partial Public Class Pagos
             End Using
         Catch ex As Exception
             MsgBox(ex.Message)
-            Exit Sub
+            Throw
         End Try
         ' Same edit-mode subtraction as in CalMax. It runs only when the query succeeded.
         If ModoEntry = 2 Then
