@@ -16,9 +16,11 @@ Partial Public Class Pagos
     ''' FCol pick the eight combo indices, and the percent boxes are filled from vlp. The totals
     ''' chain is then rebuilt from TotTmp and the text boxes, each total feeding the next: gross,
     ''' net after tbDesc7, net plus tbTotPA, then minus the fixed deductions. FlagStart is set True
-    ''' for the whole load and is reset only when the method reaches its end.
+    ''' for the whole load and is reset when the method reaches its end or finds no row.
     ''' </summary>
     Private Sub ReadPago()
+        Dim Cnn As MySqlConnection = Nothing
+        Dim MCmd As MySqlCommand = Nothing
         Try
             FlagStart = True
             ' ReDim without Preserve gives a fresh array with slots 0 to 83. Slots filled only for
@@ -28,7 +30,7 @@ Partial Public Class Pagos
 
             ' The connection serves just this one query; the rows are copied into a DataTable so
             ' it can be closed before any control is filled.
-            Dim Cnn As New MySqlConnection(Database.GetMariaConString)
+            Cnn = New MySqlConnection(Database.GetMariaConString)
             Cnn.Open()
 
             ' CTran is the position of the first selected entry in lbCodigos, and Trans is indexed
@@ -37,7 +39,7 @@ Partial Public Class Pagos
             CTran = lbCodigos.SelectedIndices(0)
             ' pID goes in as a parameter rather than being joined into the SQL text; only the
             ' first returned row is used.
-            Dim MCmd As New MySqlCommand("SELECT last_modified, pagos.* FROM pagos WHERE pID=@pID", Cnn)
+            MCmd = New MySqlCommand("SELECT last_modified, pagos.* FROM pagos WHERE pID=@pID", Cnn)
             MCmd.Parameters.AddWithValue("@pID", CStr(Trans(CTran)))
             Dim dtLocal As New DataTable()
 
@@ -50,9 +52,9 @@ Partial Public Class Pagos
             MCmd.Dispose()
             Cnn.Close()
 
-            ' With no matching row the method leaves here, before any control is filled and before
-            ' the combo and totals steps that follow the Try.
-            If dtLocal.Rows.Count = 0 Then Return
+            ' With no matching row the method leaves here, with FlagStart cleared, before any control
+            ' is filled and before the combo and totals steps that follow the Try.
+            If dtLocal.Rows.Count = 0 Then FlagStart = False : Return
 
             Dim drLocal As DataRow = dtLocal.Rows(0)
 
@@ -72,19 +74,20 @@ Partial Public Class Pagos
             ' Val reads the leading number of the column's text, and FormatNumber shows it with
             ' two decimals and digit grouping. For example, 1234.5 becomes 1,234.50 under a
             ' culture using those separators, and a non-numeric value shows as 0.00. The amount
-            ' boxes go without grouping (TriState.False): the saves read them back with Val.
+            ' boxes and the hour rates go without grouping (TriState.False): the saves and the rate
+            ' boxes' Leave read them back with Val.
             tbPHS1.Text = FormatNumber(Val(drLocal("pHrsSencA")), 2)
             tbPHS2.Text = FormatNumber(Val(drLocal("pHrsSencB")), 2)
             tbPHD1.Text = FormatNumber(Val(drLocal("pHrsDoblA")), 2)
             tbPHD2.Text = FormatNumber(Val(drLocal("pHrsDoblB")), 2)
             tbPHM1.Text = FormatNumber(Val(drLocal("pHrsTMeA")), 2)
             tbPHM2.Text = FormatNumber(Val(drLocal("pHrsTMeB")), 2)
-            tbHSR1.Text = FormatNumber(Val(drLocal("pTipoHra1")), 2)
-            tbHSR2.Text = FormatNumber(Val(drLocal("pTipoHra2")), 2)
-            tbHDR1.Text = FormatNumber(Val(drLocal("pTipoHra3")), 2)
-            tbHDR2.Text = FormatNumber(Val(drLocal("pTipoHra4")), 2)
-            tbHMR1.Text = FormatNumber(Val(drLocal("pTipoHra5")), 2)
-            tbHMR2.Text = FormatNumber(Val(drLocal("pTipoHra6")), 2)
+            tbHSR1.Text = FormatNumber(Val(drLocal("pTipoHra1")), 2, , , TriState.False)
+            tbHSR2.Text = FormatNumber(Val(drLocal("pTipoHra2")), 2, , , TriState.False)
+            tbHDR1.Text = FormatNumber(Val(drLocal("pTipoHra3")), 2, , , TriState.False)
+            tbHDR2.Text = FormatNumber(Val(drLocal("pTipoHra4")), 2, , , TriState.False)
+            tbHMR1.Text = FormatNumber(Val(drLocal("pTipoHra5")), 2, , , TriState.False)
+            tbHMR2.Text = FormatNumber(Val(drLocal("pTipoHra6")), 2, , , TriState.False)
             tbTHS1.Text = FormatNumber(Val(drLocal("pTotSenA")), 2, , , TriState.False)
             tbTHS2.Text = FormatNumber(Val(drLocal("pTotSenB")), 2, , , TriState.False)
             tbTHD1.Text = FormatNumber(Val(drLocal("pTotDobA")), 2, , , TriState.False)
@@ -492,6 +495,9 @@ Partial Public Class Pagos
             ' totals steps below do not run, and neither does the reset of FlagStart.
             MsgBox(ex.Message)
             Exit Sub
+        Finally
+            If MCmd IsNot Nothing Then MCmd.Dispose()
+            If Cnn IsNot Nothing Then Cnn.Dispose()
         End Try
 
         ' From here on the code is outside the Try, so an exception in these steps is not caught
