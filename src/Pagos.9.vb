@@ -44,7 +44,7 @@ Partial Public Class Pagos
 
             ' With no row for the code, the form keeps its current values and the combo setup and
             ' ResetOnOrOff below are skipped.
-            If TD.Rows.Count = 0 Then Return
+            If TD.Rows.Count = 0 Then FlagStart = False : Return
 
             DR = TD.Rows(0)
 
@@ -198,8 +198,8 @@ Partial Public Class Pagos
         End If
 
         ' VerifySiBloqueoRetencion reads the label from c and leaves its answer in valx, so c must
-        ' be assigned just before each call. Every tbR02 to tbR09 ends this pass either enabled or
-        ' disabled, so this result is what stands after the exemption pass. For example, cbo01
+        ' be assigned just before each call. A box left open here stays disabled when Exen holds,
+        ' so the exemption pass is kept. For example, cbo01
         ' showing "Dividendos" gives valx 9, and tbR02 is emptied and disabled.
         c = cbo01.SelectedItem
         VerifySiBloqueoRetencion()
@@ -207,7 +207,7 @@ Partial Public Class Pagos
             tbR02.Text = ""
             tbR02.Enabled = False
         Else
-            tbR02.Enabled = True
+            tbR02.Enabled = Not Exen
         End If
         c = cbo02.SelectedItem
         VerifySiBloqueoRetencion()
@@ -215,7 +215,7 @@ Partial Public Class Pagos
             tbR03.Text = ""
             tbR03.Enabled = False
         Else
-            tbR03.Enabled = True
+            tbR03.Enabled = Not Exen
         End If
         c = cbo03.SelectedItem
         VerifySiBloqueoRetencion()
@@ -223,7 +223,7 @@ Partial Public Class Pagos
             tbR04.Text = ""
             tbR04.Enabled = False
         Else
-            tbR04.Enabled = True
+            tbR04.Enabled = Not Exen
         End If
         c = cbo04.SelectedItem
         VerifySiBloqueoRetencion()
@@ -231,7 +231,7 @@ Partial Public Class Pagos
             tbR05.Text = ""
             tbR05.Enabled = False
         Else
-            tbR05.Enabled = True
+            tbR05.Enabled = Not Exen
         End If
         c = cbo05.SelectedItem
         VerifySiBloqueoRetencion()
@@ -239,7 +239,7 @@ Partial Public Class Pagos
             tbR06.Text = ""
             tbR06.Enabled = False
         Else
-            tbR06.Enabled = True
+            tbR06.Enabled = Not Exen
         End If
         c = cbo06.SelectedItem
         VerifySiBloqueoRetencion()
@@ -247,7 +247,7 @@ Partial Public Class Pagos
             tbR07.Text = ""
             tbR07.Enabled = False
         Else
-            tbR07.Enabled = True
+            tbR07.Enabled = Not Exen
         End If
         c = cbo07.SelectedItem
         VerifySiBloqueoRetencion()
@@ -255,7 +255,7 @@ Partial Public Class Pagos
             tbR08.Text = ""
             tbR08.Enabled = False
         Else
-            tbR08.Enabled = True
+            tbR08.Enabled = Not Exen
         End If
         c = cbo08.SelectedItem
         VerifySiBloqueoRetencion()
@@ -263,7 +263,7 @@ Partial Public Class Pagos
             tbR09.Text = ""
             tbR09.Enabled = False
         Else
-            tbR09.Enabled = True
+            tbR09.Enabled = Not Exen
         End If
 
         ' The tbP boxes are only shown and enabled here, never hidden or disabled. A combo
