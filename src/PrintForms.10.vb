@@ -350,10 +350,10 @@ Partial Module PrintForms
                 .InitializePDFControlFoxit()
 
             Else
-                ' Later pages: page 1 of FileToOpen is appended to the open document.
+                ' Later pages: page 1 of the template at FileToSave is appended to the open document.
                 ' CurrentPageNo is then incremented so the drawing that follows lands on the new
                 ' page, not the previous one.
-                CType(.PdfPrinter.Document, CstPDFDoc).AppendPagesFrom(FileToOpen, "1")
+                CType(.PdfPrinter.Document, CstPDFDoc).AppendPagesFrom(FileToSave, "1")
                 CType(.PdfPrinter.Document, CstPDFDoc).CurrentPageNo += 1
             End If
 
