@@ -253,12 +253,12 @@ Partial Module PrintForms
                 Continue For
             End If
             Dim hasData As Boolean = False
-            ' Only the first non-blank cell of the column is checked. Val always returns a number,
-            ' so any column with non-blank text in some row is kept.
+            ' Only the first non-blank cell of the column is checked. The column is kept only
+            ' when that text is numeric.
             For Each row As Infragistics.Win.UltraWinGrid.UltraGridRow In MostrarPagosCont.UltraGrid1.Rows
                 Dim cellText As String = Trim(row.Cells(col.Key).Text)
                 If cellText <> "" Then
-                    If IsNumeric(Val(cellText)) Then hasData = True
+                    If IsNumeric(cellText) Then hasData = True
                     Exit For
                 End If
             Next
@@ -425,17 +425,19 @@ NewSL:
 
                 For c2 As Integer = 0 To nDataCols - 1
                     Dim rawVal As String = Row.Cells(colsNumeric(c2).Key).Text
-                    ' Val reads only the leading number, so blank text gives 0, and text such as
-                    ' "1,234.50" stops at the comma and gives 1.
-                    Dim valC As Decimal = CDec(Val(rawVal))
+                    ' The text is parsed with the current culture. Blank or unparsable text gives 0.
+                    Dim valC As Decimal = Decimal.Zero
+                    Decimal.TryParse(rawVal, valC)
                     totDataCols(c2) += valC
                     Variables.cux = xDataCols(c2)
                     Variables.b = FormatNumber(valC, 2)
                     PrintPagoCont.PrintAlignRight()
                 Next
 
-                Dim NETO As Decimal = CDec(Val(Row.Cells(totColumn.Key).Text))
-                Dim PER As Decimal = CDec(Val(Row.Cells(pctColumn.Key).Text))
+                Dim NETO As Decimal = Decimal.Zero
+                Decimal.TryParse(Row.Cells(totColumn.Key).Text, NETO)
+                Dim PER As Decimal = Decimal.Zero
+                Decimal.TryParse(Row.Cells(pctColumn.Key).Text, PER)
                 Dim TntoNto As Decimal = Decimal.Zero
                 ' TotNeto uses Decimal.TryParse with the current culture instead of Val. Text that
                 ' fails to parse leaves TntoNto at zero.
