@@ -302,7 +302,7 @@ Partial Module PrintForms
                     ' Adds 26 payment columns, a wider set than the seven base payments used by
                     ' Pago Neto. It also includes the no-withholding, contractor and other income
                     ' columns plus the four additional payments.
-                    Case "Total de Pagos"
+                    Case "Total de Pagos", "Pag antes Ded"
                         tgrt = tgrt + Val(tPago.Item("pTServPres"))
                         tgrt = tgrt + Val(tPago.Item("pSPresCorp"))
                         tgrt = tgrt + Val(tPago.Item("pComision"))
@@ -329,9 +329,7 @@ Partial Module PrintForms
                         tgrt = tgrt + Val(tPago.Item("pPagAdic2"))
                         tgrt = tgrt + Val(tPago.Item("pPagAdic3"))
                         tgrt = tgrt + Val(tPago.Item("pPagAdic4"))
-                        dataToPrint = "Total de Pagos: " & FormatNumber(tgrt, 2)
-                    Case "Pag antes Ded"
-                        dataToPrint = "Pag antes Ded: " & FormatNumber(tgrt, 2)
+                        dataToPrint = f & ": " & FormatNumber(tgrt, 2)
                     Case "Compañía"
                         dataToPrint = UC(0)
                     Case "Energía Eléctrica"
@@ -349,9 +347,9 @@ Partial Module PrintForms
                     Case "Div Suj Pref Esp-480.6C"
                         dataToPrint = "Div Suj Pref Esp-480.6C: " & FormatNumber(tPago.Item("pDivPrefe6C"), 2)
                     Case "Div bajo ley 14-2017"
-                        dataToPrint = "Div bajo ley 14-2017: " & FormatNumber(tPago.Item("pDiviSuj15p"), 2)
+                        dataToPrint = "Div bajo ley 14-2017: " & FormatNumber(tPago.Item("pDivLey1417"), 2)
                     Case "Div Sujetos al 15%"
-                        dataToPrint = "Div Sujetos al 15%: " & FormatNumber(tPago.Item("pDivLey1417"), 2)
+                        dataToPrint = "Div Sujetos al 15%: " & FormatNumber(tPago.Item("pDiviSuj15p"), 2)
                     Case "S.Prest. Contr Ind"
                         dataToPrint = "S.Prest. Contr Ind: " & FormatNumber(tPago.Item("pContrIndep"), 2)
                     Case "P. No Sujetos Retención"
@@ -555,10 +553,17 @@ Partial Module PrintForms
             If j = 3 Then ' Add another page
                 j = 0
                 cYPos = 0
-                ' A new page is appended only while vouchers remain in the batch. A batch of
-                ' exactly 6 therefore ends on page two with no blank page, while a batch of 7
-                ' appends a third page after the sixth voucher.
-                If p < totalComprobantesLote Then
+                ' A new page is appended only while a later ID in the batch still has a payment
+                ' to print. A batch of exactly 6 therefore ends on page two with no blank page,
+                ' while a batch of 7 appends a third page after the sixth voucher.
+                Dim quedan As Boolean = False
+                For k As Integer = i + 1 To loteFin
+                    If tPagos.Select("pID='" & CkCompTPrn(k) & "'").Length > 0 Then
+                        quedan = True
+                        Exit For
+                    End If
+                Next
+                If quedan Then
                     ' The first page of the template file is appended and made current, so the
                     ' next fields land on the fresh page.
                     Imprimir.PdfPrinter.Document.AppendPagesFrom(FileToOpen, 1)
