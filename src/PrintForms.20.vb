@@ -201,6 +201,11 @@ Partial Module PrintForms
                 If drow IsNot Nothing Then
                     ' Leaves one empty row step between the last date line and the totals.
                     cuy += v
+                    If cuy > PDF_DOC_HEIGHT Then
+                        PDF_DOC_PAGE += 1
+                        Imprimir.PdfPrinter.Document.AddPageBreak()
+                        MyHeader.Invoke()
+                    End If
 
                     cux = PDF_COL_FEC : b = "TOTALES:" : .PrintText()
 
@@ -226,10 +231,10 @@ Partial Module PrintForms
                     cux = PDF_COL_PAGO : b = drow.Cells("T.Pagos").Text : .PrintAlignRight()
                     cux = PDF_COL_RETN : b = drow.Cells("T.Retenido").Text : .PrintAlignRight()
                     cux = PDF_COL_TNET : b = drow.Cells("Total Neto").Text : .PrintAlignRight()
-
-                    ' PrintNow is called only after the totals values have been drawn.
-                    .PrintNow()
                 End If
+
+                ' PrintNow is called after the rows and any totals line have been drawn.
+                .PrintNow()
             Catch ex As Exception
                 ' Any exception raised while drawing is shown in a message box, and the method
                 ' then ends.
