@@ -78,7 +78,7 @@ Partial Module PrintForms
             Case "Período Termina en mm/dd/yy"
                 c = "Período Termina en " & DratavioFunctions.FormatFecha(fca)
             Case "Fecha Ck"
-                c = pys.mbFecImp.Text : DratavioFunctions.FormatFecha(c)
+                c = pys.mbFecImp.Text : c = DratavioFunctions.FormatFecha(c)
 
             ' The hour-rate fields come in bare and labelled pairs for rate 1 (tbHSR), rate 2
             ' (tbHDR) and rate 3 (tbHMR). Each rate has a first and second box, and the "a"
@@ -141,11 +141,11 @@ Partial Module PrintForms
             Case "100,000.ts"
                 c = pys.tbTHS1.Text
             Case "Total Sencillo----$100,000.00"
-                c = "Total Sencillo-----" & pys.tbTHS1.Text
+                c = "Total Sencillo----$" & pys.tbTHS1.Text
             Case "100,00.ts1"
                 c = pys.tbTHS2.Text
             Case "Total Sencillo1---$100,000.00"
-                c = "Total Sencillo1----" & pys.tbTHS2.Text
+                c = "Total Sencillo1---$" & pys.tbTHS2.Text
             Case "100,000.td"
                 c = pys.tbTHD1.Text
             Case "Total Doble-------$200,000.00"
