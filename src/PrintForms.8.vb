@@ -10,9 +10,9 @@ Partial Module PrintForms
     ''' and connection.
     ''' </summary>
     Public Sub getTransPorSubcontratadoComp()
-        ' valCal1 is cleared on every call but set again only inside the Yai block, so on later
-        ' calls it stays 0 unless that block runs.
-        valCal1 = 0
+        ' valCal1 is cleared only when the Yai block is about to set it again, so later calls
+        ' keep the stored gross total.
+        If Yai = False Then valCal1 = 0
         Dim dtConexion As MySqlConnector.MySqlConnection
         ' A new connection is opened on each call, once for every field printed, and closed at
         ' CerrarConexion.
