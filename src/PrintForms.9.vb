@@ -391,20 +391,19 @@ Partial Module PrintForms
 
         End If
 
-        ' The step after a flush depends on the section. PCo 0 or 1 moves 12. PCo 2 moves 260
-        ' before printing and 272 after, 532 in all. PCo 3 moves 520 before and 532 after, 1052 in
-        ' all.
+        ' The step after a flush depends on the section. PCo 0 or 1 moves 12. PCo 2 and 3 take
+        ' back the offset added before printing and move 12, so the next print lands one line lower.
         If PCo < 2 Then
 
             cuy = cuy + 12
 
         ElseIf PCo = 2 Then
 
-            cuy = cuy + 260 + 12
+            cuy = cuy - 260 + 12
 
         ElseIf PCo = 3 Then
 
-            cuy = cuy + 520 + 12
+            cuy = cuy - 520 + 12
 
         End If
 
@@ -443,6 +442,9 @@ Partial Module PrintForms
             ' If any step fails, including ExecuteNonQuery, the update is rolled back and the
             ' exception message is shown to the user instead of being rethrown.
             tr.Rollback()
+            cn.Close()
+            tr.Dispose()
+            cm.Dispose()
             MsgBox(ex.Message)
         End Try
 
