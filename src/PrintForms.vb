@@ -99,7 +99,11 @@ Partial Module PrintForms
             Imprimir.PdfPrinter.Document.AppendPagesFrom(FileToOpen, CStr(1))
             Imprimir.PdfPrinter.Document.CurrentPageNo += 1
         Catch ex As Exception
+            If Not cdRcd.IsClosed Then cdRcd.Close()
+            cdCmd.Dispose()
+            cdCon.Close()
             MsgBox(ex.Message)
+            Exit Sub
         End Try
         If Pas = False Then
             answer = 166
