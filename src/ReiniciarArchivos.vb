@@ -27,7 +27,7 @@ Public Class ReiniciarArchivos
             ' succeed.
             Dim tx As MySqlTransaction = cn.BeginTransaction()
             Try
-                Dim err As String = "TRUNCATE TABLE Pagos"
+                Dim err As String = "DELETE FROM Pagos"
                 Using cmd As New MySqlCommand(err, cn, tx)
                     cmd.ExecuteNonQuery()
                 End Using
@@ -37,7 +37,7 @@ Public Class ReiniciarArchivos
                     cmd.ExecuteNonQuery()
                 End Using
 
-                err = "TRUNCATE TABLE totales"
+                err = "DELETE FROM totales"
                 Using cmd As New MySqlCommand(err, cn, tx)
                     cmd.ExecuteNonQuery()
                 End Using
