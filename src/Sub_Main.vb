@@ -41,7 +41,7 @@ Module Sub_Main
         ' TENANT FIJO DE INSTALACIÓN
         Database.SessionTenant = "Sydania"
 
-        Database.MachineName = Environment.GetEnvironmentVariable("LOGONSERVER")
+        Database.MachineName = Environment.MachineName
         If String.IsNullOrEmpty(Database.MachineName) Then
             Database.MachineName = Environment.MachineName
         End If
@@ -73,15 +73,17 @@ Module Sub_Main
         If Not tokenValid AndAlso launchArgs.Length < 2 Then
             If My.Settings.RememberMe AndAlso Not String.IsNullOrWhiteSpace(My.Settings.TokenUser) Then
                 Try
+                    Dim remValido As Boolean = False
                     Database.SessionUser = My.Settings.TokenUser
                     Using cn As New MySqlConnection(Database.GetMariaConStringSecurity)
                         cn.Open()
-                        Dim sqlRem As String = "SELECT owner_admin, role FROM dratavio_users WHERE tenant_key=@t AND username=@u LIMIT 1;"
+                        Dim sqlRem As String = "SELECT owner_admin, role, active FROM dratavio_users WHERE tenant_key=@t AND username=@u LIMIT 1;"
                         Using cmdRem As New MySqlCommand(sqlRem, cn)
                             cmdRem.Parameters.AddWithValue("@t", Database.SessionTenant)
                             cmdRem.Parameters.AddWithValue("@u", Database.SessionUser)
                             Using readerRem = cmdRem.ExecuteReader()
-                                If readerRem.Read() Then
+                                If readerRem.Read() AndAlso CInt(readerRem("active")) <> 0 Then
+                                    remValido = True
                                     If Not IsDBNull(readerRem("owner_admin")) Then
                                         Database.SessionOwner = readerRem("owner_admin").ToString()
                                     Else
@@ -100,9 +102,9 @@ Module Sub_Main
                                 End If
                             End Using
                         End Using
-                        MarcarSesionActiva(Database.SessionUser)
+                        If remValido Then MarcarSesionActiva(Database.SessionUser)
                     End Using
-                    tokenValid = True
+                    tokenValid = remValido
                 Catch
                     tokenValid = False
                 End Try
