@@ -302,6 +302,37 @@ Public Class Formas480Tests
         End Using
         Assert.Contains("LUIS ORTIZ", Pdf("F4806PrintListado22"))
     End Sub
+
+    <Fact>
+    Public Sub La4806CLlevaOtrosPagosYLosPagosNoSujetosEnSusColumnas()
+        ' C004 (renta) cobra también otros pagos y pagos no sujetos a retención (a y b).
+        Ejecutar($"UPDATE `{Db}`.pagos SET pOtrosPagos=120, pNoSujaReta=300, pNoSujaRetb=400 WHERE codigo='C004'")
+        Buscar(2025, F.rbL3)
+        Anadir("C004")
+        Using New Contestador()
+            Clic(F.ub43)
+        End Using
+        Using libro As New XLWorkbook(Path.Combine(Exportados(), "2025", "F4806C-" & FilesDef.UC(0) & "-25.xlsx"))
+            Dim h = libro.Worksheet(3)
+            Assert.Equal(120.0, h.Cell("AU16").GetDouble())
+            Assert.Equal(300.0, h.Cell("AW16").GetDouble())
+            Assert.Equal(400.0, h.Cell("AX16").GetDouble())
+            Assert.Equal("Y", h.Cell("AY16").GetString())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LosTotalesDelListado4806CQuedanEnSuLinea()
+        Ejecutar($"UPDATE `{Db}`.pagos SET pOtrosPagos=120 WHERE codigo='C004'")
+        Buscar(2025, F.rbL3)
+        Anadir("C004")
+        F.tbNumConf19.Text = "A1234567890"
+        Using New Contestador("Imprimir")
+            Clic(Campo(F, "ub44"))
+        End Using
+        Dim t = Pdf("F4806PrintListado22")
+        Assert.Matches("Pagos Suj a Retención\.* +120\.00", t.Substring(t.IndexOf("FIN DEL LISTADO")))
+    End Sub
 End Class
 
 Public Class Otras480xTests
@@ -381,6 +412,18 @@ Public Class Otras480xTests
         Assert.True(F.Panel4.Visible)
         Clic(F.ub8)
         Assert.Equal({$"1|C001|{Ano}|1310.50|95000.00|584123456|PEDRO SOTO|1|||"}, Filas())
+    End Sub
+
+    <Fact>
+    Public Sub UnaLeidaSeRegistraAunqueLaPantallaSeActiveOtraVez()
+        Nueva("C001", "100", "")
+        Clic(F.ub1)
+        Clic(F.ub4)
+        Escoger("C001")
+        Llamar(F, "Otras480x_Activated", F, EventArgs.Empty)   ' vuelve a activarse, como tras un diálogo
+        F.tbA09.Text = "584123456" : F.tbA10.Text = "PEDRO SOTO"
+        Clic(F.ub1)
+        Assert.Equal({$"1|C001|{Ano}|100.00|0.00|584123456|PEDRO SOTO|1|||"}, Filas())
     End Sub
 
     <Fact>
