@@ -104,6 +104,7 @@ Partial Public Class Formas480
 
         ClearGTotal()
         ClearGRetencion()
+        Try
         For i7 = 0 To ug9.Rows.Count - 1
             System.Windows.Forms.Application.DoEvents()
             If flagi Then GoTo fin
@@ -169,6 +170,10 @@ Partial Public Class Formas480
         Panel19.Visible = False
         MsgId = "F480ArcSalvadoA"
         ErrMsgDialog.ShowDialog()
+        Catch ex As Exception
+            MsgBox("ERROR AL EXPORTAR A EXCEL:" & vbCrLf & ex.Message, vbCritical)
+            GoTo fin
+        End Try
 ' Reached after success, cancel or error. Close(False) discards unsaved changes, so on cancel the
 ' workbook holds only the copied template.
 fin:
