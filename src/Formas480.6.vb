@@ -113,6 +113,7 @@ Partial Public Class Formas480
         Variables.ClearRetencion()
         Variables.ClearGTotal()
         Variables.ClearGRetencion()
+        Try
         For i7 = 0 To ug9.Rows.Count - 1
             Application.DoEvents()
             If Variables.flagi Then
@@ -192,6 +193,10 @@ Partial Public Class Formas480
         Panel19.Visible = False
         Variables.MsgId = "F480ArcSalvadoA"
         ErrMsgDialog.ShowDialog()
+        Catch ex As Exception
+            MsgBox("ERROR AL EXPORTAR A EXCEL:" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+            GoTo Finish
+        End Try
 Finish:
         Panel19.Visible = False
 
