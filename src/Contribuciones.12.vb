@@ -11,7 +11,7 @@ Partial Public Class Contribuciones
     ''' added to the running totals valcal11 to valcal14.
     ''' </summary>
     Private Sub GetDescuentosDelMes()
-        sql = "SELECT * FROM pagos WHERE pFechaSer>=@fc AND pFechaSer<@ft;"
+        sql = "SELECT * FROM pagos WHERE pFechaSer>=@fc AND pFechaSer<=@ft;"
         Dim constring As String = GetMariaConString()
         Using con As New MySqlConnection(constring)
             con.Open()
