@@ -222,6 +222,54 @@ Public Class ContribucionesTests
         End Try
     End Sub
 
+    ' Por departamento: los Dividendos 1023.25 entran en el Total de Pagos de su columna y del TOTAL
+    ' FINAL; y un mes con pagos pero sin filas de totales da ceros, sin error.
+    <Fact>
+    Public Sub PorDepartamentoDividendosYMesSinTotales()
+        Dim db = Datos("contr")
+        Ejecutar($"UPDATE `{db}`.totales SET tDiv102325=400 WHERE tAnoMes='202501' AND tTipo IN ('&TOTAL','ADMIN')")
+        Ejecutar($"DELETE FROM `{db}`.totales WHERE tAnoMes='202502'")
+        Dim f = Abrir("Contribuciones")
+        Try
+            Clic(Campo(f, "rbD2"))
+            CType(Campo(f, "ListBox2"), ListBox).SelectedItem = "TODOS"
+            For Each mes In {"1", "2"}
+                Clic(Campo(f, "rbC" & mes)) : Clic(Campo(f, "rbT" & mes))
+                Using c As New Contestador()
+                    Clic(Campo(f, "ub4"))
+                    Assert.Equal("", c.Todo)
+                End Using
+                If mes = "1" Then
+                    Assert.Contains("Total de Pagos=2,400.00", Filas(Campo(f, "ug1"), "A"))
+                    Assert.Contains("Total de Pagos=3,400.00", Filas(Campo(f, "ug1"), "C"))
+                    Clic(Campo(f, "ub5"))
+                End If
+            Next
+            Assert.Contains("Servicios Prestados=0.00", Filas(Campo(f, "ug1"), "A"))
+            Assert.Contains("Total de Pagos=0.00", Filas(Campo(f, "ug1"), "B"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' Un pago del último día del mes cuenta en la retención de ese mes.
+    <Fact>
+    Public Sub RetencionMensualUltimoDiaDelMes()
+        Dim db = Datos("contr")
+        Pago(db, "C002", "20250131", "ADMIN", "P2", "B", 1000D, 100D, 0D, 0D, 0D, "104")
+        Dim f = Abrir("Contribuciones")
+        Try
+            Using c As New Contestador()
+                Clic(Campo(f, "ub40"))
+            End Using
+            Dim l = Filas(Campo(f, "ug1"), 1)
+            Assert.Contains("ENERO=400.00", l)
+            Assert.Contains("TOTAL DEL AÑO=450.00", l)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub RetencionMensualEImprimir()
         Datos("contr")

@@ -58,6 +58,23 @@ Public Class InformesTests
         End Try
     End Sub
 
+    ' La columna adicional Otros Intereses (casilla 16) lleva su suma al pie como las demás.
+    <Fact>
+    Public Sub ColumnaAdicionalOtrosInteresesConSumaAlPie()
+        Dim f = Informe(5)
+        Try
+            Ejecutar($"UPDATE `{Variables.CompanyInUse}`.pagos SET pOtrosInter=250 WHERE pNumeroCk='102'")
+            CType(Campo(f, "ck16"), CheckBox).Checked = True
+            Dim sumas As New List(Of String)
+            For Each s As Object In Campo(f, "ug1").DisplayLayout.Bands(0).Summaries
+                sumas.Add(s.SourceColumn.Key & "=" & s.SummaryText)
+            Next
+            Assert.Contains("T.Otr Inter=250.00", sumas)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub FilasEscogidasSeSuman()
         Dim f = Informe(5)
