@@ -100,6 +100,7 @@ Partial Public Class ConfigCkComp
                 ' per label.
                 Me.Refresh()
             Catch ex As Exception
+                FileClose(FileInUse)
                 ' Any read error, including more records in one part than its label array can
                 ' hold, is shown in a message box. Labels filled before the error stay on screen.
                 MsgBox(ex.Message)
@@ -133,6 +134,7 @@ Partial Public Class ConfigCkComp
             Loop
             FileClose(FileInUse)
         Catch ex As Exception
+            FileClose(FileInUse)
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -203,6 +205,7 @@ Partial Public Class ConfigCkComp
             FileClose(FileInUse)
             Me.Refresh()
         Catch ex As Exception
+            FileClose(FileInUse)
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -405,6 +408,7 @@ Partial Public Class ConfigCkComp
             Loop While i <= 138
             FileClose(FileInUse)
         Catch ex As Exception
+            FileClose(FileInUse)
             MsgBox(ex.Message)
         End Try
     End Sub
