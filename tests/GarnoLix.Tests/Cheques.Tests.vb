@@ -366,6 +366,21 @@ Public Class ChequesTests
         f.Close()
     End Sub
 
+    ''' <summary>Un arrastre que empieza y acaba en el panel del cheque no deja etiqueta vacía: lo soltado después se salva.</summary>
+    <Fact>
+    Public Sub ArrastreEnElPanelNoCortaLoSalvado()
+        Dim db = Datos("cf")
+        Dim f = AbrirConfig()
+        Using c As New Contestador()
+            Pulsar(f, "ub1")
+            Soltar(f, "PanelCk", "", 200, 100)
+            Soltar(f, "PanelCk", "Seg Soc Subcontratado", 300, 150)
+            Pulsar(f, "ub5")
+        End Using
+        Assert.Equal("150,300,1", Valor($"SELECT CONCAT(ckTPos,',',ckLPos,',',ckDondeVa) FROM `{db}`.ckconf WHERE ckNomCampo='Seg Soc Subcontratado'"))
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub TalonarioCambiadoTrasSalvarSeMuestraYSeSalva()
         Dim db = Datos("cf")

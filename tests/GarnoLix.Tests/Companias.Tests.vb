@@ -93,6 +93,18 @@ Public Class CompaniasTests
         Assert.Equal(db, Valor("SELECT db_name FROM sp_admin.sp_last_company WHERE tenant_key=@t AND username='jefe'", "@t", Cli))
     End Sub
 
+    ''' <summary>Recién creada, el mismo botón pasa a "Actualizar Datos" y guarda los cambios en la compañía creada.</summary>
+    <Fact>
+    Public Sub CreadaSeActualizaEnLaMismaForma()
+        Forma()
+        Llenar()
+        DirectCast(T("rb2"), RadioButton).Checked = True
+        Assert.Contains("creada exitosamente", Pulsar("ub1", "OK"))
+        T("tbDirP2").Text = "SUITE 5"
+        Assert.Contains("Los nuevos datos entrados han sido salvados", Pulsar("ub1", "OK"))
+        Assert.Equal("SUITE 5|1", Valor($"SELECT CONCAT(MAX(sDir2p),'|',COUNT(*)) FROM `{Dbs(0)}`.sysdat"))
+    End Sub
+
     ''' <summary>Campos requeridos y los filtros de número patronal, zip, teléfono y e-mail.</summary>
     <Fact>
     Public Sub RevisaLosCampos()
