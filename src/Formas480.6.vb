@@ -496,7 +496,7 @@ Nextone:
             If Not Pan Then
                 .InitializePDFControlFoxit()             'Inicializa el PDF
             Else
-                .PdfPrinter.Document.AppendPagesFrom(Variables.FileToOpen, 1)
+                .PdfPrinter.Document.AppendPagesFrom(Variables.FileToSave, 1)
                 .PdfPrinter.Document.CurrentPageNo += 1
             End If
 
