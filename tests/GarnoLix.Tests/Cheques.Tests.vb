@@ -180,6 +180,27 @@ Public Class ChequesTests
     End Sub
 
     <Fact>
+    Public Sub ComprobantePagAntesDedYDividendos()
+        Dim db = Datos("cp")
+        DisenoComprobante(db)
+        Ejecutar($"INSERT INTO `{db}`.comprobanteconf (comTPos,comLPos,comNomCampo) VALUES (110,20,'Pag antes Ded'),(130,20,'Div bajo ley 14-2017'),(150,20,'Div Sujetos al 15%')")
+        Ejecutar($"UPDATE `{db}`.pagos SET pDivLey1417=300,pDiviSuj15p=40 WHERE codigo='A001'")
+        Dim f = Abrir()
+        Pulsar(f, "ub3")
+        Pulsar(f, "ub4")
+        Dim desde = Now.AddSeconds(-1)
+        Using c As New Contestador("Imprimir")
+            Pulsar(f, "ub1")
+        End Using
+        Dim t = Pdf("PrintComprobanteLive_*.pdf", desde)
+        Assert.Contains("Pag antes Ded: 1,250.50", t)
+        Assert.Contains("Pag antes Ded: 800.00", t)
+        Assert.Contains("Div bajo ley 14-2017: 300.00", t)
+        Assert.Contains("Div Sujetos al 15%: 40.00", t)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub EnviarComprobantesPorEmail()
         Process.Start("bash", Path.Combine(RaizRepo(), "stubs/Servers/iniciar.sh")).WaitForExit()
         Dim db = Datos("em")
