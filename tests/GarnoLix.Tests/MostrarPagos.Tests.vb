@@ -176,4 +176,33 @@ Public Class MostrarPagosTests
             Assert.Null(PT.Totales(db, "202504"))
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Por Contratado escogido al escribir su código y Enter, luego los años: desde 2024, hasta 2024, y desde
+    ''' 2025 (que lleva el "hasta" a 2025); cada cambio rehace el informe con el periodo escogido.
+    ''' </summary>
+    <Fact>
+    Public Sub PagosPorContratadoCambiandoAnos()
+        Datos()
+        Dim p = PT.Abrir()
+        PT.Fecha(p, New Date(2024, 6, 7))
+        PT.Anadir(p, "C001", "700")
+        Clic(Campo(p, "ub9"))
+        FilesDef.Compdata.AnoComienza = 0 : FilesDef.Compdata.AnoTermina = 0
+        Using c As New Contestador()
+            Dim f = PT.Abrir("MostrarPagosPorContratado", "MostrarPagosCont")
+            Dim tb As TextBox = Campo(f, "tbCodigoS")
+            tb.Text = "C001"
+            Llamar(f, "tbCodigoS_KeyDown", tb, New KeyEventArgs(Keys.Enter))
+            Dim g = Campo(f, "UltraGrid1")
+            Assert.Equal(2, CType(g.DataSource, DataTable).Rows.Count)
+            Campo(f, "cb1").SelectedIndex = 1
+            Assert.Equal(3, CType(g.DataSource, DataTable).Rows.Count)
+            Campo(f, "cb2").SelectedIndex = 1
+            Assert.Equal(1, CType(g.DataSource, DataTable).Rows.Count)
+            Campo(f, "cb1").SelectedIndex = 0
+            Assert.Equal("2025/2025", Campo(f, "cb1").SelectedItem & "/" & Campo(f, "cb2").SelectedItem)
+            Assert.Equal(2, CType(g.DataSource, DataTable).Rows.Count)
+        End Using
+    End Sub
 End Class

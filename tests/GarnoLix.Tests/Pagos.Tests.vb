@@ -396,4 +396,36 @@ Public Class PagosTests
             Assert.Equal("1950.00/1950.00", Fila(db, "SELECT CONCAT(tServPresR,'/',tCanPorApl) FROM `{db}`.totales WHERE tTipo='&TOTAL'"))
         End Using
     End Sub
+
+    ''' <summary>"Traer Pagos Previos" en una compañía sin pagos: el diálogo abre sin fechas, "ok" no aplica ninguna y "Salir" lo cierra.</summary>
+    <Fact>
+    Public Sub TraerPagosPreviosSinPagos()
+        Dim db = Datos("pag")
+        Using c As New Contestador()
+            Dim f = Abrir()
+            Clic(Campo(f, "ub3"))
+            Assert.True(Campo(f, "up3").Visible)
+            Assert.Equal(0, CType(Campo(f, "ListBox1"), ListBox).Items.Count)
+            Clic(Campo(f, "ub18"))
+            Clic(Campo(f, "ub17"))
+            Assert.False(Campo(f, "up3").Visible)
+            Assert.Equal("", c.Todo)
+        End Using
+    End Sub
+
+    ''' <summary>Dividendos Sujetos al 15 % (10 % de enero a junio) retienen sobre el monto de su línea, no sobre el total del pago.</summary>
+    <Fact>
+    Public Sub RetencionDividendosSujetosAl15()
+        Dim db = Datos("pag")
+        Using c As New Contestador()
+            Dim f = Abrir()
+            Fecha(f, New Date(2025, 3, 14))
+            Clic(Campo(f, "ub4"))
+            Escoger(f, "C001")
+            Campo(f, "tb01").Text = "1000"
+            Campo(f, "cbo01").SelectedItem = "Dividendos Sujetos al 15%"
+            Campo(f, "tb02").Text = "200"
+            Assert.Equal("20.00", Campo(f, "tbR02").Text)
+        End Using
+    End Sub
 End Class
