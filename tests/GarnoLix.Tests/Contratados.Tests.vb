@@ -456,4 +456,40 @@ Public Class ContratadosTests
         End Using
         Assert.Equal("PEDRO", Q("SELECT GROUP_CONCAT(cNombre) FROM `{db}`.contratados"))
     End Sub
+
+    ''' <summary>
+    ''' Un código nuevo que ya es de otro contratado se rechaza entero: sus pagos no pasan al otro y la
+    ''' forma sigue con el código de antes.
+    ''' </summary>
+    <Fact>
+    Public Sub CambiarAUnCodigoQueYaExisteNoMueveLosPagos()
+        Fila("ACME", "ACME INC", "", "A000001")
+        Fila("ZETA", "ZETA INC", "", "A000002", ss:="582222222")
+        Ejecutar($"INSERT INTO `{Db}`.pagos (codigo) VALUES ('ACME')")
+        Abrir()
+        Escoger("ACME")
+        Clic(T("ub02"))
+        T("tbNuevoCod").Text = "ZETA"
+        Using c As New Contestador("OK")
+            Clic(T("ub10"))
+            Assert.Single(c.Textos)
+        End Using
+        Assert.Equal("ACME;ZETA", Q("SELECT codigo FROM `{db}`.contratados ORDER BY codigo"))
+        Assert.Equal("ACME", Q("SELECT codigo FROM `{db}`.pagos"))
+        Assert.Equal("ACME", T("tbCodigo").Text)
+    End Sub
+
+    ''' <summary>Un carácter no permitido escrito en medio del texto se quita él solo; lo que sigue queda.</summary>
+    <Fact>
+    Public Sub CaracterRechazadoEnMedioSeQuitaSolo()
+        Abrir()
+        For Each p In {("tbNombre", "JUAN PEREZ"), ("tbMunP", "SAN JUAN")}
+            Dim tb As TextBox = T(p.Item1)
+            tb.Text = p.Item2
+            tb.SelectionStart = 3
+            tb.SelectedText = "/"
+            Assert.Equal(p.Item2, tb.Text)
+            Assert.Equal(3, tb.SelectionStart)
+        Next
+    End Sub
 End Class
