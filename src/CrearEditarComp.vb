@@ -222,14 +222,12 @@ Public Class CrearEditarComp
                 Case 65 To 90                   ' A-Z
                 Case Else
                     b = sender.text
-                    ' On the first bad character the text is cut to all but its last character,
-                    ' which is the one just typed when typing at the end. Example: "CALLE 5" plus
-                    ' "." becomes "CALLE 5". Setting Text raises TextChanged again, so the shorter
-                    ' text is rescanned.
-                    sender.text = b.Substring(0, mylen - 1)
-                    ' SelectionStart beyond the text length is clamped, which puts the caret at
-                    ' the end.
-                    sender.SelectionStart = sender.MaxLength
+                    ' On the first bad character that character is removed and the caret put
+                    ' where it was. Example: "CALLE 5" plus "." becomes "CALLE 5". Setting Text
+                    ' raises TextChanged again, so the shorter text is rescanned.
+                    Dim pos As Integer = CInt(x) - 1
+                    sender.text = b.Remove(pos, 1)
+                    sender.SelectionStart = pos
                     Exit For
             End Select
         Next
@@ -244,13 +242,14 @@ Public Class CrearEditarComp
             Select Case Asc(c)
                 Case 32                         ' Spaces
                 ' Codes 44 to 57 also admit period and slash for the company name, e.g. "ACME
-                ' CORP." passes while "A&B" loses its last character.
+                ' CORP." passes while "A&B" loses the "&".
                 Case 44 To 57                   ' ,-./ 0-9
                 Case 65 To 90                   ' A-Z
                 Case Else
                     b = sender.text
-                    sender.text = b.Substring(0, mylen - 1)
-                    sender.SelectionStart = sender.MaxLength
+                    Dim pos As Integer = CInt(x) - 1
+                    sender.text = b.Remove(pos, 1)
+                    sender.SelectionStart = pos
                     Exit For
             End Select
         Next
@@ -269,8 +268,10 @@ Public Class CrearEditarComp
                 Case 65 To 90                   ' A-Z
                 Case Else
                     b = sender.text
-                    sender.text = b.Substring(0, mylen - 1)
-                    sender.SelectionStart = sender.MaxLength
+                    Dim pos As Integer = CInt(x) - 1
+                    sender.text = b.Remove(pos, 1)
+                    sender.SelectionStart = pos
+                    sender.SelectionLength = 0
                     Exit For
             End Select
         Next
@@ -288,8 +289,10 @@ Public Class CrearEditarComp
                 Case 65 To 90                   ' A-Z
                 Case Else
                     b = sender.text
-                    sender.text = b.Substring(0, mylen - 1)
-                    sender.SelectionStart = sender.MaxLength
+                    Dim pos As Integer = CInt(x) - 1
+                    sender.text = b.Remove(pos, 1)
+                    sender.SelectionStart = pos
+                    sender.SelectionLength = 0
                     Exit While
             End Select
             x += 1
@@ -309,12 +312,14 @@ Public Class CrearEditarComp
             If sender.name = "tbPorc" Then
                 If Asc(c) = 46 Then Exit Sub
             End If
-            ' Any character outside 0-9 cuts the last character; for the masked boxes Text
-            ' excludes prompts and literals, so only the digits are scanned.
+            ' Any character outside 0-9 is removed; for the masked boxes Text excludes prompts
+            ' and literals, so only the digits are scanned.
             If Asc(c) < 48 Or Asc(c) > 57 Then
                 b = sender.text
-                sender.text = b.Substring(0, mylen - 1)
-                sender.SelectionStart = sender.MaxLength
+                Dim pos As Integer = CInt(x) - 1
+                sender.text = b.Remove(pos, 1)
+                sender.SelectionStart = pos
+                sender.SelectionLength = 0
                 Exit Sub
             End If
             x += 1
