@@ -209,10 +209,10 @@ Public Class PagoDirecto
 
     ''' <summary>
     ''' Filter for the bank name. It allows space, comma, hyphen, '#', digits and A-Z;
-    ''' CharacterCasing.Upper has already upper-cased the letters. Any other character causes the
-    ''' last character of the text to be dropped, on the assumption it was just typed, e.g. "BANCO."
-    ''' becomes "BANCO". Accented letters such as Ñ fall outside 65-90 and are dropped the same way.
-    ''' Assigning sender.text raises TextChanged again, so the shortened text is filtered once more.
+    ''' CharacterCasing.Upper has already upper-cased the letters. Any other character is dropped
+    ''' and the caret put where it was, e.g. "BANCO." becomes "BANCO". Accented letters such as Ñ
+    ''' fall outside 65-90 and are dropped the same way. Assigning sender.text raises TextChanged
+    ''' again, so the shortened text is filtered once more.
     ''' </summary>
     Private Sub SetChar(sender As Object, e As EventArgs) Handles tbNombre.TextChanged
         If Variables.FlagStart Then Exit Sub
@@ -227,10 +227,10 @@ Public Class PagoDirecto
             If bba >= 48 And bba <= 57 Then Continue For
             If bba < 65 Or bba > 90 Then
                 Variables.b = sender.text
-                sender.text = Variables.b.Substring(0, a - 1)
-                ' Setting SelectionStart to MaxLength, which is past the end, leaves the caret
-                ' after the last character.
-                sender.SelectionStart = sender.MaxLength
+                Dim pos As Integer = CInt(Variables.x) - 1
+                sender.text = Variables.b.Remove(pos, 1)
+                sender.SelectionStart = pos
+                Exit For
             End If
         Next Variables.x
         FChange2 = True
@@ -238,7 +238,7 @@ Public Class PagoDirecto
 
     ''' <summary>
     ''' Digits-only filter shared by the routing and client ID boxes, both capped at 9 characters by
-    ''' MaxLength. The first non-digit found removes the last character and stops the scan, e.g.
+    ''' MaxLength. The first non-digit found is removed and stops the scan, e.g.
     ''' "02150x" becomes "02150".
     ''' </summary>
     Private Sub SetNumber(sender As Object, e As EventArgs) Handles tbID.TextChanged, tbRuta.TextChanged
@@ -250,8 +250,9 @@ Public Class PagoDirecto
             bba = Asc(Variables.c)
             If bba < 48 Or bba > 57 Then
                 Variables.b = sender.text
-                sender.text = Variables.b.Substring(0, a - 1)
-                sender.SelectionStart = sender.MaxLength
+                Dim pos As Integer = CInt(Variables.x) - 1
+                sender.text = Variables.b.Remove(pos, 1)
+                sender.SelectionStart = pos
                 Exit Sub
             End If
         Next Variables.x
