@@ -203,15 +203,15 @@ Public Class MostrarPagosCont
                         Continue For
                     Case 65 To 90
                         Continue For
-                    ' Any other character, wherever it sits, removes the last character of the
-                    ' text. Typing "#" after "AB" gives "AB#", which becomes "AB". Setting Text
+                    ' Any other character, wherever it sits, is removed and the caret put where it
+                    ' was. Typing "#" after "AB" gives "AB#", which becomes "AB". Setting Text
                     ' raises TextChanged again, so the shorter text passes through this handler
                     ' once more.
                     Case Else
                         b = sender.text
-                        sender.text = b.Substring(0, StrLength - 1)
-                        ' Moves the caret to the end of the text after the cut.
-                        sender.SelectionStart = sender.MaxLength
+                        Dim pos As Integer = CInt(x) - 1
+                        sender.text = b.Remove(pos, 1)
+                        sender.SelectionStart = pos
                         Exit For
                 End Select
             Next
