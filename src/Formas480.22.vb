@@ -260,12 +260,14 @@ Partial Public Class Formas480
                 Select Case Asc(c)
                     Case 48 To 57
                     Case 65 To 90
-                    ' A disallowed character removes the last character. The Text assignment
-                    ' raises this handler again on the shorter text.
+                    ' A disallowed character is removed and the caret put where it was. The Text
+                    ' assignment raises this handler again on the shorter text.
                     Case Else
                         b = sender.text
-                        sender.text = b.Substring(0, Length - 1)
-                        sender.SelectionStart = sender.MaxLength
+                        Dim pos As Integer = CInt(x) - 1
+                        sender.text = b.Remove(pos, 1)
+                        sender.SelectionStart = pos
+                        Exit For
                 End Select
             Next x
         End If
