@@ -279,14 +279,12 @@ Partial Public Class Pagos
                 Case 65 To 90
                     Continue For
                 Case Else
-                    ' A rejected character removes the last character of the text, not necessarily
-                    ' the rejected one. Setting Text raises TextChanged again, so the shorter text
-                    ' is checked by a fresh call.
+                    ' A rejected character is removed and the caret put where it was. Setting Text
+                    ' raises TextChanged again, so the shorter text is checked by a fresh call.
                     b = sender.text
-                    sender.text = b.Substring(0, lengthS - 1)
-                    ' MaxLength is larger than the text length, so this puts the caret at the end
-                    ' of the text.
-                    sender.SelectionStart = sender.MaxLength
+                    Dim pos As Integer = CInt(x) - 1
+                    sender.text = b.Remove(pos, 1)
+                    sender.SelectionStart = pos
                     Exit For
             End Select
         Next
@@ -312,8 +310,9 @@ Partial Public Class Pagos
         If sender.text = "" Then
         ElseIf InStr(sender.text, "..") > 0 Then
             b = sender.text
-            sender.text = b.Substring(0, lengthS - 1)
-            sender.SelectionStart = sender.MaxLength
+            Dim pos As Integer = InStr(b, "..")
+            sender.text = b.Remove(pos, 1)
+            sender.SelectionStart = pos
         Else
             For x = 1 To lengthS
                 c = Mid(sender.Text, x, 1)
@@ -326,11 +325,12 @@ Partial Public Class Pagos
                         Continue For
                     Case Else
                         b = sender.text
-                        ' The first invalid character removes the last character and returns
-                        ' without recalculating. The TextChanged event that this assignment raises
-                        ' runs the check and the totals again on the shorter text.
-                        sender.text = b.Substring(0, lengthS - 1)
-                        sender.SelectionStart = sender.MaxLength
+                        ' The first invalid character is removed and the handler returns without
+                        ' recalculating. The TextChanged event that this assignment raises runs
+                        ' the check and the totals again on the shorter text.
+                        Dim pos As Integer = CInt(x) - 1
+                        sender.text = b.Remove(pos, 1)
+                        sender.SelectionStart = pos
                         Exit Sub
                 End Select
             Next
@@ -360,8 +360,9 @@ Partial Public Class Pagos
         If sender.text = "" Then
         ElseIf InStr(sender.text, "..") > 0 Then
             b = sender.text
-            sender.text = b.Substring(0, lengthS - 1)
-            sender.SelectionStart = sender.MaxLength
+            Dim pos As Integer = InStr(b, "..")
+            sender.text = b.Remove(pos, 1)
+            sender.SelectionStart = pos
         Else
             For x = 1 To lengthS
                 c = Mid(sender.Text, x, 1)
@@ -373,10 +374,11 @@ Partial Public Class Pagos
                         Continue For
                     Case Else
                         b = sender.text
-                        ' Removes the last character and returns. The TextChanged event raised by
-                        ' this assignment checks the shorter text again.
-                        sender.text = b.Substring(0, lengthS - 1)
-                        sender.SelectionStart = sender.MaxLength
+                        ' Removes the rejected character and returns. The TextChanged event raised
+                        ' by this assignment checks the shorter text again.
+                        Dim pos As Integer = CInt(x) - 1
+                        sender.text = b.Remove(pos, 1)
+                        sender.SelectionStart = pos
                         Exit Sub
                 End Select
             Next
