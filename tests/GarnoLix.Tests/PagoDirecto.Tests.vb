@@ -164,4 +164,19 @@ Public Class PagoDirectoTests
         Assert.Equal("2|2|2", String.Join("|", Valores($"SELECT cPDOkPreNote FROM `{db}`.contratados ORDER BY codigo")))
         f.Close()
     End Sub
+
+    ''' <summary>Un carácter no permitido escrito en medio del nombre del banco se quita él solo; lo que sigue queda.</summary>
+    <Fact>
+    Public Sub CaracterRechazadoEnMedioDelBancoSeQuitaSolo()
+        Datos("2", "2")
+        Dim f = Abrir()
+        ChequesTests.Pulsar(f, "ub2")
+        Dim tb As TextBox = Campo(f, "tbNombre")
+        tb.Text = "BANCO POPULAR"
+        tb.SelectionStart = 5
+        tb.SelectedText = "."
+        Assert.Equal("BANCO POPULAR", tb.Text)
+        Assert.Equal(5, tb.SelectionStart)
+        f.Close()
+    End Sub
 End Class
