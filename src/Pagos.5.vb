@@ -22,6 +22,10 @@ Partial Public Class Pagos
         ' FlagStart stays True while every Text assignment below runs and is reset only on the
         ' last line, so an exception partway through leaves it True.
         FlagStart = True
+        ' The amounts pass through the text field b with '.' as the decimal separator whatever the
+        ' user's culture, so SetCurrencyAmounts and Val read back the cents.
+        Dim culturaAnterior As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
         ' Editing a deduction result directly leaves the hour lines and gross totals as they are
         ' and re-sums only from the deduction totals downward.
         If CtrU = "tbR01" Or CtrU = "tbR02" Or CtrU = "tbR03" Or CtrU = "tbR04" Or CtrU = "tbR05" Or CtrU = "tbR06" Or CtrU = "tbR07" Or CtrU = "tbR08" Or CtrU = "tbR09" Then
@@ -396,5 +400,6 @@ Uno:
         End If
         ' The flag is lowered only here, after every control on the form reflects the new totals.
         FlagStart = False
+        Threading.Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 End Class
