@@ -15,6 +15,10 @@ Partial Public Class Pagos
     ''' </summary>
     Private Sub GetCamposYCantidadesInput()
         Dim I As Integer
+        ' vlc and vlr keep the amounts as text with '.' as the decimal separator whatever the
+        ' user's culture, so the Val that reads them later keeps the cents.
+        Dim culturaAnterior As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
 
         ' Every vlc slot is reset, index 0 included, so a category chosen on an earlier call but
         ' no longer selected reads 0 instead of its old amount. UBound lets the loop follow
@@ -1338,6 +1342,7 @@ Partial Public Class Pagos
             ' IndexOutOfRangeException when that category is selected.
             vlc(40) = tb09.Text
         End If
+        Threading.Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
 End Class
