@@ -13,6 +13,10 @@ Partial Public Class Pagos
         ' call leaves in them is what gets subtracted and saved. It must stay first and must
         ' receive the same connection and transaction.
         Call GetTotalesEnTabla(conn, tran)
+        ' The differences are kept as text and then joined into the SQL, both with '.' as the
+        ' decimal separator whatever the user's culture.
+        Dim culturaAnterior As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
 
         ' Each slot becomes the stored total minus the removed payment's amount for the same slot.
         ' Val parses leading numeric text with a period as the decimal mark and yields 0 for text
@@ -196,6 +200,7 @@ Partial Public Class Pagos
             "', tOtrosInter='" & Val(TotBal(82)) &
             "', tHerramient='" & Val(TotBal(83)) &
             "' WHERE tAnoMes=@tAnoMes AND tTipo=@tTipo"
+        Threading.Thread.CurrentThread.CurrentCulture = culturaAnterior
         ' The command joins the caller's open connection and transaction, so this update commits
         ' or rolls back with the rest of the caller's work. Using disposes only the command, not
         ' the connection or the transaction.
