@@ -23,6 +23,10 @@ Partial Public Class Pagos
         ' ReDim without Preserve discards earlier contents. If no row matches, every slot is left
         ' as Nothing rather than "0", so callers cannot count on zeros in that case.
         ReDim TotBal(83)
+        ' TotBal keeps the amounts as text with '.' as the decimal separator whatever the user's
+        ' culture, so the Val that reads them later keeps the cents.
+        Dim culturaAnterior As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
         ' The values travel as parameters, so Fb and Variables.rv are never spliced into the SQL
         ' text.
         Using cmd As New MySqlCommand("SELECT * FROM totales WHERE tAnoMes=@anoMes AND tTipo=@tipo", conn, tran)
@@ -142,6 +146,7 @@ Partial Public Class Pagos
         End Using
 
 
+        Threading.Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
     ''' <summary>
     ''' Opens group box ug3 for editing the four export accounts. It fills each text box from
