@@ -13,6 +13,10 @@ Partial Public Class MostrandoPagosParaBorrar
     Private Sub GetTotalesEnTabla(ByVal conn As MySqlConnection,
                                         ByVal tran As MySqlTransaction)
 
+        ' TotBal keeps the amounts as text with '.' as the decimal separator whatever the user's
+        ' culture, so the Val that reads them later keeps the cents.
+        Dim culturaAnterior As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
         ' An error in this first read ends it at that column. This includes a NULL column, since
         ' DBNull cannot convert to String and throws. Slots already assigned keep their values and
         ' the rest stay Nothing.
@@ -286,6 +290,7 @@ Partial Public Class MostrandoPagosParaBorrar
         Catch ex As Exception
         End Try
 
+        Threading.Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
     ''' <summary>
