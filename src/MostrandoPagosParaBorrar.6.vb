@@ -40,7 +40,7 @@ Partial Public Class MostrandoPagosParaBorrar
             ' TotTmp is resized to this key's array length and holds the sums as strings.
             ReDim Variables.TotTmp(acu.Length - 1)
             For ia As Integer = 0 To acu.Length - 1
-                Variables.TotTmp(ia) = acu(ia).ToString()
+                Variables.TotTmp(ia) = acu(ia).ToString(Globalization.CultureInfo.InvariantCulture)
             Next
             RestarPagoATotales(conn, tran)
             ' An answer of 97 returns without deleting, and the subtractions already made stay in
