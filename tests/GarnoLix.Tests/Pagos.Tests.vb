@@ -428,4 +428,22 @@ Public Class PagosTests
             Assert.Equal("20.00", Campo(f, "tbR02").Text)
         End Using
     End Sub
+
+    ''' <summary>Con la cultura de Windows en es-ES (coma decimal), el primer pago del mes guarda en totales los centavos de la comisión.</summary>
+    <Fact>
+    Public Sub TotalesConCentavosEnCulturaConComa()
+        Dim db = Datos("pag")
+        Using c As New Contestador()
+            Dim f = Abrir()
+            Fecha(f, New Date(2025, 3, 14))
+            Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+            Try
+                Anadir(f, "C001", "100", "20.25")
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = cultura
+            End Try
+            Assert.Equal("100.00/20.25", Fila(db, "SELECT CONCAT(tServPres,'/',tComision) FROM `{db}`.totales WHERE tAnoMes='202503' AND tTipo='&TOTAL'"))
+        End Using
+    End Sub
 End Class
