@@ -1,5 +1,5 @@
 ''' <summary>
-''' Heading positions of the deduction and additional-payment reports (PrintForms.18.vb): the
+''' Heading positions of the deduction and additional-payment reports (PrintForms.InformesDedFijaYPagosAdic.vb): the
 ''' starting y (PTyIniH1), the page number and its x, and the x of each column caption.
 ''' </summary>
 Public Class PrintHeaderClass
