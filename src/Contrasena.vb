@@ -101,7 +101,8 @@ Public Class Contrasena
                         tbCsna3.Focus()
                         Exit Sub
                     Else
-                        DeleteCsna()
+                        CP = tbCsna2.Text
+                        ReadToVerifyCsnaCorrecta()
                     End If
                 Else
                     If tbCsna4.Text = "" Then
@@ -166,7 +167,7 @@ Public Class Contrasena
             Exit Sub
         Else
             CP = tbCsna3.Text
-            SaveNewCsna()
+            If CP = "" Then DeleteCsna() Else SaveNewCsna()
             Variables.FicE = 144
         End If
     End Sub

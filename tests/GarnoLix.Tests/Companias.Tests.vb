@@ -211,6 +211,13 @@ Public Class CompaniasTests
         c = New Contrasena()
         Variables.FicE = 117
         c.Show()
+        ' Quitarla (nueva en blanco) también pide la original.
+        Using r As New Contestador("bt0", "OK")
+            Enter(c, "tbCsna2", "mala")
+            Enter(c, "tbCsna3", "")
+            Assert.Contains("La contraseña original no es la", r.Todo)
+        End Using
+        Assert.Equal("clave2", Guardada())
         Enter(c, "tbCsna2", "clave2")
         Using r As New Contestador("bt0")
             Enter(c, "tbCsna3", "")
