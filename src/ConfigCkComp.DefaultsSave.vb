@@ -216,9 +216,6 @@ Partial Public Class ConfigCkComp
     Private Sub SaveComproUsuario()
         '+++ SAVE TO DATABASE TABLE comprobanteconf +++
         sql = "DELETE FROM comprobanteconf"
-        ' The delete runs on its own through ExecuteMariaSQLCmd before the transaction below
-        ' opens. A rollback there undoes only the inserts, not this delete.
-        ExecuteMariaSQLCmd(sql)
         Dim constr As String = GetMariaConString()
         Using con As New MySqlConnection(constr)
             con.Open()
@@ -228,6 +225,9 @@ Partial Public Class ConfigCkComp
                     ' at the end.
                     cmd.Transaction = scope
                     Try
+                        ' The delete runs inside the transaction, so a rollback keeps the layout
+                        ' saved before.
+                        cmd.CommandText = sql : cmd.ExecuteNonQuery()
                         i = 0
                         Do
                             ' Labels tagged 1299 are skipped and also miss the end check below, so
@@ -275,7 +275,6 @@ Partial Public Class ConfigCkComp
     Private Sub SaveCkUsuario()
         '+++ SAVE TO DATABASE TABLE ckconf +++
         sql = "DELETE FROM ckconf"
-        ExecuteMariaSQLCmd(sql)
         Dim SC As String
         Dim constr As String = GetMariaConString()
         Try
@@ -284,6 +283,8 @@ Partial Public Class ConfigCkComp
                 Using scope As MySqlTransaction = con.BeginTransaction()
                     Using cmd As MySqlCommand = con.CreateCommand()
                         cmd.Transaction = scope
+                        ' The delete is part of the transaction, so a failed insert leaves the old rows.
+                        cmd.CommandText = sql : cmd.ExecuteNonQuery()
                         ' cuy becomes 1, 2 or 3 from the checked radio button. If none is checked,
                         ' it keeps its earlier value.
                         If rbc1.Checked = True Then cuy = 1

@@ -402,6 +402,39 @@ Public Class ChequesTests
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' Un INSERT que falla al salvar (el servidor lo rechaza, como una conexión que se cae) deja el
+    ''' diseño salvado antes, de cheques y de comprobantes.
+    ''' </summary>
+    <Fact>
+    Public Sub SalvarQueFallaDejaElDisenoAnterior()
+        Dim db = Datos("cf")
+        For Each t In {"ckconf|ckNomCampo", "comprobanteconf|comNomCampo"}
+            Dim p = t.Split("|"c)
+            Ejecutar($"CREATE TRIGGER `{db}`.falla_{p(0)} BEFORE INSERT ON `{db}`.{p(0)} FOR EACH ROW IF NEW.{p(1)}='Seg Soc Subcontratado' THEN SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT='Conexion perdida'; END IF")
+        Next
+        Dim f = AbrirConfig()
+        Dim Filas = Function(tabla As String) Valor($"SELECT COUNT(*) FROM `{db}`.{tabla}")
+        Using c As New Contestador()
+            Pulsar(f, "ub1")
+            Pulsar(f, "ub5")
+            Dim cheque = Filas("ckconf")
+            Assert.NotEqual("0", cheque)
+            Soltar(f, "PanelCk", "Seg Soc Subcontratado", 300, 150)
+            Pulsar(f, "ub5")
+            Assert.Equal(cheque, Filas("ckconf"))
+            Llamar(f, "ub8_Click", Campo(f, "ub8"), EventArgs.Empty)
+            Pulsar(f, "ub11")
+            Pulsar(f, "ub15")
+            Dim comprobante = Filas("comprobanteconf")
+            Assert.NotEqual("0", comprobante)
+            Soltar(f, "PanelCompr", "Seg Soc Subcontratado", 300, 200)
+            Pulsar(f, "ub15")
+            Assert.Equal(comprobante, Filas("comprobanteconf"))
+        End Using
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub TalonarioCambiadoTrasSalvarSeMuestraYSeSalva()
         Dim db = Datos("cf")
