@@ -588,7 +588,7 @@ EsciClientBatch:
         STDig = "00000000" & STDig
         STDig = DratavioFunctions.aRight(STDig, 10)
         DNetoT = Str(DNeto)
-        DNetoT = Trim(DNeto)
+        DNetoT = Trim(DNetoT)
 
         DratavioFunctions.ParseNumTwoParts(DNetoT, Variables.c, Variables.b)
         DNetoT = "0000000000" & DNetoT

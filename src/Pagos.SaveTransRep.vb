@@ -42,8 +42,8 @@ Partial Public Class Pagos
                 Val(TotTmp(118)), Val(TotTmp(119)), Val(TotTmp(120)),
                 Val(TotTmp(121)), Val(TotTmp(122)), FSer, Val(TotTmp(123)), Val(TotTmp(124)), Val(TotTmp(125)), Val(TotTmp(126)), Val(TotTmp(127)),
                 valor4, Val(TotTmp(128)), Val(TotTmp(129)), Val(TotTmp(130)), Val(TotTmp(131)), Val(TotTmp(132)),
-                Val(TotTmp(133)), Val(TotTmp(134)), Val(TotTmp(135)),
-                Val(TotTmp(136)), Val(TotTmp(137)),
+                Val(TotTmp(136)), Val(TotTmp(137)), Val(TotTmp(133)),
+                Val(TotTmp(134)), Val(TotTmp(135)),
                 Val(TotTmp(138)), Val(TotTmp(139)), Val(TotTmp(140)),
                 Val(TotTmp(141)), Val(TotTmp(142)), Val(TotTmp(143)), Val(TotTmp(144)), Val(TotTmp(145)),
                 Val(TotTmp(146)), Val(TotTmp(147)), Val(TotTmp(148)), Val(TotTmp(149)),
@@ -52,7 +52,8 @@ Partial Public Class Pagos
             ' A value added or removed here must be added or removed at the same position in the
             ' column list: the placeholder count follows the array, but the column list does not.
             ' For example, TotTmp(26) lands in pTServPres, its computed result TotTmp(71) lands in
-            ' pServPresR, and the flag TotTmp(94) lands in pLb01.
+            ' pServPresR, and the flag TotTmp(94) lands in pLb01. Slots 133 to 137 hold pDivLey1417,
+            ' pDiviSuj15p, pContrIndep, pDivPrefe6B and pDivPrefe6C, so 136 and 137 come first here.
             Dim marcadores As New List(Of String)
             ' Builds the names @p0, @p1 and so on, up to one less than the value count, matching
             ' the indices used when binding below.

@@ -272,10 +272,9 @@ Uno:
             tbDF1.Text = CDF(1)
             tbDFDes1.Text = CoDF(1)
         End If
-        ' The clearing test for slot n compares the sum of CDF(1) through CDF(n) with the balance
-        ' already reduced by the earlier slots. For example, a balance of 1000 with CDF values of
-        ' 300, 400 and 200 keeps slot 1 (balance 700), keeps slot 2 because 700 is not above 700
-        ' (balance 300), then fills slot 3 and clears it again because 900 exceeds 300.
+        ' The clearing test for slot n compares CDF(n) alone with the balance already reduced by
+        ' the earlier slots. For example, a balance of 1000 with CDF values of 300, 400 and 200
+        ' keeps slot 1 (balance 700), slot 2 (balance 300) and slot 3 (balance 100).
         If Val(b) = 0 Or Val(CDF(1)) > Val(b) Then
             tbDF1.Text = ""
             tbDFDes1.Text = ""
@@ -287,7 +286,7 @@ Uno:
             tbDF2.Text = CDF(2)
             tbDFDes2.Text = CoDF(2)
         End If
-        If Val(b) = 0 Or (Val(CDF(1)) + Val(CDF(2))) > Val(b) Then
+        If Val(b) = 0 Or Val(CDF(2)) > Val(b) Then
             tbDF2.Text = ""
             tbDFDes2.Text = ""
         End If
@@ -296,7 +295,7 @@ Uno:
             tbDF3.Text = CDF(3)
             tbDFDes3.Text = CoDF(3)
         End If
-        If Val(b) = 0 Or (Val(CDF(1)) + Val(CDF(2)) + Val(CDF(3))) > Val(b) Then
+        If Val(b) = 0 Or Val(CDF(3)) > Val(b) Then
             tbDF3.Text = ""
             tbDFDes3.Text = ""
         End If
@@ -305,7 +304,7 @@ Uno:
             tbDF4.Text = CDF(4)
             tbDFDes4.Text = CoDF(4)
         End If
-        If Val(b) = 0 Or (Val(CDF(1)) + Val(CDF(2)) + Val(CDF(3)) + Val(CDF(4))) > Val(b) Then
+        If Val(b) = 0 Or Val(CDF(4)) > Val(b) Then
             tbDF4.Text = ""
             tbDFDes4.Text = ""
         End If

@@ -179,4 +179,24 @@ Public Class PagoDirectoTests
         Assert.Equal(5, tb.SelectionStart)
         f.Close()
     End Sub
+
+    ''' <summary>Con la cultura de Windows en es-ES (coma decimal), el total de las líneas 8 y 9 guarda los centavos: 1,125.45 + 720.00.</summary>
+    <Fact>
+    Public Sub TotalConCentavosEnCulturaConComa()
+        Dim db = Datos("2", "2")
+        Dim f = Abrir()
+        Banco(f)
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            ChequesTests.Pulsar(f, "ub1")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Dim l = File.ReadAllLines(Archivo(db, "TraPagD.nmi"))
+        Assert.StartsWith("622021502011" & "12345678         " & "0000112545", l(2))
+        Assert.Equal("000000184545", l(4).Substring(32, 12))
+        Assert.Equal("000000184545", l(5).Substring(43, 12))
+        f.Close()
+    End Sub
 End Class

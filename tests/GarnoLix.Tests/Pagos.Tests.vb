@@ -446,4 +446,44 @@ Public Class PagosTests
             Assert.Equal("100.00/20.25", Fila(db, "SELECT CONCAT(tServPres,'/',tComision) FROM `{db}`.totales WHERE tAnoMes='202503' AND tTipo='&TOTAL'"))
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Deducciones fijas de 300, 400 y 200 sobre un neto de 950: cada una cabe en lo que dejan las anteriores
+    ''' (650 y 250), así que las tres quedan y el pago final es 50.
+    ''' </summary>
+    <Fact>
+    Public Sub DeduccionesFijasQueCabenEnElSaldo()
+        Dim db = Datos("pag")
+        Ejecutar($"UPDATE `{db}`.contratados SET cDedFija1='300', cDedFija2='400', cDedFija3='200' WHERE codigo='C001'")
+        Using c As New Contestador()
+            Dim f = Abrir()
+            Fecha(f, New Date(2025, 3, 14))
+            Anadir(f, "C001", "1000")
+            Assert.Equal("300.00/400.00/200.00/50.00", Fila(db, "SELECT CONCAT(pDedFij1,'/',pDedFij2,'/',pDedFij3,'/',pPagTotal) FROM `{db}`.pagos WHERE codigo='C001'"))
+        End Using
+    End Sub
+
+    ''' <summary>"Repetir Pagos" deja Dividendos Sujetos al 15 % y su retención en sus columnas de la copia.</summary>
+    <Fact>
+    Public Sub RepetirPagosConDividendosSujetosAl15()
+        Dim db = Datos("pag")
+        Using c As New Contestador()
+            Dim f = Abrir()
+            Fecha(f, New Date(2025, 3, 14))
+            Clic(Campo(f, "ub4"))
+            Escoger(f, "C001")
+            Campo(f, "tb01").Text = "1000"
+            Campo(f, "cbo01").SelectedItem = "Dividendos Sujetos al 15%"
+            Campo(f, "tb02").Text = "200"
+            Clic(Campo(f, "ub7"))
+            Clic(Campo(f, "ub5"))
+            Escoger(f, "C001")
+            Clic(Campo(f, "ub2"))
+            Clic(Campo(f, "ub18"))
+            Campo(f, "UltraCalendarInfo1").SelectDay(New Date(2025, 3, 28))
+            Dim r = "SELECT CONCAT(pDiviSuj15p,'/',pDiviSuj15pR,'/',pDivPrefe6C+pDivPrefe6B+pDivLey1417+pContrIndep) FROM `{db}`.pagos WHERE pFechaSer="
+            Assert.Equal("200.00/20.00/0.00", Fila(db, r & "'20250314'"))
+            Assert.Equal(Fila(db, r & "'20250314'"), Fila(db, r & "'20250328'"))
+        End Using
+    End Sub
 End Class
