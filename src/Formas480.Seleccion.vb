@@ -322,7 +322,6 @@ Partial Public Class Formas480
 
     Private Sub SetNumber(ByVal sender As Object, ByVal e As System.EventArgs)
         If answer = 156 Then Exit Sub
-        FlagStart = True
 
         If FlagStart = True Then
             Exit Sub

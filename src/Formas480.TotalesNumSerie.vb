@@ -243,8 +243,8 @@ Partial Public Class Formas480
 
     End Sub
     ''' <summary>
-    ''' Deletes every row for the year and type across all codigo values, because the WHERE clause
-    ''' does not include the code. Database errors propagate to the caller.
+    ''' Deletes the row for the current code, year and type. Database errors propagate to the
+    ''' caller.
     ''' </summary>
     Private Sub NumSerie480Delete()
 
@@ -261,12 +261,13 @@ Partial Public Class Formas480
             valor12 = "NumSer4806SP"
         End If
 
-        Sql = "DELETE FROM conotrosdetalles WHERE dAno=@ano AND dTipo=@tipo"
+        Sql = "DELETE FROM conotrosdetalles WHERE codigo=@codigo AND dAno=@ano AND dTipo=@tipo"
 
         Using cn As New MySqlConnection(GetMariaConString())
             cn.Open()
 
             Using cmd As New MySqlCommand(Sql, cn)
+                cmd.Parameters.AddWithValue("@codigo", CodigoEnUso)
                 cmd.Parameters.AddWithValue("@ano", AnoInUse)
                 cmd.Parameters.AddWithValue("@tipo", valor12)
                 cmd.ExecuteNonQuery()

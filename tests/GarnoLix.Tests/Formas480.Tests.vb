@@ -319,6 +319,20 @@ Public Class Formas480Tests
             Assert.Equal(400.0, h.Cell("AX16").GetDouble())
             Assert.Equal("Y", h.Cell("AY16").GetString())
         End Using
+        ' Y la de 2022, con su propia plantilla.
+        Ejecutar($"INSERT INTO `{Db}`.pagos (codigo,pFechaSer,pRenta,pNoSujaReta,pNoSujaRetb) VALUES ('C004','20220501',800,300,400)")
+        Using New Contestador()                            ' la lista de años, como al abrir la pantalla (2026 da aviso)
+            Llamar(F, "GetLaFechaMasReciente")
+        End Using
+        Buscar(2022, F.rbL3)
+        Anadir("C004")
+        Using New Contestador()
+            Clic(F.ub43)
+        End Using
+        Using libro As New XLWorkbook(Path.Combine(Exportados(), "2022", "F4806C-" & FilesDef.UC(0) & "-22.xlsx"))
+            Dim h = libro.Worksheet(3)
+            Assert.Equal("300|400|Y", h.Cell("AW16").GetString() & "|" & h.Cell("AX16").GetString() & "|" & h.Cell("AY16").GetString())
+        End Using
     End Sub
 
     <Fact>
@@ -332,6 +346,31 @@ Public Class Formas480Tests
         End Using
         Dim t = Pdf("F4806PrintListado22")
         Assert.Matches("Pagos Suj a Retención\.* +120\.00", t.Substring(t.IndexOf("FIN DEL LISTADO")))
+    End Sub
+
+    <Fact>
+    Public Sub BorrarElNumeroDeSerieDeUnCodigoDejaElDeLosOtros()
+        Ejecutar($"INSERT INTO `{Db}`.conotrosdetalles (codigo,dAno,dTipo,dNumeroSerie) VALUES ('C002','2025','NumSer4806SP','6')")
+        Variables.Flag = 4 : Variables.AnoInUse = "2025"
+        GetType(Formas480).GetField("CodigoEnUso", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).SetValue(F, "C002")
+        Llamar(F, "NumSerie480Delete")
+        Assert.Equal({"C001"}, Valores($"SELECT codigo FROM `{Db}`.conotrosdetalles"))
+    End Sub
+
+    <Fact>
+    Public Sub ElFiltroDeNumerosQuitaLaLetraYLosOtrosFiltrosSiguen()
+        ' Una caja con SetNumber: la letra tecleada al final sale; luego el número de confirmación
+        ' sigue filtrado.
+        Dim t As New TextBox()
+        F.Controls.Add(t)
+        AddHandler t.TextChanged, Sub(s, e) Llamar(F, "SetNumber", s, e)
+        For Each ch As Char In "12a"
+            t.SelectionStart = t.TextLength
+            t.SelectedText = ch
+        Next
+        Assert.Equal("12", t.Text)
+        F.tbNumConf19.Text = "A12-"
+        Assert.Equal("A12", F.tbNumConf19.Text)
     End Sub
 End Class
 
