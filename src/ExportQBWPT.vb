@@ -757,13 +757,13 @@ pasoY:
 
                             Zs = Nn
                             lstcontX.Add(Zs.ToUpper)
-                            lstcont.Add(Zs)
+                            lstcont.Add(Zs.ToUpper)
                         End While
                     End Using
                 End Using
             End Using
-            ' Each name ends up in lstcont twice, once as read and once upper-cased; each copy is
-            ' dropped only when it equals a QuickBooks name that has been upper-cased and trimmed.
+            ' Each name ends up in lstcont twice, both copies upper-cased; each copy is dropped
+            ' only when it equals a QuickBooks name that has been upper-cased and trimmed.
             lstcont.AddRange(lstcontX)
         Catch ex As Exception
             MessageBox.Show("Error leyendo pagos en MMDB: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -914,7 +914,7 @@ pasoY:
 
     ''' <summary>
     ''' Writes one QuickBooks check per pagos row of the chosen date, skipping payees listed in
-    ''' ListBox2. Each amount field above zero becomes an expense line whose account SearchCuenta
+    ''' lstcont. Each amount field above zero becomes an expense line whose account SearchCuenta
     ''' finds or creates; answer 6 from SearchCuenta or a failed Check1.Add stops the whole run.
     ''' </summary>
     Private Sub SalvarLosCheques()
@@ -980,11 +980,12 @@ pasoY:
                             Nm = DR.Item("pApeMat").ToString
                             parseNombrePropio(Nn, Ni, Np, Nm)
 
-                            ' Se omiten los contratados cuyo nombre (TRIM + ToUpper) aparece en ListBox2
+                            ' Se omiten los contratados cuyo nombre (TRIM + ToUpper) aparece en lstcont
                             Dim seOmito As Boolean = False
-                            ' On a resumed run ListBox2 holds the unmatched names, so those payees
-                            ' get no check; names are compared trimmed and upper-cased.
-                            For Each item In ListBox2.Items
+                            ' On a resumed run lstcont holds the unmatched names (ListBox2 may have
+                            ' been cleared for the check numbers), so those payees get no check;
+                            ' names are compared trimmed and upper-cased.
+                            For Each item In lstcont
                                 If Nn.Trim().ToUpper() = item.ToString().Trim().ToUpper() Then
                                     seOmito = True
                                     Exit For
@@ -1459,7 +1460,7 @@ Step2:
 
     ''' <summary>
     ''' Continues after unmatched names: cOn = 1 makes ProcesarInterfase skip to the check-number
-    ''' step, and SalvarLosCheques leaves out the payees still in ListBox2. Label25 is rewritten
+    ''' step, and SalvarLosCheques leaves out the payees still in lstcont. Label25 is rewritten
     ''' first so the panel shown at the end says the other checks were exported.
     ''' </summary>
     Private Sub ub5_Click(sender As Object, e As EventArgs) Handles ub5.Click

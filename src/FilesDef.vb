@@ -399,8 +399,8 @@ Module FilesDef
 
 
     ''' <summary>
-    ''' sDir is the path of the archive itself. When it is missing, a dialog is shown and
-    ''' Variables.answer becomes 255.
+    ''' sDir is the path of the archive itself. When it is missing, or no entry ending in sFile
+    ''' extracts, a dialog is shown and Variables.answer becomes 255; otherwise it becomes 0.
     ''' </summary>
     Sub UnzipFile(ByVal sDir As String, ByVal sFile As String)
 
@@ -424,9 +424,10 @@ Module FilesDef
                 ' destFolder.
                 If e.FileName.EndsWith(sFile, StringComparison.OrdinalIgnoreCase) Then
                     Try
-                        ' Leaves after the first entry that extracts without error. A failed
-                        ' extraction is ignored and the next matching entry is tried.
+                        ' Leaves with answer 0 after the first entry that extracts without error.
+                        ' A failed extraction is ignored and the next matching entry is tried.
                         e.Extract(destFolder, Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
+                        Variables.answer = 0
                         Exit Sub
                     Catch
                     End Try
@@ -434,7 +435,10 @@ Module FilesDef
             Next
         End Using
 
-        Variables.answer = 0
+        ' No matching entry extracted: the same dialog and 255 as a missing archive.
+        Variables.MsgId = "ZipFaltaArchivoForma"
+        ErrMsgDialog.ShowDialog()
+        Variables.answer = 255
     End Sub
 
     ''' <summary>

@@ -6,9 +6,9 @@ Partial Public Class MostrandoPagosParaBorrar
     ''' <summary>
     ''' Loads the totales row for month FB and type rv into TotBal in two separate reads, on the
     ''' caller's connection and transaction, so it sees what the transaction already changed (the
-    ''' month of an earlier date of the same delete). Failures are
-    ''' swallowed by empty Catch blocks and give callers no signal, so callers must accept Nothing
-    ''' or "0" in any slot.
+    ''' month of an earlier date of the same delete). A NULL column gives "", which Val reads as 0.
+    ''' Failures are swallowed by empty Catch blocks and give callers no signal, so callers must
+    ''' accept Nothing or "0" in any slot.
     ''' </summary>
     Private Sub GetTotalesEnTabla(ByVal conn As MySqlConnection,
                                         ByVal tran As MySqlTransaction)
@@ -17,9 +17,8 @@ Partial Public Class MostrandoPagosParaBorrar
         ' culture, so the Val that reads them later keeps the cents.
         Dim culturaAnterior As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
-        ' An error in this first read ends it at that column. This includes a NULL column, since
-        ' DBNull cannot convert to String and throws. Slots already assigned keep their values and
-        ' the rest stay Nothing.
+        ' An error in this first read ends it at that column. Slots already assigned keep their
+        ' values and the rest stay Nothing.
         Try
             ' Prepara variable
             ReDim TotBal(83)
@@ -70,149 +69,149 @@ Partial Public Class MostrandoPagosParaBorrar
                         ' 60 to 81 stay Nothing, because ReDim fills a String array with Nothing.
                         If reader1.Read() Then
                             ' ToBa(1) = tServPres      varchar(20) NULL,
-                            TotBal(1) = reader1("tServPres")
+                            TotBal(1) = reader1("tServPres").ToString
                             ' ToBa(2) = tSPreCorp      varchar(20) NULL,
-                            TotBal(2) = reader1("tSPreCorp")
+                            TotBal(2) = reader1("tSPreCorp").ToString
                             ' ToBa(3) = tComision      varchar(20) NULL,
-                            TotBal(3) = reader1("tComision")
+                            TotBal(3) = reader1("tComision").ToString
                             ' ToBa(4) = tRenta         varchar(20) NULL,
-                            TotBal(4) = reader1("tRenta")
+                            TotBal(4) = reader1("tRenta").ToString
                             ' ToBa(5) = tDividendos    varchar(20) NULL,
-                            TotBal(5) = reader1("tDividendos")
+                            TotBal(5) = reader1("tDividendos").ToString
                             ' ToBa(6) = tDistrSoc      varchar(20) NULL,
-                            TotBal(6) = reader1("tDistrSoc")
+                            TotBal(6) = reader1("tDistrSoc").ToString
                             ' ToBa(7) = tOtrosPagos    varchar(20) NULL,
-                            TotBal(7) = reader1("tOtrosPagos")
+                            TotBal(7) = reader1("tOtrosPagos").ToString
                             ' ToBa(8) = tRedBruto      varchar(20) NULL,
-                            TotBal(8) = reader1("tRedBruto")
+                            TotBal(8) = reader1("tRedBruto").ToString
                             ' ToBa(9) = tPagosIndem    varchar(20) NULL,
-                            TotBal(9) = reader1("tPagosIndem")
+                            TotBal(9) = reader1("tPagosIndem").ToString
                             ' ToBa(10) = tVentProp     varchar(20) NULL,
-                            TotBal(10) = reader1("tVentProp")
+                            TotBal(10) = reader1("tVentProp").ToString
                             ' ToBa(11) = tRegalias     varchar(20) NULL,
-                            TotBal(11) = reader1("tRegalias")
+                            TotBal(11) = reader1("tRegalias").ToString
                             ' ToBa(12) = tSalarJorn    varchar(20) NULL,
-                            TotBal(12) = reader1("tSalarJorn")
+                            TotBal(12) = reader1("tSalarJorn").ToString
                             ' ToBa(13) = tEspectaculos varchar(20) NULL,
-                            TotBal(13) = reader1("tEspectaculos")
+                            TotBal(13) = reader1("tEspectaculos").ToString
                             ' ToBa(14) = tRegalias135  varchar(20) NULL,
-                            TotBal(14) = reader1("tRegalias135")
+                            TotBal(14) = reader1("tRegalias135").ToString
                             ' ToBa(15) = tInt102305    varchar(20) NULL,
-                            TotBal(15) = reader1("tInt102305")
+                            TotBal(15) = reader1("tInt102305").ToString
                             ' ToBa(16) = tDivFoLey8    varchar(20) NULL,
-                            TotBal(16) = reader1("tDivFoLey8")
+                            TotBal(16) = reader1("tDivFoLey8").ToString
                             ' ToBa(17) = tDPlanPen     varchar(20) NULL,
-                            TotBal(17) = reader1("tDPlanPen")
+                            TotBal(17) = reader1("tDPlanPen").ToString
                             ' ToBa(18) = tRemEqDep     varchar(20) NULL,
-                            TotBal(18) = reader1("tRemEqDep")
+                            TotBal(18) = reader1("tRemEqDep").ToString
                             ' ToBa(19) = tInt102304    varchar(20) NULL,
-                            TotBal(19) = reader1("tInt102304")
+                            TotBal(19) = reader1("tInt102304").ToString
                             ' ToBa(20) = tTotPagAd1    varchar(20) NULL,
-                            TotBal(20) = reader1("tTotPagAd1")
+                            TotBal(20) = reader1("tTotPagAd1").ToString
                             ' ToBa(21) = tTotPagAd2    varchar(20) NULL,
-                            TotBal(21) = reader1("tTotPagAd2")
+                            TotBal(21) = reader1("tTotPagAd2").ToString
                             ' ToBa(22) = tTotPagAd3    varchar(20) NULL,
-                            TotBal(22) = reader1("tTotPagAd3")
+                            TotBal(22) = reader1("tTotPagAd3").ToString
                             ' ToBa(23) = tTotPagAd4    varchar(20) NULL,
-                            TotBal(23) = reader1("tTotPagAd4")
+                            TotBal(23) = reader1("tTotPagAd4").ToString
                             ' ToBa(24) = tTotDFija1    varchar(20) NULL,
-                            TotBal(24) = reader1("tTotDFija1")
+                            TotBal(24) = reader1("tTotDFija1").ToString
                             ' ToBa(25) = tTotDFija2    varchar(20) NULL,
-                            TotBal(25) = reader1("tTotDFija2")
+                            TotBal(25) = reader1("tTotDFija2").ToString
                             ' ToBa(26) = tTotDFija3    varchar(20) NULL,
-                            TotBal(26) = reader1("tTotDFija3")
+                            TotBal(26) = reader1("tTotDFija3").ToString
                             ' ToBa(27) = tTotDFija4    varchar(20) NULL,
-                            TotBal(27) = reader1("tTotDFija4")
+                            TotBal(27) = reader1("tTotDFija4").ToString
                             ' ToBa(28) = tCanPorApl    varchar(20) NULL,
-                            TotBal(28) = reader1("tCanPorApl")
+                            TotBal(28) = reader1("tCanPorApl").ToString
                             ' TotBal(29) = tPagSujRet  varchar(20) NULL,
-                            TotBal(29) = reader1("tPagSujRet")
+                            TotBal(29) = reader1("tPagSujRet").ToString
                             ' TotBal(30) = tPagNSujRet varchar(20) NULL,
-                            TotBal(30) = reader1("tPagNSujRet")
+                            TotBal(30) = reader1("tPagNSujRet").ToString
                             ' TotBal(31) = tServPresR   varchar(20) NULL,
-                            TotBal(31) = reader1("tServPresR")
+                            TotBal(31) = reader1("tServPresR").ToString
                             ' TotBal(32) = tSPreCorpR   varchar(20) NULL,
-                            TotBal(32) = reader1("tSPreCorpR")
+                            TotBal(32) = reader1("tSPreCorpR").ToString
                             ' TotBal(33) = tComisionR   varchar(20) NULL,
-                            TotBal(33) = reader1("tComisionR")
+                            TotBal(33) = reader1("tComisionR").ToString
                             ' TotBal(34) = tRentaR      varchar(20) NULL,
-                            TotBal(34) = reader1("tRentaR")
+                            TotBal(34) = reader1("tRentaR").ToString
                             ' TotBal(35) = tDividendosR varchar(20) NULL,
-                            TotBal(35) = reader1("tDividendosR")
+                            TotBal(35) = reader1("tDividendosR").ToString
                             ' TotBal(36) = tDistrSocR   varchar(20) NULL,
-                            TotBal(36) = reader1("tDistrSocR")
+                            TotBal(36) = reader1("tDistrSocR").ToString
                             ' TotBal(37) = tOtrosPagosR varchar(20) NULL,
-                            TotBal(37) = reader1("tOtrosPagosR")
+                            TotBal(37) = reader1("tOtrosPagosR").ToString
                             ' TotBal(38) = tRedBrutoR   varchar(20) NULL,
-                            TotBal(38) = reader1("tRedBrutoR")
+                            TotBal(38) = reader1("tRedBrutoR").ToString
                             ' TotBal(39) = tPagosIndemR varchar(20) NULL,
-                            TotBal(39) = reader1("tPagosIndemR")
+                            TotBal(39) = reader1("tPagosIndemR").ToString
                             ' TotBal(40) = tVentPropR   varchar(20) NULL,
-                            TotBal(40) = reader1("tVentPropR")
+                            TotBal(40) = reader1("tVentPropR").ToString
                             ' TotBal(41) = tRegaliasR   varchar(20) NULL,
-                            TotBal(41) = reader1("tRegaliasR")
+                            TotBal(41) = reader1("tRegaliasR").ToString
                             ' TotBal(42) = tSalarJornR  varchar(20) NULL,
-                            TotBal(42) = reader1("tSalarJornR")
+                            TotBal(42) = reader1("tSalarJornR").ToString
                             ' TotBal(43) = tEspectaculosR    varchar(20) NULL,
-                            TotBal(43) = reader1("tEspectaculosR")
+                            TotBal(43) = reader1("tEspectaculosR").ToString
                             ' TotBal(44) = tRegalias135R     varchar(20) NULL,
-                            TotBal(44) = reader1("tRegalias135R")
+                            TotBal(44) = reader1("tRegalias135R").ToString
                             ' TotBal(45) = tInt102305R       varchar(20) NULL,
-                            TotBal(45) = reader1("tInt102305R")
+                            TotBal(45) = reader1("tInt102305R").ToString
                             ' TotBal(46) = tDivFoLey8R       varchar(20) NULL,
-                            TotBal(46) = reader1("tDivFoLey8R")
+                            TotBal(46) = reader1("tDivFoLey8R").ToString
                             ' TotBal(47) = tDPlanPenR        varchar(20) NULL,
-                            TotBal(47) = reader1("tDPlanPenR")
+                            TotBal(47) = reader1("tDPlanPenR").ToString
                             ' TotBal(48) = tRemEqDepR        varchar(20) NULL,
-                            TotBal(48) = reader1("tRemEqDepR")
+                            TotBal(48) = reader1("tRemEqDepR").ToString
                             ' TotBal(49) = tInt102304R       varchar(20) NULL,
-                            TotBal(49) = reader1("tInt102304R")
+                            TotBal(49) = reader1("tInt102304R").ToString
 
                             ' TotBal(60) = tPrimaSeg  varchar(20) NULL,
-                            TotBal(60) = reader1("tPrimaSeg")
+                            TotBal(60) = reader1("tPrimaSeg").ToString
                             ' TotBal(61) = tTelecomu  varchar(20) NULL,
-                            TotBal(61) = reader1("tTelecomu")
+                            TotBal(61) = reader1("tTelecomu").ToString
                             ' TotBal(62) = tAnuncios  varchar(20) NULL,
-                            TotBal(62) = reader1("tAnuncios")
+                            TotBal(62) = reader1("tAnuncios").ToString
                             ' TotBal(63) = tAportL48  varchar(20) NULL,
-                            TotBal(63) = reader1("tAportL48")
+                            TotBal(63) = reader1("tAportL48").ToString
                             ' TotBal(64) = tResProvS  varchar(20) NULL,
-                            TotBal(64) = reader1("tResProvS")
+                            TotBal(64) = reader1("tResProvS").ToString
                             ' TotBal(65) = tEnergiaEle varchar(20) NULL,
-                            TotBal(65) = reader1("tEnergiaEle")
+                            TotBal(65) = reader1("tEnergiaEle").ToString
                             ' TotBal(66) = tAguaAlcant    varchar(20) NULL,
-                            TotBal(66) = reader1("tAguaAlcant")
+                            TotBal(66) = reader1("tAguaAlcant").ToString
                             ' TotBal(67) = tCuotasCole  varchar(20) NULL,
-                            TotBal(67) = reader1("tCuotasCole")
+                            TotBal(67) = reader1("tCuotasCole").ToString
                             ' TotBal(68) = tEducProfOf  varchar(20) NULL,
-                            TotBal(68) = reader1("tEducProfOf")
+                            TotBal(68) = reader1("tEducProfOf").ToString
                             ' TotBal(69) = tMantAsocCo  varchar(20) NULL,
-                            TotBal(69) = reader1("tMantAsocCo")
+                            TotBal(69) = reader1("tMantAsocCo").ToString
                             ' TotBal(70) = tDivLey1417  varchar(20) NULL,
-                            TotBal(70) = reader1("tDivLey1417")
+                            TotBal(70) = reader1("tDivLey1417").ToString
                             ' TotBal(71) = tDiviSuj15p  varchar(20) NULL,
-                            TotBal(71) = reader1("tDiviSuj15p")
+                            TotBal(71) = reader1("tDiviSuj15p").ToString
                             ' TotBal(72) = tContrIndep  varchar(20) NULL,
-                            TotBal(72) = reader1("tContrIndep")
+                            TotBal(72) = reader1("tContrIndep").ToString
                             ' TotBal(73) = tDivPrefe6B  varchar(20) NULL,
-                            TotBal(73) = reader1("tDivPrefe6B")
+                            TotBal(73) = reader1("tDivPrefe6B").ToString
                             ' TotBal(74) = tDivPrefe6C  varchar(20) NULL,
-                            TotBal(74) = reader1("tDivPrefe6C")
+                            TotBal(74) = reader1("tDivPrefe6C").ToString
                             ' TotBal(75) = tNoSujaReta  varchar(20) NULL,
-                            TotBal(75) = reader1("tNoSujaReta")
+                            TotBal(75) = reader1("tNoSujaReta").ToString
                             ' TotBal(76) = tNoSujaRetb  varchar(20) NULL,
-                            TotBal(76) = reader1("tNoSujaRetb")
+                            TotBal(76) = reader1("tNoSujaRetb").ToString
 
                             ' TotBal(77) = tDivLey1417R varchar(20) NULL,
-                            TotBal(77) = reader1("tDivLey1417R")
+                            TotBal(77) = reader1("tDivLey1417R").ToString
                             ' TotBal(78) = tDiviSuj15pR varchar(20) NULL,
-                            TotBal(78) = reader1("tDiviSuj15pR")
+                            TotBal(78) = reader1("tDiviSuj15pR").ToString
                             ' TotBal(79) = tContrIndepR varchar(20) NULL,
-                            TotBal(79) = reader1("tContrIndepR")
+                            TotBal(79) = reader1("tContrIndepR").ToString
                             ' TotBal(80) = tDivPrefe6BR varchar(20) NULL,
-                            TotBal(80) = reader1("tDivPrefe6BR")
+                            TotBal(80) = reader1("tDivPrefe6BR").ToString
                             ' TotBal(81) = tDivPrefe6CR varchar(20) NULL
-                            TotBal(81) = reader1("tDivPrefe6CR")
+                            TotBal(81) = reader1("tDivPrefe6CR").ToString
 
                         End If
                     End Using
@@ -246,9 +245,9 @@ Partial Public Class MostrandoPagosParaBorrar
         TotBal(83) = "0"
 
         ' This read is kept apart so that its columns get "0" defaults first. If the row is
-        ' missing, a column is NULL or absent, or the query fails, the slots not yet reached among
-        ' 50 to 59, 82 and 83 keep "0". For example, if tDiv1112 were NULL, slots 50 to 55 would
-        ' hold stored values while 56 to 59, 82 and 83 stay "0".
+        ' missing, a column is absent, or the query fails, the slots not yet reached among 50 to
+        ' 59, 82 and 83 keep "0". For example, if tDiv1112 were absent, slots 50 to 55 would hold
+        ' stored values while 56 to 59, 82 and 83 stay "0".
         Try
 
                 ' This is the same SELECT * as the first read, but only the columns for slots 50
@@ -260,30 +259,30 @@ Partial Public Class MostrandoPagosParaBorrar
                         ' If no row matches, the "0" defaults set above stay in place.
                         If reader1.Read() Then
                             ' TotBal(50) = tDiv106211     varchar(20) NULL,
-                            TotBal(50) = reader1("tDiv106211")
+                            TotBal(50) = reader1("tDiv106211").ToString
                             ' TotBal(51) = tDiv106208     varchar(20) NULL,
-                            TotBal(51) = reader1("tDiv106208")
+                            TotBal(51) = reader1("tDiv106208").ToString
                             ' TotBal(52) = tDiv102325     varchar(20) NULL,
-                            TotBal(52) = reader1("tDiv102325")
+                            TotBal(52) = reader1("tDiv102325").ToString
                             ' TotBal(53) = tDiv106211R    varchar(20) NULL,
-                            TotBal(53) = reader1("tDiv106211R")
+                            TotBal(53) = reader1("tDiv106211R").ToString
                             ' TotBal(54) = tDiv106208R    varchar(20) NULL,
-                            TotBal(54) = reader1("tDiv106208R")
+                            TotBal(54) = reader1("tDiv106208R").ToString
                             ' TotBal(55) = tDiv102325R    varchar(20) NULL,
-                            TotBal(55) = reader1("tDiv102325R")
+                            TotBal(55) = reader1("tDiv102325R").ToString
                             ' TotBal(56) = tDiv1112       varchar(20) NULL,
-                            TotBal(56) = reader1("tDiv1112")
+                            TotBal(56) = reader1("tDiv1112").ToString
                             ' TotBal(57) = tConDeuda      varchar(20) NULL,
-                            TotBal(57) = reader1("tConDeuda")
+                            TotBal(57) = reader1("tConDeuda").ToString
                             ' TotBal(58) = tGasRem1       varchar(20) NULL,
-                            TotBal(58) = reader1("tGasRem1")
+                            TotBal(58) = reader1("tGasRem1").ToString
                             ' TotBal(59) = tGasRem2       varchar(20) NULL,
-                            TotBal(59) = reader1("tGasRem2")
+                            TotBal(59) = reader1("tGasRem2").ToString
 
                             ' TotBal(82) = tOtrosInter    varchar(20) NULL
-                            TotBal(82) = reader1("tOtrosInter")
+                            TotBal(82) = reader1("tOtrosInter").ToString
                             ' TotBal(83) = tHerramient    varchar(20) NULL
-                            TotBal(83) = reader1("tHerramient")
+                            TotBal(83) = reader1("tHerramient").ToString
                         End If
                     End Using
                 End Using

@@ -129,4 +129,25 @@ Public Class QuickBooksTests
         Assert.Equal(0, DirectCast(Campo(f, "ComboBox1"), ComboBox).Items.Count)
         f.Close()
     End Sub
+
+    <Fact>
+    Public Sub NombresConMinusculasYContinuarConChequeoDeNumeros()
+        Dim db = ChequesTests.Datos("qb")
+        ' Ana guardada en mayúsculas y minúsculas: QuickBooks la tiene en mayúsculas y es la misma.
+        Ejecutar($"UPDATE `{db}`.pagos SET pNombre='Ana', pApePat='Ruiz', pApeMat='Soto' WHERE codigo='A001'")
+        Dim qb = CompaniaQB("Cheques QB Inc", "ANA RUIZ SOTO")
+        Dim f = Abrir()
+        Escoger(f)
+        DirectCast(Campo(f, "ck1"), CheckBox).Checked = True
+        ChequesTests.Pulsar(f, "ub1")
+        Assert.Equal("BENITO PEREZ", ChequesTests.Lista(f, "ListBox2"))
+        ' "Continuar" con el chequeo de números: BENITO PEREZ sigue fuera, sin error de QuickBooks.
+        Using c As New Contestador()
+            ChequesTests.Pulsar(f, "ub5")
+            Assert.Equal("", c.Todo)
+        End Using
+        Assert.Equal(1, XDocument.Load(qb).Root.Elements("CheckRet").Count())
+        Assert.StartsWith("Ana Ruiz Soto::1125.45:", Cheques(qb))
+        f.Close()
+    End Sub
 End Class

@@ -220,4 +220,28 @@ Public Class ServiciosTests
         Assert.Equal("lic@example.com", Valor("SELECT email FROM sp_admin.sp_users WHERE tenant_key=@t AND username='jefe'", "@t", Cli))
         Assert.True(Campo(mdi, "Panel2").Visible)
     End Sub
+
+    <Fact>
+    Public Sub UnzipFileDiceSiSacoLaPlantilla()
+        Dim zip = Path.Combine(Path.GetTempPath(), Cli & ".zip")
+        Dim nombre = "Plantilla-" & Cli & ".pdf"
+        Using z As New Ionic.Zip.ZipFile()
+            z.AddEntry(nombre, "%PDF-1.4")
+            z.Save(zip)
+        End Using
+        ' Un 255 que quedó de antes: la plantilla sale y la respuesta es 0.
+        Variables.answer = 255
+        FilesDef.UnzipFile(zip, nombre)
+        Assert.Equal(0, CInt(Variables.answer))
+        Dim sacada = Path.Combine(FilesDef.GetDratavioPrFolder(), nombre)
+        Assert.True(File.Exists(sacada))
+        File.Delete(sacada)
+        ' Una planilla que el archivo no tiene: se avisa y la respuesta es 255.
+        Using c As New Contestador()
+            FilesDef.UnzipFile(zip, "NoEsta-" & Cli & ".pdf")
+            Assert.Contains("Falta un Archivo", c.Todo)
+        End Using
+        Assert.Equal(255, CInt(Variables.answer))
+        File.Delete(zip)
+    End Sub
 End Class
