@@ -413,7 +413,7 @@ Public Class PagosTests
         End Using
     End Sub
 
-    ''' <summary>Dividendos Sujetos al 15 % (10 % de enero a junio) retienen sobre el monto de su línea, no sobre el total del pago.</summary>
+    ''' <summary>Dividendos Sujetos al 15 % (10 % de enero a junio) retienen sobre el monto de su línea, no sobre el total del pago; "Repetir Pagos" los copia.</summary>
     <Fact>
     Public Sub RetencionDividendosSujetosAl15()
         Dim db = Datos("pag")
@@ -426,6 +426,16 @@ Public Class PagosTests
             Campo(f, "cbo01").SelectedItem = "Dividendos Sujetos al 15%"
             Campo(f, "tb02").Text = "200"
             Assert.Equal("20.00", Campo(f, "tbR02").Text)
+            ' "Repetir Pagos" deja el monto y su retención en sus columnas de la copia.
+            Clic(Campo(f, "ub7"))
+            Clic(Campo(f, "ub5"))
+            Escoger(f, "C001")
+            Clic(Campo(f, "ub2"))
+            Clic(Campo(f, "ub18"))
+            Campo(f, "UltraCalendarInfo1").SelectDay(New Date(2025, 3, 28))
+            Dim r = "SELECT CONCAT(pDiviSuj15p,'/',pDiviSuj15pR,'/',pDivPrefe6C+pDivPrefe6B+pDivLey1417+pContrIndep) FROM `{db}`.pagos WHERE pFechaSer="
+            Assert.Equal("200.00/20.00/0.00", Fila(db, r & "'20250314'"))
+            Assert.Equal(Fila(db, r & "'20250314'"), Fila(db, r & "'20250328'"))
         End Using
     End Sub
 
@@ -460,30 +470,6 @@ Public Class PagosTests
             Fecha(f, New Date(2025, 3, 14))
             Anadir(f, "C001", "1000")
             Assert.Equal("300.00/400.00/200.00/50.00", Fila(db, "SELECT CONCAT(pDedFij1,'/',pDedFij2,'/',pDedFij3,'/',pPagTotal) FROM `{db}`.pagos WHERE codigo='C001'"))
-        End Using
-    End Sub
-
-    ''' <summary>"Repetir Pagos" deja Dividendos Sujetos al 15 % y su retención en sus columnas de la copia.</summary>
-    <Fact>
-    Public Sub RepetirPagosConDividendosSujetosAl15()
-        Dim db = Datos("pag")
-        Using c As New Contestador()
-            Dim f = Abrir()
-            Fecha(f, New Date(2025, 3, 14))
-            Clic(Campo(f, "ub4"))
-            Escoger(f, "C001")
-            Campo(f, "tb01").Text = "1000"
-            Campo(f, "cbo01").SelectedItem = "Dividendos Sujetos al 15%"
-            Campo(f, "tb02").Text = "200"
-            Clic(Campo(f, "ub7"))
-            Clic(Campo(f, "ub5"))
-            Escoger(f, "C001")
-            Clic(Campo(f, "ub2"))
-            Clic(Campo(f, "ub18"))
-            Campo(f, "UltraCalendarInfo1").SelectDay(New Date(2025, 3, 28))
-            Dim r = "SELECT CONCAT(pDiviSuj15p,'/',pDiviSuj15pR,'/',pDivPrefe6C+pDivPrefe6B+pDivLey1417+pContrIndep) FROM `{db}`.pagos WHERE pFechaSer="
-            Assert.Equal("200.00/20.00/0.00", Fila(db, r & "'20250314'"))
-            Assert.Equal(Fila(db, r & "'20250314'"), Fila(db, r & "'20250328'"))
         End Using
     End Sub
 End Class
