@@ -400,7 +400,7 @@ Module FilesDef
 
     ''' <summary>
     ''' sDir is the path of the archive itself. When it is missing, or no entry ending in sFile
-    ''' extracts, a dialog is shown and Variables.answer becomes 255; otherwise it becomes 0.
+    ''' extracts, a dialog is shown and Variables.answer becomes 255; otherwise answer is left as is.
     ''' </summary>
     Sub UnzipFile(ByVal sDir As String, ByVal sFile As String)
 
@@ -424,10 +424,10 @@ Module FilesDef
                 ' destFolder.
                 If e.FileName.EndsWith(sFile, StringComparison.OrdinalIgnoreCase) Then
                     Try
-                        ' Leaves with answer 0 after the first entry that extracts without error.
-                        ' A failed extraction is ignored and the next matching entry is tried.
+                        ' Leaves after the first entry that extracts without error, with answer as
+                        ' it was (callers keep their print mode in it). A failed extraction is
+                        ' ignored and the next matching entry is tried.
                         e.Extract(destFolder, Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
-                        Variables.answer = 0
                         Exit Sub
                     Catch
                     End Try

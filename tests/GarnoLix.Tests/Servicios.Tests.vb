@@ -229,10 +229,10 @@ Public Class ServiciosTests
             z.AddEntry(nombre, "%PDF-1.4")
             z.Save(zip)
         End Using
-        ' Un 255 que quedó de antes: la plantilla sale y la respuesta es 0.
-        Variables.answer = 255
+        ' La plantilla sale y la respuesta (el modo de impresión de quien llama) queda como estaba.
+        Variables.answer = 221
         FilesDef.UnzipFile(zip, nombre)
-        Assert.Equal(0, CInt(Variables.answer))
+        Assert.Equal(221, CInt(Variables.answer))
         Dim sacada = Path.Combine(FilesDef.GetDratavioPrFolder(), nombre)
         Assert.True(File.Exists(sacada))
         File.Delete(sacada)
