@@ -128,6 +128,8 @@ Public Class MostrarPagosTests
         PT.Fecha(p, New Date(2025, 3, 28))
         PT.Anadir(p, "C002", "400", ley135:="300")
         Clic(Campo(p, "ub9"))
+        ' Una columna de la fila de totales en NULL (como la deja una compañía convertida) cuenta como 0.
+        Ejecutar($"UPDATE `{db}`.totales SET tSPreCorp=NULL WHERE tAnoMes='202503'")
         ' La ventana que dejó abierta otra prueba lista las fechas de entonces.
         DirectCast(Campo(MisFormas(), "MostrandoPagosParaBorrar"), Form).Close()
         Using c As New Contestador("Sí")
@@ -142,27 +144,6 @@ Public Class MostrarPagosTests
             Assert.Equal("0.00/0.00/0.00/0.00", PT.Categorias(db, "202503"))
             Assert.Equal("500.00/50.00/0.00/500.00", PT.Totales(db, "202504"))
         End Using
-    End Sub
-
-    <Fact>
-    Public Sub BorrarPagosConColumnaNulaEnTotales()
-        Dim db = Datos()
-        Dim p = PT.Abrir()
-        PT.Fecha(p, New Date(2025, 3, 28))
-        PT.Anadir(p, "C002", "400")
-        Clic(Campo(p, "ub9"))
-        ' Una columna de la fila de totales en NULL (como la deja una compañía convertida) cuenta como 0.
-        Ejecutar($"UPDATE `{db}`.totales SET tSPreCorp=NULL WHERE tAnoMes='202503'")
-        DirectCast(Campo(MisFormas(), "MostrandoPagosParaBorrar"), Form).Close()
-        Using c As New Contestador("Sí")
-            Dim f = PT.Abrir("MostrandoPagosParaBorrarlos", "MostrandoPagosParaBorrar")
-            Dim lb As ListBox = Campo(f, "ListBox1")
-            lb.ClearSelected()
-            lb.SelectedItems.Add("03/14/2025")
-            Clic(Campo(f, "ub03"))
-        End Using
-        ' Quedan los totales del pago del 03/28.
-        Assert.Equal("400.00/20.00/0.00/400.00", PT.Totales(db, "202503"))
     End Sub
 
     <Fact>
