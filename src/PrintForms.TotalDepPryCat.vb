@@ -247,14 +247,6 @@ Partial Module PrintForms
             .PrintAlignRightWithCero()
             b = FormatNumber(0, 2) : cuy = cuy + cy1 'Mantenimiento de Asociaciones de Condóminos
             .PrintAlignRightWithCero()
-            b = FormatNumber(0, 2) : cuy = cuy + cy1 'Otras Partidas (Reta) No Sujetas a Retenciones
-            .PrintAlignRightWithCero()
-            b = FormatNumber(0, 2) : cuy = cuy + cy1 'Otras Partidas (Retb) No Sujetas a Retenciones
-            .PrintAlignRightWithCero()
-            b = FormatNumber(0, 2) : cuy = cuy + cy1 'Otros Intereses Reales Efectivamente Pagados por el Contribuyente Persona Física, Incluyendo Créditos de Habitación, Refaccionarios o HIpotecarios.
-            .PrintAlignRightWithCero()
-            b = FormatNumber(0, 2) : cuy = cuy + cy1 'Pagos por donativos
-            .PrintAlignRightWithCero()
             ' The L.1417, 15% and preferred-dividend R totals come after the block above, so their
             ' vertical position depends on how many rows precede them in this column.
             b = FormatNumber(TTDivLey1417R, 2) : cuy = cuy + cy1 'Dividendos L.1417
@@ -266,6 +258,14 @@ Partial Module PrintForms
             b = FormatNumber(TTDivPrefe6BR, 2) : cuy = cuy + cy1 'Dividendos Preferentes al 6 %  inciso B )
             .PrintAlignRightWithCero()
             b = FormatNumber(TTDivPrefe6CR, 2) : cuy = cuy + cy1 'Dividendos Preferentes al 6 %  inciso C )
+            .PrintAlignRightWithCero()
+            b = FormatNumber(0, 2) : cuy = cuy + cy1 'Otras Partidas (Reta) No Sujetas a Retenciones
+            .PrintAlignRightWithCero()
+            b = FormatNumber(0, 2) : cuy = cuy + cy1 'Otras Partidas (Retb) No Sujetas a Retenciones
+            .PrintAlignRightWithCero()
+            b = FormatNumber(0, 2) : cuy = cuy + cy1 'Otros Intereses Reales Efectivamente Pagados por el Contribuyente Persona Física, Incluyendo Créditos de Habitación, Refaccionarios o HIpotecarios.
+            .PrintAlignRightWithCero()
+            b = FormatNumber(0, 2) : cuy = cuy + cy1 'Herramientas Virt y Tecno
             .PrintAlignRightWithCero()
             ' valCal10 is printed as supplied and closes the right column. When the sub returns,
             ' cux is left at the column's base and cuy at this last row, and the next call

@@ -156,12 +156,8 @@ Module PrintForms
             b = FormatNumber(TDivL8R, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero() : TTDivL8R = TTDivL8R + TDivL8R
             b = FormatNumber(TDPlanPenR, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero() : TTDPlanPenR = TTDPlanPenR + TDPlanPenR
             b = FormatNumber(TRemEqDepR, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero() : TTRemEqDepR = TTRemEqDepR + TRemEqDepR
-            ' These twelve zero rows fill retention rows 20 to 31. Without them, every later value
-            ' in this column would move up twelve rows.
-            b = FormatNumber(0, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
-            b = FormatNumber(0, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
-            b = FormatNumber(0, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
-            b = FormatNumber(0, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
+            ' These eight zero rows fill retention rows 20 to 27 (Prima Seguro to Mantenimiento Asoc
+            ' Condominios, which have no withholding), so Div bajo Ley 14-2017 lands on its own row.
             b = FormatNumber(0, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
             b = FormatNumber(0, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
             b = FormatNumber(0, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
@@ -176,6 +172,11 @@ Module PrintForms
             b = FormatNumber(TContrIndepR, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero() : TTContrIndepR = TTContrIndepR + TContrIndepR
             b = FormatNumber(TDivPrefe6BR, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero() : TTDivPrefe6BR = TTDivPrefe6BR + TDivPrefe6BR
             b = FormatNumber(TDivPrefe6CR, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero() : TTDivPrefe6CR = TTDivPrefe6CR + TDivPrefe6CR
+            ' Four zero rows for rows 33 to 36 (Div No Suj Retención en PR to Herramientas Virt y Tecno).
+            b = FormatNumber(0, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
+            b = FormatNumber(0, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
+            b = FormatNumber(0, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
+            b = FormatNumber(0, 2) : cuy = cuy + cy1 : .PrintAlignRightWithCero()
             ' valCal1 is the sum of all the withholding amounts for the month. The column has
             ' printed 36 rows before this one, so valCal1 lands on row 37, the same y as valcal in
             ' the totals column.

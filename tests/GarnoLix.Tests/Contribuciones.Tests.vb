@@ -132,6 +132,7 @@ Public Class ContribucionesTests
     <Fact>
     Public Sub TotalesMensualesDelPeriodoEImprimir()
         Dim db = Datos("contr")
+        Ejecutar($"UPDATE `{db}`.totales SET tDivLey1417=400, tDivLey1417R=40 WHERE tAnoMes='202501'")
         Dim f = Abrir("Contribuciones")
         Try
             ' "Normal (Sin Sorteo)": la agrupación escogida antes queda guardada en Compdata.CMTot.
@@ -146,12 +147,14 @@ Public Class ContribucionesTests
             Assert.Contains("Servicios Prestados=3,500.00", l)
             Assert.Contains("Total Pago Adicional=50.00", l)
             Assert.Contains("Total Deducción Fija=70.00", l)
-            Assert.Contains("Total Menos: Ded Fija/Desc=3,480.00", l)
+            Assert.Contains("Total Menos: Ded Fija/Desc=3,880.00", l)
             Assert.Contains("Servicios Prestados=350.00", Filas(Campo(f, "ug1"), "RETENCION"))
             Dim pdf = ImprimirPdf(Campo(f, "ub6"))
             Assert.StartsWith("PrintTotalesMensualesUnaLinea_", pdf)
             Assert.Contains("3,500.00", pdf)
             Assert.Contains("350.00", pdf)
+            ' Cada retención en la fila de su categoría: la de Div bajo Ley 14-2017 no baja a otra.
+            Assert.Matches("Div bajo Ley 14-2017 +400.00 +40.00", pdf)
             ' Este informe (la variante Foxit) se mide en puntos de la página: "Página 1", en x 550, cae cerca del margen derecho.
             Dim w = Palabras(IO.Path.Combine(Variables.AppDir, "Impresos", pdf.Split(CChar(vbLf))(0)))
             Assert.InRange(w.First(Function(x) x.Texto = "Página").X0 / w(0).X1, 0.85, 0.95)
@@ -174,8 +177,8 @@ Public Class ContribucionesTests
     <Fact>
     Public Sub TotalesPorDepartamentoEImprimir()
         Dim db = Datos("contr")
-        ' ADMIN (enero) con Regalías 1,000/100 y Regalías Ley 135 300/36: cada una en su fila.
-        Ejecutar($"UPDATE `{db}`.totales SET tRegalias=1000, tRegaliasR=100, tRegalias135=300, tRegalias135R=36 WHERE tAnoMes='202501' AND tTipo IN ('&TOTAL','ADMIN','P2','B')")
+        ' ADMIN (enero) con Regalías 1,000/100, Regalías Ley 135 300/36 y Div bajo Ley 14-2017 400/40: cada una en su fila.
+        Ejecutar($"UPDATE `{db}`.totales SET tRegalias=1000, tRegaliasR=100, tRegalias135=300, tRegalias135R=36, tDivLey1417=400, tDivLey1417R=40 WHERE tAnoMes='202501' AND tTipo IN ('&TOTAL','ADMIN','P2','B')")
         ' Un departamento solo, impreso antes: sus totales de retención no pasan al informe de TODOS.
         Dim f = Abrir("Contribuciones")
         Clic(Campo(f, "rbC1")) : Clic(Campo(f, "rbT2"))
@@ -213,10 +216,11 @@ Public Class ContribucionesTests
             Assert.Contains("Cubre de Enero 2025 hasta Febrero 2025", pdf)
             Assert.Matches("Regalías +1,000.00 +100.00 +0.00 +0.00 +1,000.00 +100.00", pdf)
             Assert.Matches("Regalías Ley 135 +300.00 +36.00 +0.00 +0.00 +300.00 +36.00", pdf)
-            Assert.Matches("Total de Pagos +3,300.00 +336.00 +1,500.00 +150.00 +4,800.00 +486.00", pdf)
-            Assert.Contains("4,850.00", pdf)
+            Assert.Matches("Div bajo Ley 14-2017 +400.00 +40.00 +0.00 +0.00 +400.00 +40.00", pdf)
+            Assert.Matches("Total de Pagos +3,700.00 +376.00 +1,500.00 +150.00 +5,200.00 +526.00", pdf)
+            Assert.Contains("5,250.00", pdf)
             Assert.Matches("Deducción Fija 1 +30.00 +40.00 +70.00", pdf)
-            Assert.Matches("Total Menos Ded Fija *3,270.00 +1,510.00 +4,780.00", pdf)
+            Assert.Matches("Total Menos Ded Fija *3,670.00 +1,510.00 +5,180.00", pdf)
         Finally
             f.Close()
         End Try
@@ -292,7 +296,8 @@ Public Class ContribucionesTests
 
     <Fact>
     Public Sub DeduccionesPorMesEImprimir()
-        Datos("contr")
+        Dim db = Datos("contr")
+        Ejecutar($"UPDATE `{db}`.pagos SET pDedFij3=5, pDedFij4=7 WHERE pNumeroCk='103'")
         Dim f = Abrir("Contribuciones")
         Try
             Clic(Campo(f, "rbC1")) : Clic(Campo(f, "rbT2"))
@@ -308,14 +313,14 @@ Public Class ContribucionesTests
                 l.Add(String.Join("|", cs))
             Next
             Assert.Equal({"JUAN DEL PUEBLO|01/15/2025|20.00||0.00||0.00||0.00|", "MARIA LOPEZ RIVERA|01/20/2025|30.00||0.00||0.00||0.00|",
-                          "JUAN DEL PUEBLO|02/10/2025|20.00||0.00||0.00||0.00|", "TOTALES||70.00||0.00||0.00||0.00|"}, l)
+                          "JUAN DEL PUEBLO|02/10/2025|20.00||0.00||5.00||7.00|", "TOTALES||70.00||0.00||5.00||7.00|"}, l)
             ' El grid de deducciones se ve (no queda dentro del Panel1 que se esconde).
             Assert.True(CType(ug, Control).Visible)
             Dim desde = Now
             Dim pdf = ImprimirPdf(Campo(f, "ub6"))
             Assert.StartsWith("PrintDeduccionMensuales_", pdf)
-            ' Cada deducción en su columna: DF1 70.00, DF2 a DF4 en cero.
-            Assert.Matches("TOTALES +70.00 +0.00 +0.00 +0.00", pdf)
+            ' Cada deducción en su columna: DF1 70.00, DF2 en cero, DF3 5.00 y DF4 7.00.
+            Assert.Matches("TOTALES +70.00 +0.00 +5.00 +7.00", pdf)
             ' "Imprimir" también manda el grid a la impresora: con su título, los encabezados y las celdas.
             Dim impreso = ImpresoraPdf(desde, "DETALLE DE DEDUCCIONES")
             Assert.Contains("Ded Fija 1", impreso)
