@@ -439,7 +439,7 @@ Public Class PagoDirecto
                                 ' An employee whose flag is anything but 2 has not been through a
                                 ' pre-note run. The inner loop skips codes already listed, since
                                 ' the join can return several pagos rows for one employee.
-                                If reader.Item("cPDOKPreNote") <> 2 Then ' Ok
+                                If IsDBNull(reader.Item("cPDOKPreNote")) OrElse reader.Item("cPDOKPreNote") <> 2 Then ' Ok
                                     a = ListBox2.Items.Count - 1
                                     For Variables.i = 0 To a
                                         If Variables.f = ListBox2.Items(Variables.i) Then GoTo EsciClientBatch
@@ -601,7 +601,8 @@ EsciClientBatch:
         Print(Fi, pv)
 
         Counter = Counter + 1
-        pv = "900000100000100" & DratavioFunctions.aRight(CountS, 6) & STDig & "000000000000"
+        ' The block count is the number of 10-line blocks the padded file fills, this line included.
+        pv = "9000001" & Format((Counter + 10) \ 10, "000000") & "00" & DratavioFunctions.aRight(CountS, 6) & STDig & "000000000000"
         pv = pv & DNetoT & Space(39) & vbCrLf
         Print(Fi, pv)
 
@@ -693,6 +694,7 @@ EsciClientPN:
                 ' The file is closed with nothing written, leaving an empty PreNotes.nmi, and
                 ' Panel5 offers only Print and Exit.
                 FileClose(Fi)
+                ub10.Visible = False
                 Panel5.Visible = True
                 Panel5.BringToFront()
                 Exit Sub
@@ -802,7 +804,8 @@ EsciClientPN:
         Print(Fi, pv)
 
         Counter = Counter + 1
-        pv = "900000100000100" & DratavioFunctions.aRight(CountS, 6) & STDig & "000000000000"
+        ' The block count is the number of 10-line blocks the padded file fills, this line included.
+        pv = "9000001" & Format((Counter + 10) \ 10, "000000") & "00" & DratavioFunctions.aRight(CountS, 6) & STDig & "000000000000"
         pv = pv & DNeto & Space(39) & vbCrLf
         Print(Fi, pv)
 
@@ -1166,9 +1169,14 @@ EsciClientPN:
 
     Private Sub ub8_Click(sender As Object, e As EventArgs) Handles ub8.Click ' Procesar Archivo nuevamente
 
-        ' An effective date must be entered before an earlier payroll can be reprocessed.
+        ' An effective date must be entered and a date picked in ListBox1 before an earlier payroll
+        ' can be reprocessed.
         If mFechaNYT.Text = "" Then
             mFechaNYT.Focus()
+            Exit Sub
+        End If
+        If ListBox1.SelectedIndex = -1 Then
+            ListBox1.Focus()
             Exit Sub
         End If
 

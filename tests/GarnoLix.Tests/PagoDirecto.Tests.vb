@@ -66,6 +66,17 @@ Public Class PagoDirectoTests
         Assert.StartsWith("900000100000100000002", l(5))
         Assert.Equal(New String("9"c, 94), l(9))
         Assert.Equal("2|2", String.Join("|", Valores($"SELECT cPDOkPreNote FROM `{db}`.contratados ORDER BY codigo")))
+        ' Sin indicador (NULL) también detiene el proceso; siete entradas llenan dos bloques de diez líneas.
+        Ejecutar($"UPDATE `{db}`.contratados SET cPDOkPreNote=NULL WHERE codigo='B002'")
+        Ejecutar($"INSERT INTO `{db}`.pagos (codigo,pFechaSer,pPagTotal) VALUES " & String.Join(",", Enumerable.Repeat("('A001','20240315',10)", 5)))
+        Using c As New Contestador("Sí")
+            ChequesTests.Pulsar(f, "ub1")
+        End Using
+        Assert.Equal("B002", ChequesTests.Lista(f, "ListBox2"))
+        ChequesTests.Pulsar(f, "ub10")
+        l = File.ReadAllLines(Archivo(db, "TraPagD.nmi"))
+        Assert.Equal(20, l.Length)
+        Assert.StartsWith("900000100000200000007", l(10))
         f.Close()
     End Sub
 
@@ -82,6 +93,9 @@ Public Class PagoDirectoTests
         ' "Nóminas ya Trasladadas": sin fecha de efectividad no se hace nada; con ella, "No" deja el archivo y "Sí" lo rehace.
         ChequesTests.Pulsar(f, "ub5")
         Assert.Equal("03/15/2024", ChequesTests.Lista(f, "ListBox1"))
+        ' Con la fecha pero sin nómina escogida, tampoco.
+        Campo(f, "mFechaNYT").Text = "03202024"
+        ChequesTests.Pulsar(f, "ub8")
         DirectCast(Campo(f, "ListBox1"), ListBox).SelectedIndex = 0
         File.WriteAllText(Archivo(db, "TraPagD.nmi"), "viejo")
         Campo(f, "mFechaNYT").Text = ""
@@ -107,6 +121,9 @@ Public Class PagoDirectoTests
         Ejecutar($"UPDATE `{db}`.contratados SET cPDRutaCuentaE='221571415' WHERE codigo='B002'")
         Dim f = Abrir()
         Banco(f)
+        ' Un lote detenido (A001 pide pre-nota) y dejado con Salir: su Continuar no queda en el panel de las pre-notas.
+        ChequesTests.Pulsar(f, "ub1")
+        ChequesTests.Pulsar(f, "ub13")
         ChequesTests.Pulsar(f, "ub6")
         Assert.Equal("03152024", Campo(f, "mFechaPre").Text)
         ChequesTests.Pulsar(f, "ub9")
@@ -129,6 +146,8 @@ Public Class PagoDirectoTests
             ChequesTests.Pulsar(f, "ub9")
         End Using
         Assert.Equal("B002", ChequesTests.Lista(f, "ListBox2"))
+        ' Sin Continuar (la forma no se ve bajo el MdiMain oculto: se lee el indicador propio del botón).
+        Assert.False(CBool(Campo(Campo(f, "ub10"), "is_visible")))
         Dim desde = Now.AddSeconds(-1)
         Using c As New Contestador("Imprimir")
             ChequesTests.Pulsar(f, "ub14")
@@ -136,6 +155,14 @@ Public Class PagoDirectoTests
         Dim t = ChequesTests.Pdf("PrintContratadosPreNotes_*.pdf", desde)
         Assert.Contains("Listado Empleados sin datos de PreNotes", t)
         Assert.Contains("B002", t)
+        ' Siete entradas: dos bloques de diez líneas.
+        Ejecutar($"UPDATE `{db}`.contratados SET cPDOkPreNote='1'")
+        Ejecutar($"INSERT INTO `{db}`.pagos (codigo,pFechaSer,pPagTotal) VALUES " & String.Join(",", Enumerable.Repeat("('A001','20240315',10)", 5)))
+        Using c As New Contestador("Sí")
+            ChequesTests.Pulsar(f, "ub9")
+        End Using
+        l = File.ReadAllLines(Archivo(db, "PreNotes.nmi"))
+        Assert.StartsWith("900000100000200000007", l(10))
         f.Close()
     End Sub
 
