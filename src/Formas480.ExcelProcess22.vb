@@ -344,9 +344,9 @@ Finish:
         If Variables.Flag = 3 Then Variables.Word = "Listado de 480.6C Año " & Variables.AnoInUse
         If Variables.Flag = 4 Then Variables.Word = "Listado de 480.6SP Año " & Variables.AnoInUse
 
-        ' This evaluates as (100 / Count) - 1. For example, 4 rows give 24 per printed 480.6A
-        ' entry.
-        If ug9.Rows.Count > 0 Then Variables.valx = 100 / ug9.Rows.Count - 1 'Para mostrar progreso de todos los pagos
+        ' Whole division, so the steps of all rows stay within 0 to 100. For example, 4 rows give
+        ' 25 per printed 480.6A entry, and more than 100 rows give 0.
+        If ug9.Rows.Count > 0 Then Variables.valx = 100 \ ug9.Rows.Count 'Para mostrar progreso de todos los pagos
         If ug9.Rows.Count = 0 Then Variables.valx = 35      'Un poco mas de progreso porque no hay pagos
         Variables.valy = 0                                  'Inicializa contador de pagos
         Variables.ClearTotales()

@@ -92,13 +92,14 @@ Partial Public Class Formas480
                 Case 32
                 Case 44 To 57
                 Case 65 To 90
-                ' Any other character trims the last character of the text and moves the caret to
-                ' the end. Setting Text raises the change event again, and the shortened text is
-                ' checked once more.
+                ' Any other character is removed and the caret put where it was. Setting Text
+                ' raises the change event again, and the shortened text is checked once more.
                 Case Else
                     b = sender.text
-                    sender.text = b.Substring(0, Length - 1)
-                    sender.SelectionStart = sender.MaxLength
+                    Dim pos As Integer = CInt(x) - 1
+                    sender.text = b.Remove(pos, 1)
+                    sender.SelectionStart = pos
+                    Exit For
             End Select
         Next x
     End Sub

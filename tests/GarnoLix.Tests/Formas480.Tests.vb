@@ -226,6 +226,15 @@ Public Class Formas480Tests
         Assert.Contains("2000.00", t)
         Assert.Matches("Serv Prest Corp \.+ +2000\.00", t.Substring(t.IndexOf("FIN DEL LISTADO")))
         Assert.Contains("Número Conf. Electrónica: A1234567890", t)
+        ' Con unos cientos de proveedores en la lista el listado sale también.
+        Ejecutar($"INSERT INTO `{Db}`.contratados (codigo,cActivo,cNombre,cTipoEnt) SELECT CONCAT('D',seq),0,CONCAT('PROVEEDOR ',seq),'2' FROM `{Db}`.seq_100_to_399")
+        Ejecutar($"INSERT INTO `{Db}`.pagos (codigo,pFechaSer,pSPresCorp) SELECT CONCAT('D',seq),'20250301',10 FROM `{Db}`.seq_100_to_399")
+        Database.ReadContratado() : Clic(F.ub29) : Clic(Campo(F, "ub45"))
+        F.tbNumConf19.Text = "A1234567890"
+        Using a As New Contestador("Imprimir"), b As New Contestador("Imprimir")   ' el otro cierra un aviso del listado
+            Clic(Campo(F, "ub44"))
+        End Using
+        Assert.Contains("PROVEEDOR 399", Pdf("F4806PrintListado22"))
     End Sub
 
     <Fact>
@@ -371,6 +380,10 @@ Public Class Formas480Tests
         Assert.Equal("12", t.Text)
         F.tbNumConf19.Text = "A12-"
         Assert.Equal("A12", F.tbNumConf19.Text)
+        ' SetChars2: un carácter prohibido en medio sale él solo.
+        Dim u As New TextBox With {.Text = "A#B"}
+        Llamar(F, "SetChars2", u, EventArgs.Empty)
+        Assert.Equal("AB", u.Text)
     End Sub
 End Class
 
